@@ -1,0 +1,14 @@
+''' <summary>
+''' コンフィギュレーションの内容を表す定数
+''' </summary>
+Public Enum ConfigurationTypes
+    ''' <summary>
+    ''' 初期値
+    ''' </summary>
+    ConfigurationTypeNone
+
+    ''' <summary>
+    ''' PanelLink としてのアプリケーションの起動を行います。
+    ''' </summary>
+    PanelApplicationConfig
+End Enum

@@ -1,0 +1,17 @@
+Imports DRADEVIO.Framework.Devices
+Namespace Global.DRADEVIO.Framework.Infrastructure
+''' <summary>
+''' Ftp の認証タイプを表す定数
+''' </summary>
+Public Enum FtpCertificationTypes
+    ''' <summary>
+    ''' Values are implicit from 0, so BasicMode is the default, and inserting a member renumbers
+    ''' the later ones.
+    ''' </summary>
+    BasicMode
+    KerberosV5Mode
+    NtlmV1Mode
+    NtlmV2Mode
+    NdsMode
+End Enum
+End Namespace

@@ -1,0 +1,28 @@
+Imports System
+
+''' <summary>
+''' ログインしていない場合に発生する例外
+''' </summary>
+''' <remarks></remarks>
+Public Class NotLoginException
+    Inherits ApplicationException
+#Region "ログイン例外"
+
+    ''' <summary>
+    ''' Raised when an operation needs a login but none is active.
+    ''' </summary>
+    Public Sub New()
+        MyBase.new()
+    End Sub
+
+    Public Sub New(ByVal Messeage As String)
+        MyBase.new(Messeage)
+    End Sub
+
+    Public Sub New(ByVal Message As String, ByVal InnerException As Exception)
+        MyBase.new(Message, InnerException)
+    End Sub
+
+#End Region
+
+End Class

@@ -1,0 +1,19 @@
+Namespace PanelApplicationShared
+''' <summary>
+''' イメージファイルの転送終端
+''' </summary>
+Public Enum ImageFileTransferTerminateTypes
+    ''' <summary>
+    ''' 使わない
+    ''' </summary>
+    TerminaterNotUsed = 0
+    ''' <summary>
+    ''' 開始コード及び終端コードを使用する
+    ''' </summary>
+    StartEndUsed
+    ''' <summary>
+    ''' 終端コードのみを使用する
+    ''' </summary>
+    EndUsedOnly
+End Enum
+End Namespace

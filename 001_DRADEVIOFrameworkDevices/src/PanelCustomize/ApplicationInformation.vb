@@ -1,0 +1,2 @@
+Namespace PanelCustomize
+End Namespace

@@ -1,0 +1,15 @@
+Namespace ScanSetting
+''' <summary>
+''' スキャンの解像度を表す定数
+''' </summary>
+Public Enum ScanSetupResolutionTypes
+    ResolutionNone = 0
+    ''' <summary>
+    ''' The value is a bit, not the dpi. Resolution600 is 8.
+    ''' </summary>
+    Resolution200 = 1
+    Resolution300 = 2
+    Resolution400 = 4
+    Resolution600 = 8
+End Enum
+End Namespace

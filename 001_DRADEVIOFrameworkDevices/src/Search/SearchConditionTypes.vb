@@ -1,0 +1,42 @@
+Namespace Search
+''' <summary>
+''' 検出条件クラス
+''' </summary>
+Public Enum SearchConditionTypes
+
+    ''' <summary>
+    ''' なし
+    ''' </summary>
+    ConditionTypeNone = -1
+
+    ''' <summary>
+    ''' デバイスディスカバリアクションを使用しすべてのデバイスを探索する
+    ''' </summary>
+    UniversalPlugAndPlayCondition
+
+    ''' <summary>
+    ''' SnmpV1 によってデバイスを Unicast Ping 検出する
+    ''' </summary>
+    SnmpV1PingCondition
+
+    ''' <summary>
+    ''' SnmpV1 によってデバイスを Multicast 検出する
+    ''' </summary>
+    SnmpV1BroadcastCondition
+
+    ''' <summary>
+    ''' IP アドレスレンジによってフィルタする
+    ''' </summary>
+    FilteringCondtion
+
+    ''' <summary>
+    ''' SnmpV3 によってデバイスを Unicast Ping 検出を行う
+    ''' </summary>
+    SnmpV3PingCondition
+
+    ''' <summary>
+    ''' SnmpV3 によってデバイスを Broadcast 検出を行う
+    ''' </summary>
+    SnmpV3BroadcastCondition
+End Enum
+End Namespace

@@ -1,0 +1,7 @@
+Namespace View.ApplicationSetting.ScanSetting
+''' <summary>
+''' ツマミ方向パネルクラス
+''' </summary>
+Public Class DirectionModePanel
+End Class
+End Namespace

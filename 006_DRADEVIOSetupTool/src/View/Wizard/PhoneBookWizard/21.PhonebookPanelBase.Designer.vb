@@ -1,0 +1,25 @@
+Namespace View.Wizard.PhoneBookWizard
+Partial Public Class PhonebookPanelBase
+    Inherits SceneStageBase
+
+#Region " Windows フォーム デザイナ サポート用のコード "
+
+    Private components As System.ComponentModel.IContainer
+
+    Protected Overloads Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing Then
+            If Not (components Is Nothing) Then
+                components.Dispose()
+            End If
+        End If
+        MyBase.Dispose(disposing)
+    End Sub
+
+    <System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeComponent()
+        components = New System.ComponentModel.Container()
+    End Sub
+
+#End Region
+
+End Class
+End Namespace
