@@ -18,6 +18,20 @@ Partial Public Class WeltarelWizardBase
         Me.DialogResult = Windows.Forms.DialogResult.Cancel
     End Sub
 
+    Private Sub pnlTop_Paint(ByVal sender As Object, ByVal e As PaintEventArgs)
+        ' An etched line along the bottom edge sets the header off from the client area.
+        ControlPaint.DrawBorder3D(e.Graphics, 0, pnlTop.Height - 2, pnlTop.Width, 2, Border3DStyle.Etched, Border3DSide.Top)
+    End Sub
+
+    Private Sub pnlBottum_Paint(ByVal sender As Object, ByVal e As PaintEventArgs)
+        ' An etched line along the top edge sets the button bar off from the client area.
+        ControlPaint.DrawBorder3D(e.Graphics, 0, 0, pnlBottom.Width, 2, Border3DStyle.Etched, Border3DSide.Top)
+    End Sub
+
+    Private Sub lklHelp_LinkClicked(ByVal sender As Object, ByVal e As LinkLabelLinkClickedEventArgs)
+        Help.ShowHelp(Me, Me.HelpProvider1.HelpNamespace)
+    End Sub
+
     'Me Properties copy
     Protected ReadOnly Property ClientArea() As Panel
         Get

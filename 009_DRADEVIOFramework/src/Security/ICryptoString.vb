@@ -8,9 +8,10 @@ Namespace Security
         ''' 暗号化する
         ''' </summary>
         ''' <param name="key"></param>
+        ''' <param name="str"></param>
         ''' <returns></returns>
         ''' <remarks></remarks>
-        Function Encode(ByVal key As String) As String
+        Function Encode(ByVal key As String, ByVal str As String) As String
 
         ''' <summary class="Security">
         ''' 復号化する

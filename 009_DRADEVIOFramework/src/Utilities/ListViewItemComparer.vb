@@ -7,9 +7,17 @@ Namespace Utilities
    ''' <summary class="ListView_Sort">
    ''' ListViewItem用の比較クラス
    ''' </summary>
+   ''' <summary>
+   ''' How a column's cells are compared.
+   ''' </summary>
+   Public Enum ComparerMode
+      [String]
+   End Enum
+
    Public Class ListViewItemComparer
       Implements IComparer
       Private _col As Integer
+      Private _columnModes As ComparerMode()
       ''' <summary>
       ''' Left unset this is SortOrder.None, which sorts ascending, because only Descending flips
       ''' the sign.
@@ -32,6 +40,27 @@ Namespace Utilities
       Public Sub New(ByVal column As Integer)
          _col = column
       End Sub
+
+      ''' <summary>
+      ''' コンストラクタ
+      ''' </summary>
+      ''' <param name="lvw">ソート対象のリストビュー（カラムごとの比較モードを持つ）</param>
+      Public Sub New(ByVal lvw As ListView)
+         _col = 0
+         ReDim _columnModes(lvw.Columns.Count - 1)
+      End Sub
+
+      ''' <summary>
+      ''' カラムごとの比較モード
+      ''' </summary>
+      Public Property ColumnModes() As ComparerMode()
+         Get
+            Return _columnModes
+         End Get
+         Set(ByVal Value As ComparerMode())
+            _columnModes = Value
+         End Set
+      End Property
 
       ''' <summary class="ListView_Sort">
       ''' ソート処理
