@@ -24,5 +24,10 @@ Public Enum DeviceCategoryTypes
     ''' スキャナー
     ''' </summary>
     DradeVioScanner
+
+    ''' <summary>
+    ''' The name FilteringCondition uses for DradeVioMfp.
+    ''' </summary>
+    MFP_Printing_Device = DradeVioMfp
 End Enum
 End Namespace

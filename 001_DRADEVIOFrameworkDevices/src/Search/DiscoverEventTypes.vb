@@ -12,5 +12,10 @@ Public Enum DiscoverEventTypes
     ''' 検出が終了するまで待機し、一括でイベントを発生させます。
     ''' </summary>
     CollectDevices
+
+    ''' <summary>
+    ''' The name DeviceExplorer uses for PerDevice.
+    ''' </summary>
+    Immediatery = PerDevice
 End Enum
 End Namespace

@@ -38,5 +38,15 @@ Public Enum SearchConditionTypes
     ''' SnmpV3 によってデバイスを Broadcast 検出を行う
     ''' </summary>
     SnmpV3BroadcastCondition
+
+    ''' <summary>
+    ''' The names DeviceSearchConditions and DeviceExplorer use, equal to the members above.
+    ''' </summary>
+    Upnp = UniversalPlugAndPlayCondition
+    SnmpV1Ping = SnmpV1PingCondition
+    SnmpV1Broadcast = SnmpV1BroadcastCondition
+    Filtering = FilteringCondtion
+    SnmpV3Ping = SnmpV3PingCondition
+    SnmpV3Broadcast = SnmpV3BroadcastCondition
 End Enum
 End Namespace

@@ -109,8 +109,14 @@ Namespace UI
 
         End Sub
 
-        Private Sub updateCountLabel()
+        Private m_DescriptionText As String
 
+        ''' <summary>
+        ''' Shows the number of settings after the description label's own text.
+        ''' </summary>
+        Private Sub updateCountLabel()
+            If m_DescriptionText Is Nothing Then m_DescriptionText = lblTopDiscription_Acs.Text
+            lblTopDiscription_Acs.Text = String.Format("{0} ({1})", m_DescriptionText, DeviceDataGridView.Items.Count)
         End Sub
 
         Private Sub initUI()

@@ -37,7 +37,7 @@ Public Class V4BroadcastSettingDialog
     End Property
     Private m_SettingList As ArrayList
 
-    Public Property SettingManager() As CSnmpSettingManager
+    Public Property SettingManager() As CSnmpSettingManager Implements ISnmpSettingDialog.SettingManager
         Get
             Return m_SettingManager
         End Get
@@ -106,13 +106,14 @@ Public Class V4BroadcastSettingDialog
     Private Sub btnOK_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnOK.Click
         Dim ret As Boolean = chkData()
         If Not ret Then
-            ' btnOK.DialogResult is OK, so the form would close after this handler; resetting it
-            ' to None keeps the dialog open for correction.
+            ' btnOK carries no DialogResult (Mono closes a modal form as soon as a button sets
+            ' one), so the form closes only on the OK set below; None keeps it open for correction.
             Me.DialogResult = Windows.Forms.DialogResult.None
             Exit Sub
         End If
         ' The caller's Hashtable is changed in place, and only after every check has passed.
         updateData(m_Setting)
+        Me.DialogResult = Windows.Forms.DialogResult.OK
     End Sub
 
     ''' <summary>情報をチェックする。</summary>

@@ -155,8 +155,8 @@ Public Class V4UnicastSettingDialog
     ' <summary>OK押下処理</summary>
     '----------------------------------------------------------------------------------------
     Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
-        ' btnOK has DialogResult OK, so the form would close on every click. Setting None keeps
-        ' the dialog open after a failed check.
+        ' btnOK carries no DialogResult (Mono closes a modal form as soon as a button sets one),
+        ' so the form closes only on the OK set below. None keeps it open after a failed check.
         If chkData() = False Then
             Me.DialogResult = DialogResult.None
             Exit Sub
@@ -164,6 +164,7 @@ Public Class V4UnicastSettingDialog
         ' The caller's setting is written only after validation, so Cancel or a failed check
         ' leaves it untouched.
         updateData(Me.m_Setting)
+        Me.DialogResult = DialogResult.OK
     End Sub
 
     '----------------------------------------------------------------------------------------

@@ -91,14 +91,15 @@ Public Class V6MulticastSettingDialog
 
     Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
         If chkData() = False Then
-            ' btnOK carries DialogResult.OK, so the form would close on bad input unless this is
-            ' reset to None.
+            ' btnOK carries no DialogResult (Mono closes a modal form as soon as a button sets
+            ' one), so the form closes only on the OK set below and stays open on bad input.
             DialogResult = DialogResult.None
             Exit Sub
         End If
         ' The caller's table is written only after every check passes, so Cancel or a rejected
         ' entry leaves it as it was.
         updateData(m_Setting)
+        DialogResult = DialogResult.OK
     End Sub
 
 
