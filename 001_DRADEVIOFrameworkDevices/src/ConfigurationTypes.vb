@@ -11,4 +11,9 @@ Public Enum ConfigurationTypes
     ''' PanelLink としてのアプリケーションの起動を行います。
     ''' </summary>
     PanelApplicationConfig
+
+    ''' <summary>
+    ''' Name the device model uses for the panel application configuration.
+    ''' </summary>
+    PanelApplicationInformation = PanelApplicationConfig
 End Enum

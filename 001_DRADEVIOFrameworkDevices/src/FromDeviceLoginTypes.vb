@@ -10,4 +10,14 @@ Public Enum FromDeviceLoginTypes
     RetryInputPanel
     UseFtpServerClassInfo
     NoCertification
+
+    ''' <summary>
+    ''' Names the device model and the setup tool use: no login; the device's own login; a login
+    ''' entered on the panel; the login name set in the FTP server information.
+    ''' </summary>
+    None = NoCertification
+    NoLogin = NoCertification
+    Cidm = UseDevice
+    Login = InputPanel
+    CustomLoginName = UseFtpServerClassInfo
 End Enum

@@ -28,4 +28,9 @@ Public Enum LoginUserType
     ''' BOX ADMIN ログイン
     ''' </summary>
     BoxAdminLogin
+
+    ''' <summary>
+    ''' Name the setup tool uses for the administrator.
+    ''' </summary>
+    Administrator = AdminLogin
 End Enum

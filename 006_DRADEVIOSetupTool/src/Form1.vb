@@ -9,6 +9,7 @@ Imports DRADEVIO.RightFaxLibrary.Sif
 Imports DRADEVIO.SetupTool.RightFax
 Imports DRADEVIO.SetupTool.Validation
 Imports DRADEVIO.SetupTool.View
+Imports ApplicationInformation = DRADEVIO.Framework.Devices.Mosel.PanelApplications.ApplicationInformation
 
 
 ''' <summary>

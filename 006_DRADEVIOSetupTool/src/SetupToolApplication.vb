@@ -33,6 +33,7 @@ Public Class SetupToolApplication
    '-----------------------------------------------------------------------------
    'Singleton variable
    Private mtx As Mutex
+   Private lockFile As FileStream
    Private Shared app As SetupToolApplication = Nothing
 
    '-----------------------------------------------------------------------------
@@ -109,6 +110,15 @@ Public Class SetupToolApplication
          ' A zero timeout returns at once. False means another process holds the mutex, so this
          ' reports True. When True is not returned, this process now owns it until Dispose.
          Dim b As Boolean = Not mtx.WaitOne(0, False)
+
+         ' Under Mono a named mutex is seen by this process only; a lock on a file named after the
+         ' mutex is seen by every process, and is released with the process.
+         Try
+            lockFile = New FileStream(Path.Combine(Path.GetTempPath(), MUTEX_NAME & ".lock"), FileMode.OpenOrCreate, FileAccess.ReadWrite, FileShare.ReadWrite)
+            lockFile.Lock(0, 1)
+         Catch ex As IOException
+            b = True
+         End Try
 
          Return b
       End Get
@@ -219,6 +229,7 @@ Public Class SetupToolApplication
 
    Public Sub Dispose() Implements IDisposable.Dispose
       mtx.Close()
+      If Not lockFile Is Nothing Then lockFile.Close()
       ' Clears the singleton so that a later CreateInstance builds a new instance.
       app = Nothing
    End Sub

@@ -54,4 +54,11 @@ Public Class DeviceFactory
     Public Sub New(resMan As Utilities.ResourceManagerWrapper)
         myResMan = resMan
     End Sub
+
+    ''' <summary>
+    ''' Throws the exception of an SDK error code, as StandardModel.errorHandler does.
+    ''' </summary>
+    Private Sub errorHandle(ByVal errCode As Integer)
+        StandardModel.throwError(errCode, Nothing)
+    End Sub
 End Class

@@ -486,6 +486,7 @@ Partial Public Class StandardModel
                 setItem.SelectInfo.Selection(availCount).Index = availCount + 1
                 setItem.SelectInfo.Selection(availCount).Name = selectData.Choices(i).Name
                 setItem.SelectInfo.Selection(availCount).Schema = selectData.Choices(i).Schema
+                setItem.SelectInfo.Selection(availCount).ValidItem = selectData.Choices(i).OutputType
                 availCount = availCount + 1
             End If
         Next

@@ -17,5 +17,9 @@ Public Enum JobTypes
     ''' </summary>
     AllJob
     UnknownJob
+    ''' <summary>
+    ''' Name a job watch condition starts with before a job type is set.
+    ''' </summary>
+    AddressInformation = JobTypeNone
 End Enum
 End Namespace

@@ -11,5 +11,11 @@ Public Enum PanelKeyboardTypes
     ''' デバイスに依存する
     ''' </summary>
     DependDevice
+    ''' <summary>
+    ''' Names the device model and the setup tool use: the alphabet (ASCII) keyboard, or the
+    ''' device's hard keyboard.
+    ''' </summary>
+    Alphabet = AsciiKeyboard
+    KeyboardHard = DependDevice
 End Enum
 End Namespace

@@ -17,5 +17,11 @@ Public Enum ApplicationControlFileTypes
     ''' スクリプトファイル(xst)
     ''' </summary>
     XstFileType
+
+    ''' <summary>
+    ''' Names the device model and the setup tool use: no control file, or an XML data control file.
+    ''' </summary>
+    NoUsingControlFile = ControlFileNotUsed
+    DataControl = XmlFileType
 End Enum
 End Namespace

@@ -24,5 +24,12 @@ Public Enum ApplicationLargeDataTransferTypes
     ''' Smb プロトコルの動作を使用する
     ''' </summary>
     SmbUsedType
+
+    ''' <summary>
+    ''' Names the device model and the setup tool use: file transfer goes over FTP, activation of a
+    ''' large transfer over OpenAPI.
+    ''' </summary>
+    FileTransfer = FtpUsedType
+    ActivationLarge = OpenApiUsedType
 End Enum
 End Namespace

@@ -15,5 +15,12 @@ Public Enum ImageFileTransferTerminateTypes
     ''' 終端コードのみを使用する
     ''' </summary>
     EndUsedOnly
+    ''' <summary>
+    ''' Names the device model and the setup tool use: no terminal file; a primary (start and end)
+    ''' file; a terminal file at the end of the page span only.
+    ''' </summary>
+    NoUseTerminalFile = TerminaterNotUsed
+    PrimaryFile = StartEndUsed
+    PageSpan = EndUsedOnly
 End Enum
 End Namespace

@@ -17,5 +17,11 @@ Public Enum PanelFunctionGroup
     ''' Implicit value 2. This is the initial FunctionGroup of ApplicationBasicInformation.
     ''' </summary>
     BlankGroup
+    ''' <summary>
+    ''' Names the device model and the setup tool use. The applications they write are listed
+    ''' with the scan group (ApplicationEditor.GetApplicationList), so Common is the scan group.
+    ''' </summary>
+    Scan = ScanGroup
+    Common = ScanGroup
 End Enum
 End Namespace

@@ -13,5 +13,9 @@ Public Enum ColorModeTypes
     BiColor = 8
     GrayScale = 16
     MonoColor = 32
+    ''' <summary>
+    ''' Name the setup code uses for full colour.
+    ''' </summary>
+    Color = FullColor
 End Enum
 End Namespace

@@ -12,5 +12,12 @@ Public Enum FaxSetupResolutionTypes
     SemiSuperFine = 4
     SuperFine = 8
     UltraSuperFine = 16
+    ''' <summary>
+    ''' Names the device code uses for the same resolutions (Detail is the fine mode).
+    ''' </summary>
+    Standard = Normal
+    Detail = Fine
+    Super = SuperFine
+    UltraFine = UltraSuperFine
 End Enum
 End Namespace

@@ -9,5 +9,14 @@ Public Enum FileFormatTypes
     ''' </summary>
     PdfFormat = 4
     TiffFormat = 2
+    ''' <summary>
+    ''' Names the device and setup code use: Tiff and Pdf are the two formats above, and the PDF the
+    ''' device writes is its high-compression PDF. Xps is the format a new setup starts with; the
+    ''' device takes only TIFF and PDF, so it has a value of its own.
+    ''' </summary>
+    Tiff = TiffFormat
+    Pdf = PdfFormat
+    HighlyCompressedPdf = PdfFormat
+    Xps = 8
 End Enum
 End Namespace

@@ -11,5 +11,10 @@ Public Enum ScanSetupResolutionTypes
     Resolution300 = 2
     Resolution400 = 4
     Resolution600 = 8
+    ''' <summary>
+    ''' Names the setup code uses: 200 dpi, which is also the detailed (fine) scan.
+    ''' </summary>
+    Resolution200dpi = Resolution200
+    Detail = Resolution200
 End Enum
 End Namespace

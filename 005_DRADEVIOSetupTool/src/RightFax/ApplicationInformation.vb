@@ -3,6 +3,7 @@ Option Strict On
 Imports DRADEVIO.Framework
 Imports DRADEVIO.Framework.Devices
 Imports Microsoft.VisualBasic
+Imports ServerInformation = DRADEVIO.Framework.Infrastructure.FtpServer
 
 Namespace RightFax
 

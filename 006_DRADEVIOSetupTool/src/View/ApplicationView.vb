@@ -11,6 +11,7 @@ Imports DRADEVIO.SetupTool.Device
 Imports DRADEVIO.SetupTool.Device.Applications
 Imports DRADEVIO.SetupTool.View.ApplicationSetting
 Imports DRADEVIO.Framework.Devices.Mosel.PanelApplications.RightFaxNotification
+Imports DRADEVIO.SetupTool.View.Wizard.ApplicationWizard
 
 
 Namespace View
@@ -873,6 +874,7 @@ Namespace View
                 Return False
             Catch exApp As ApplicationException
                 ShowErrorMessage("Error.Write", "")
+                Return False
             End Try
             Return True
         End Function
@@ -890,6 +892,12 @@ Namespace View
             End Get
             Set(ByVal value As Integer)
                 nodeIndex = value
+                '拡張ノードが選択されている場合、指定された拡張アイテムのノードを選択する
+                If Not trvApplication_No.SelectedNode Is Nothing AndAlso _
+                   CType(trvApplication_No.SelectedNode.Tag, NodeInformation).NodeType = FunctionGroupType.Extension AndAlso _
+                   nodeIndex < trvApplication_No.SelectedNode.Nodes.Count Then
+                    trvApplication_No.SelectedNode = trvApplication_No.SelectedNode.Nodes(nodeIndex)
+                End If
             End Set
         End Property
         '------------------------------------------------------------------
@@ -1159,9 +1167,11 @@ Namespace View
                             With obj.Items(j)
                                 ' An item already marked invalid keeps that mark, so a validation
                                 ' error survives this reset. Item j is compared with item j of the
-                                ' initial screen, so both screens must share one layout.
+                                ' initial screen, so both screens must share one layout; an item the
+                                ' initial screen lacks (an application added to a blank slot) is new.
                                 If Not .DataStatus = DataStatusTypes.invalid Then
-                                    If .Equals(CType(initApplist.Item(i).PanelFirstScreen, SetupChildScreen).Items.Item(j)) Then
+                                    If j < CType(initApplist.Item(i).PanelFirstScreen, SetupChildScreen).Items.Count AndAlso _
+                                            .Equals(CType(initApplist.Item(i).PanelFirstScreen, SetupChildScreen).Items.Item(j)) Then
                                         .DataStatus = DataStatusTypes.crean
                                     Else
                                         .DataStatus = DataStatusTypes.update
@@ -1530,6 +1540,493 @@ Namespace View
             Return DataStateTypes.NoUpdateData
 
         End Function
+#End Region
+#Region "画面イベント"
+        '------------------------------------------------------------------
+        ' <summary>
+        ' ロード時、ツリーを作成してデバイスのパネルを表示する
+        ' </summary>
+        '------------------------------------------------------------------
+        Private Sub ApplicationView_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+            Me.myStyleKey = "ApplicationView"
+            Me.restoreFormStyle()
+            Me.DeviceInformation = devInf
+            '更新・エラーの印
+            updateString = " *"
+            errString = " !"
+            '拡張アイテムの一覧
+            exItemList = getFunctionFactory().GetExtensionItems()
+            'ツリーの作成（拡張アイテムの一覧もここで揃える）
+            setTreeView()
+            '初期アプリケーション一覧の保持
+            setInitAppList()
+            initDataStatus()
+            trvApplication_No.SelectedNode = trvApplication_No.Nodes(0)
+        End Sub
+
+        '------------------------------------------------------------------
+        ' <summary>
+        ' 閉じる前に表示中のパネルのイベントを外す
+        ' </summary>
+        '------------------------------------------------------------------
+        Private Sub ApplicationView_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
+            If Not contr Is Nothing Then
+                removeEventHandlerFromPanel()
+            End If
+        End Sub
+
+        Private Sub removeEventHandlerFromPanel()
+            RemoveHandler contr.AddedApplication, AddressOf appAddEvent
+            RemoveHandler contr.ClearedApplication, AddressOf appClearEvent
+            RemoveHandler contr.DateStateChanged, AddressOf changeDataState
+            RemoveHandler contr.EditApplicationName, AddressOf editAppName
+        End Sub
+
+        Private Sub lklHelp_Acs_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lklHelp_Acs.LinkClicked
+            showHelp(HelpProvider1)
+        End Sub
+
+        '------------------------------------------------------------------
+        ' <summary>
+        ' ファイルに保存したアプリケーション一覧を読み込む（ファイル保存の逆）
+        ' </summary>
+        '------------------------------------------------------------------
+        Private Sub mnuImport_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuImport.Click
+            Dim openFileDialog1 As New OpenFileDialog
+            Dim list As ApplicationList
+            With openFileDialog1
+                .Filter = "(*.xml)|*.xml"
+                .InitialDirectory = System.Environment.GetFolderPath(Environment.SpecialFolder.Personal)
+                .CheckFileExists = True
+            End With
+            Try
+                If openFileDialog1.ShowDialog(Me.Parent) <> DialogResult.OK Then
+                    Return
+                End If
+                Try
+                    list = CType(XmlSerializeUtility.Load(openFileDialog1.FileName, GetType(ApplicationList)), ApplicationList)
+                Catch ex As Exception
+                    ShowErrorMessage("Error.ImportFile", "")
+                    Return
+                End Try
+                importApplicationList(list)
+            Finally
+                openFileDialog1.Dispose()
+                openFileDialog1 = Nothing
+            End Try
+        End Sub
+
+        '------------------------------------------------------------------
+        ' <summary>
+        ' 読み込んだアプリケーション一覧を各スロットに設定し、ツリーを作り直す
+        ' </summary>
+        '------------------------------------------------------------------
+        Private Sub importApplicationList(ByVal list As ApplicationList)
+            Dim i As Integer
+            'Commit
+            contr.setEditAppData()
+            For i = 0 To Math.Min(list.Count, appList.Count) - 1
+                With list.Item(i)
+                    If .IsBlank Then
+                        setDefaultAppData(list.Item(i))
+                    End If
+                    .Index = i
+                    .NowIndex = i
+                    .InitIndex = appList.Item(i).InitIndex
+                End With
+                appList.Item(i) = list.Item(i)
+            Next
+            isAddApp = True
+            Try
+                setTreeView()
+                trvApplication_No.SelectedNode = trvApplication_No.Nodes(0)
+            Finally
+                isAddApp = False
+            End Try
+            refreshNodeStatus()
+        End Sub
+
+        Private Sub trvApplication_No_AfterSelect(ByVal sender As Object, ByVal e As System.Windows.Forms.TreeViewEventArgs) Handles trvApplication_No.AfterSelect
+            showSettingPanel(e.Node)
+        End Sub
+
+        '------------------------------------------------------------------
+        ' <summary>
+        ' ツリーを作成する
+        ' </summary>
+        '------------------------------------------------------------------
+        Private Sub setTreeView()
+            Dim i As Integer
+            Dim appNode As TreeNode
+            Dim root As New TreeNode(panel.SysName, 0, 0)
+            root.Tag = setNodeInformation(root.Text, FunctionGroupType.Device, 0)
+            For i = 0 To appList.Count - 1
+                appNode = createAppNode(i)
+                If Not appList(i).IsBlank Then
+                    addAppNode(appNode, i)
+                End If
+                root.Nodes.Add(appNode)
+            Next
+            With trvApplication_No
+                .BeginUpdate()
+                .Nodes.Clear()
+                .Nodes.Add(root)
+                root.Expand()
+                .EndUpdate()
+            End With
+        End Sub
+
+        '------------------------------------------------------------------
+        ' <summary>
+        ' 選択されたノードに対応するパネルを表示する
+        ' </summary>
+        '------------------------------------------------------------------
+        Private Sub showSettingPanel(ByVal node As TreeNode)
+            Dim info As NodeInformation = CType(node.Tag, NodeInformation)
+            Dim idx As Integer = info.ParentApplicationIndex
+            Dim pack As New ApplicationDataPack
+            Dim newPanel As SettingPanelBase = Nothing
+            Dim oldPanel As SettingPanelBase = contr
+
+            '表示中のパネルの内容を確定
+            If Not oldPanel Is Nothing Then
+                If Not isAddApp Then
+                    oldPanel.setEditAppData()
+                End If
+                removeEventHandlerFromPanel()
+            End If
+
+            Select Case info.NodeType
+                Case FunctionGroupType.Device
+                    newPanel = New DeviceInformationPanel
+                Case FunctionGroupType.Application
+                    newPanel = New ApplicactionRootPanel
+                Case FunctionGroupType.Server
+                    newPanel = New ServerSettingPanel
+                Case FunctionGroupType.Extension
+                    newPanel = New ExtensionSettingPanel
+                Case FunctionGroupType.Scan
+                    newPanel = New ScanSetting.ScanSettingPanel
+                    CType(newPanel, ScanSetting.ScanSettingPanel).ScanSettingData = appList(idx).FaxSetting
+                Case FunctionGroupType.Notification
+                    newPanel = New NotifySetting.NotificationSettingPanel
+                    CType(newPanel, NotifySetting.NotificationSettingPanel).NotifySettingData = appList(idx).RightFaxNotifications
+                Case FunctionGroupType.CoverSheetItem
+                    newPanel = New CoverSheetTypeEditor
+                Case Else
+                    '拡張アイテムは値の種類で編集パネルを決める
+                    Dim value As SetupItemTypeBase = CType(appList(idx).PanelFirstScreen, SetupChildScreen).Items(setItemIndex(info.NodeType)).Value
+                    If TypeOf value Is SelectTypeItem Then
+                        newPanel = New SelectTypeEditor
+                    ElseIf TypeOf value Is DateTimeTypeItem Then
+                        newPanel = New DateTimeTypeEditor
+                    ElseIf TypeOf value Is NumberTypeItem Then
+                        newPanel = New NumberTypeEditor
+                    Else
+                        newPanel = New StringTypeEditor
+                    End If
+            End Select
+
+            pack.InitAppData = initApplist(idx)
+            pack.EditAppData = appList(idx)
+            With newPanel
+                .ResourceManager = myResMan
+                .ServerList = myServerList
+                .ApplicationList = appList
+                .ApplicationDataPack = pack
+                .FunctionNodeInfo = info
+                .InitDeviceButtonName = initApplist.ButtonName
+                .InitDeviceDefaultIndex = initApplist.DefaultIndex
+                .ExtensionElementList = exItemList
+            End With
+            contr = newPanel
+            addEventHandlerToPanel()
+            contr.Show(pnlAppView_No, Me)
+            If Not oldPanel Is Nothing Then
+                oldPanel.Dispose()
+                '確定した内容で変更状態を表示
+                refreshNodeStatus()
+            End If
+        End Sub
+
+        '------------------------------------------------------------------
+        ' <summary>
+        ' アプリケーションのデータ状態を調べ、ツリーに印を付ける
+        ' </summary>
+        '------------------------------------------------------------------
+        Private Sub refreshNodeStatus()
+            Dim root As TreeNode = trvApplication_No.Nodes(0)
+            Dim state As DataStateTypes
+            appDataStatusReSet()
+            state = appNodeStatusCheck(root)
+            If state = DataStateTypes.NoUpdateData Then
+                'ボタン名・デフォルトの変更
+                state = chkNodeStatus(root)
+            End If
+            updateNodeTextState(root, state)
+        End Sub
+
+        '------------------------------------------------------------------
+        ' <summary>
+        ' 選択されているアプリケーションのノードを返す
+        ' </summary>
+        '------------------------------------------------------------------
+        Private Function getSelectedAppNode() As TreeNode
+            Dim node As TreeNode = trvApplication_No.SelectedNode
+            Do While Not node Is Nothing
+                If CType(node.Tag, NodeInformation).NodeType = FunctionGroupType.Application Then
+                    Return node
+                End If
+                node = node.Parent
+            Loop
+            Return Nothing
+        End Function
+
+        '------------------------------------------------------------------
+        ' <summary>
+        ' ノードのテキストにデータ状態の印を付ける
+        ' </summary>
+        '------------------------------------------------------------------
+        Private Sub updateNodeTextState(ByVal node As TreeNode, ByVal state As DataStateTypes)
+            Dim info As NodeInformation = CType(node.Tag, NodeInformation)
+            Dim text As String = info.NodeText
+            If info.NodeType = FunctionGroupType.Application Then
+                text = (info.ParentApplicationIndex + 1).ToString("00") & " " & CType(appList(info.ParentApplicationIndex), ApplicationBasicInformation).Name
+            End If
+            Select Case state
+                Case DataStateTypes.ErrorDataExist
+                    text = text & errString
+                Case DataStateTypes.UpdateDataExist
+                    text = text & updateString
+            End Select
+            info.NodeStatus = state
+            If Not node.Text.Equals(text) Then
+                node.Text = text
+            End If
+        End Sub
+
+        '------------------------------------------------------------------
+        ' <summary>
+        ' パネル、またはツリーからのデータ状態の変更
+        ' </summary>
+        '------------------------------------------------------------------
+        Private Sub changeDataState(ByVal sender As Object, ByVal e As DateStateChangedEventArgs)
+            If TypeOf sender Is TreeNode Then
+                updateNodeTextState(CType(sender, TreeNode), e.DataStatus)
+            Else
+                'パネルで値が確定された
+                refreshNodeStatus()
+            End If
+        End Sub
+
+        '------------------------------------------------------------------
+        ' <summary>
+        ' アプリケーション名の変更をノードに反映する
+        ' </summary>
+        '------------------------------------------------------------------
+        Private Sub editAppName(ByVal sender As Object, ByVal e As EditApplicationNameEventArgs)
+            Dim node As TreeNode = getSelectedAppNode()
+            If node Is Nothing Then
+                Return
+            End If
+            Dim info As NodeInformation = CType(node.Tag, NodeInformation)
+            CType(appList(info.ParentApplicationIndex), ApplicationBasicInformation).Name = e.ApplicationName
+            updateNodeTextState(node, info.NodeStatus)
+        End Sub
+
+        '------------------------------------------------------------------
+        ' <summary>
+        ' アプリケーションウィザードで空きスロットにアプリケーションを追加する
+        ' </summary>
+        '------------------------------------------------------------------
+        Private Sub appAddEvent(ByVal sender As Object, ByVal e As System.EventArgs)
+            Dim i As Integer
+            Dim idx As Integer = -1
+            Dim node As TreeNode = getSelectedAppNode()
+            Dim wizard As ApplicationWizardBase
+            Dim newApp As Mosel.PanelApplications.ApplicationInformation
+
+            '選択中のスロットが空ならそこへ、それ以外は最初の空きスロットへ追加
+            If Not node Is Nothing AndAlso appList(CType(node.Tag, NodeInformation).ParentApplicationIndex).IsBlank Then
+                idx = CType(node.Tag, NodeInformation).ParentApplicationIndex
+            Else
+                For i = 0 To appList.Count - 1
+                    If appList(i).IsBlank Then
+                        idx = i
+                        Exit For
+                    End If
+                Next
+            End If
+            If idx < 0 Then
+                Return
+            End If
+
+            'Commit
+            contr.setEditAppData()
+
+            wizard = New ApplicationWizardBase
+            Try
+                With wizard
+                    .ResourceManager = myResMan
+                    .ServerList = myServerList
+                    .ExtensionElementList = exItemList
+                    .TargetIndexPack = New ApplicationIndexPack
+                    .TargetIndexPack.ApplicationIndex = idx
+                    .TargetIndexPack.NowIndex = idx
+                    .TargetIndexPack.InitIndex = appList(idx).InitIndex
+                End With
+                If wizard.ShowDialog(Me) <> DialogResult.OK OrElse wizard.NewApplication Is Nothing Then
+                    Return
+                End If
+                newApp = wizard.NewApplication
+            Finally
+                wizard.Dispose()
+                wizard = Nothing
+            End Try
+
+            With newApp
+                .IsBlank = False
+                .Index = idx
+                .NowIndex = idx
+                .InitIndex = appList(idx).InitIndex
+            End With
+            appList(idx) = newApp
+
+            'ノードの作り直し
+            node = trvApplication_No.Nodes(0).Nodes(idx)
+            Dim newNode As TreeNode = createAppNode(idx)
+            node.Nodes.Clear()
+            node.Text = newNode.Text
+            node.Tag = newNode.Tag
+            addAppNode(node, idx)
+            isAddApp = True
+            Try
+                If trvApplication_No.SelectedNode Is node Then
+                    showSettingPanel(node)
+                Else
+                    trvApplication_No.SelectedNode = node
+                End If
+            Finally
+                isAddApp = False
+            End Try
+            refreshNodeStatus()
+        End Sub
+
+        '------------------------------------------------------------------
+        ' <summary>
+        ' 選択されているアプリケーションを確認の上クリアする
+        ' </summary>
+        '------------------------------------------------------------------
+        Private Sub appClearEvent(ByVal sender As Object, ByVal e As System.EventArgs)
+            Dim node As TreeNode = getSelectedAppNode()
+            Dim idx As Integer
+            Dim blank As Mosel.PanelApplications.ApplicationInformation
+            If node Is Nothing Then
+                Return
+            End If
+            idx = CType(node.Tag, NodeInformation).ParentApplicationIndex
+            If appList(idx).IsBlank Then
+                Return
+            End If
+            If ShowQuestionMessage("Question.Delete", "") <> DialogResult.Yes Then
+                Return
+            End If
+
+            blank = New Mosel.PanelApplications.ApplicationInformation
+            With blank
+                .IsBlank = True
+                .Index = idx
+                .NowIndex = idx
+                .InitIndex = appList(idx).InitIndex
+            End With
+            setDefaultAppData(blank)
+            appList(idx) = blank
+
+            isAddApp = True
+            Try
+                clearAppNode(node, idx)
+                If trvApplication_No.SelectedNode Is node Then
+                    showSettingPanel(node)
+                Else
+                    trvApplication_No.SelectedNode = node
+                End If
+            Finally
+                isAddApp = False
+            End Try
+            refreshNodeStatus()
+        End Sub
+
+        '------------------------------------------------------------------
+        ' <summary>
+        ' 選択されているアプリケーションを1つ上(下)のスロットへ移動する
+        ' </summary>
+        '------------------------------------------------------------------
+        Private Sub moveApplicationNode(ByVal isUp As Boolean)
+            Dim node As TreeNode = getSelectedAppNode()
+            Dim idx As Integer
+            Dim newIdx As Integer
+            Dim target As Mosel.PanelApplications.ApplicationInformation
+            If node Is Nothing Then
+                Return
+            End If
+            idx = CType(node.Tag, NodeInformation).ParentApplicationIndex
+            If (isUp AndAlso idx <= 0) OrElse (Not isUp AndAlso idx >= appList.Count - 1) Then
+                Return
+            End If
+
+            'Commit
+            contr.setEditAppData()
+
+            target = appList(idx)
+            appList.RemoveAt(idx)
+            If isUp Then
+                newIdx = processingApplicationUp(idx, target, initApplist(idx))
+            Else
+                newIdx = processingApplicationDown(idx, target, initApplist(idx))
+            End If
+            setApplicationListIndex(appList)
+
+            isAddApp = True
+            Try
+                setTreeView()
+                trvApplication_No.SelectedNode = trvApplication_No.Nodes(0).Nodes(newIdx)
+            Finally
+                isAddApp = False
+            End Try
+            refreshNodeStatus()
+        End Sub
+
+        '------------------------------------------------------------------
+        ' <summary>
+        ' アプリケーション一覧を検査してデバイスへ書込む
+        ' </summary>
+        '------------------------------------------------------------------
+        Private Sub writeApplication()
+            'アプリケーションが1つも無い
+            If Not isExistApplicationInApplist(appList) Then
+                ShowErrorMessage("Error.NoApplication", "")
+                Return
+            End If
+            '拡張アイテム数の上限
+            If isOverExtensionItemCountInAppList(appList) Then
+                Return
+            End If
+
+            Me.Cursor = Cursors.WaitCursor
+            Try
+                If Not saveApplicationToDevice() Then
+                    Return
+                End If
+            Finally
+                Me.Cursor = Cursors.Default
+            End Try
+
+            '書込んだ内容を初期状態とする
+            refreshApplicationIndex(appList)
+            setInitAppList()
+            initDataStatus()
+            refreshNodeStatus()
+        End Sub
 #End Region
 #End Region
     End Class

@@ -74,7 +74,7 @@ Public Class BaseForm
     Public Const COUNT_APP As Integer = 4
 
     ''' <summary>並べ替えの対象列</summary>
-    Private selectSortColum As eSortColum
+    Private Shared selectSortColum As eSortColum
     ''' <summary>昇順で並べ替えるかどうか</summary>
     Private bIsAscending As Boolean
 
@@ -117,6 +117,33 @@ Public Class BaseForm
 
     End Function
 
+    ''' <summary>
+    ''' 接続確認: runs ConnectTestToDevice and tells the user whether the model is supported, or why
+    ''' the connection failed.
+    ''' </summary>
+    Protected Sub ShowConnectTestResult(ByVal devId As DeviceId)
+        Try
+            Cursor.Current = Cursors.WaitCursor
+            If ConnectTestToDevice(devId) Then
+                ShowInfoMessage("Information.ConnectSuccess", "")
+            Else
+                ShowErrorMessage("Error.NotSupportedDevice", "")
+            End If
+        Catch ex As DeviceConnectTimeOutException
+            ShowErrorMessage("DeviceTimeOut", "")
+        Catch ex As PasswordErrorException
+            ShowErrorMessage("Error.Password", "")
+        Catch ex As DeviceAuthenticationFailureException
+            ShowErrorMessage("Error.Password", "")
+        Catch ex As OpenApi.OpenApiException
+            ShowErrorMessage("Error.Password", "")
+        Catch ex As ApplicationException
+            ShowErrorMessage("Error.Connect", "")
+        Finally
+            Cursor.Current = Cursors.Default
+        End Try
+    End Sub
+
     '''<summary>デバイスパスワードのデコードを行う</summary>
     Protected Sub decodingDevicePassowrd(ByVal devList As DeviceIdList)
         Dim index As Integer
@@ -144,7 +171,7 @@ Public Class BaseForm
 
         ' サーバーパスワードのデコード処理
         count = serverList.Count
-        ' The key is the first MAC address WMI reports on this machine, queried again for each
+        ' The key is the first MAC address reported on this machine, queried again for each
         ' entry; a value encoded on another machine or under another first adapter will not decode
         ' to the original.
         For index = 0 To (count - 1)
@@ -211,7 +238,7 @@ Public Class BaseForm
         Next index
     End Sub
 
-    Public Property SortColum() As eSortColum
+    Public Shared Property SortColum() As eSortColum
         Get
             Return selectSortColum
         End Get
@@ -287,20 +314,18 @@ Public Class BaseForm
     End Sub
 
     ''' <summary>
-    ''' Returns the MACAddress of the first adapter WMI lists with a non-null MAC, or Nothing when
+    ''' Returns the MAC address of the first non-loopback adapter that has one, or Nothing when
     ''' there is none. The result is the encryption key for server passwords, so the adapter that
     ''' comes first decides whether stored passwords decode.
     ''' </summary>
     Protected Function getLocalMacAddress() As String
 
-        Dim mocItem2 As ManagementObjectSearcher = New ManagementObjectSearcher("SELECT * FROM Win32_NetworkAdapterConfiguration WHERE MACAddress is not null")
-        Dim mocList As ManagementObjectCollection = mocItem2.Get
-        Dim myManagementObject As ManagementObject
+        Dim nic As System.Net.NetworkInformation.NetworkInterface
         Dim sLocalMacAddress As String
 
-        For Each myManagementObject In mocList
-            sLocalMacAddress = myManagementObject.Item("MacAddress").ToString()
-            Return sLocalMacAddress
+        For Each nic In System.Net.NetworkInformation.NetworkInterface.GetAllNetworkInterfaces()
+            sLocalMacAddress = BitConverter.ToString(nic.GetPhysicalAddress().GetAddressBytes()).Replace("-", ":")
+            If nic.NetworkInterfaceType <> System.Net.NetworkInformation.NetworkInterfaceType.Loopback AndAlso sLocalMacAddress.Length > 0 Then Return sLocalMacAddress
         Next
 
         Return Nothing
@@ -824,7 +849,7 @@ ByVal txt As TextBox, ByVal vali As StringTypeValidation, ByVal blnMsg As Boolea
         ' anywhere in the tree read the same text. Form, Panel and UserControl containers get no
         ' text of their own.
         If Not TypeOf container Is Form AndAlso _
-           Not TypeOf container Is Panel AndAlso _
+           Not TypeOf container Is System.Windows.Forms.Panel AndAlso _
            Not TypeOf container Is UserControl Then
             'ツールチップ設定(2005/06/15)
             Me.setResText(container, nSpace, tip)

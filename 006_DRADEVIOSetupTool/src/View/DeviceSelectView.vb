@@ -82,7 +82,28 @@ Public Class DeviceSelectView
 
 
 #Region "public Method"
+    ''' <summary>
+    ''' 処理対象デバイスリストを一覧に表示します.
+    ''' </summary>
+    ''' <remarks>Columns: address, model name, registered name, nickname (sysName).</remarks>
+    Public Sub SetDeviceListView()
+        Dim i As Integer
+        Dim item As ListViewItem
 
+        Me.lvwDeviceList_No.BeginUpdate()
+        Me.lvwDeviceList_No.Items.Clear()
+        If Not Me.devList Is Nothing Then
+            For i = 0 To Me.devList.Count - 1
+                item = New ListViewItem(Me.devList(i).IpAddress, 0)
+                item.SubItems.Add(Me.devList(i).ProductName)
+                item.SubItems.Add(Me.devList(i).RegistName)
+                item.SubItems.Add(Me.devList(i).SysName)
+                item.Tag = Me.devList(i)
+                Me.lvwDeviceList_No.Items.Add(item)
+            Next
+        End If
+        Me.lvwDeviceList_No.EndUpdate()
+    End Sub
 #End Region
 
 #Region "public Property"
@@ -347,6 +368,142 @@ Public Class DeviceSelectView
 
     End Function
 
+
+    ''' <summary>
+    ''' フォームの読み込み
+    ''' </summary>
+    Private Sub DeviceSelectView_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+        Me.myStyleKey = "DeviceSelectView"
+        Me.restoreFormStyle()
+        Me.setListViewColumnResource(Me.lvwDeviceList_No)
+        Me.SetDeviceListView()
+
+        ' Unhandled exceptions on the UI thread go to the error log.
+        AddHandler Application.ThreadException, AddressOf Me.SetupToolExceptionHandler
+
+        ' The first row is selected once the window is shown.
+        Me.tmrDeviceList.Enabled = True
+    End Sub
+
+    ''' <summary>
+    ''' フォームを閉じる際の処理
+    ''' </summary>
+    Private Sub DeviceSelectView_Closed(ByVal sender As Object, ByVal e As System.EventArgs)
+        RemoveHandler Application.ThreadException, AddressOf Me.SetupToolExceptionHandler
+        Me.tmrDeviceList.Enabled = False
+        Me.saveFormStyle()
+    End Sub
+
+    ''' <summary>
+    ''' 表示後、先頭のデバイスを選択します.
+    ''' </summary>
+    Private Sub tmrDeviceList_Tick(ByVal sender As Object, ByVal e As System.EventArgs)
+        Me.tmrDeviceList.Enabled = False
+        If Me.lvwDeviceList_No.Items.Count > 0 AndAlso Me.lvwDeviceList_No.SelectedItems.Count = 0 Then
+            Me.lvwDeviceList_No.Items(0).Selected = True
+        End If
+        Me.lvwDeviceList_No.Focus()
+    End Sub
+
+    ''' <summary>
+    ''' ヘルプ
+    ''' </summary>
+    Private Sub lklHelp_Acs_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
+        Me.showHelp(Me.HelpProvider1)
+    End Sub
+
+    ''' <summary>
+    ''' デバイスが選択されている時だけ「デバイスを開く」を有効にします.
+    ''' </summary>
+    Private Sub applicationIdle(ByVal sender As Object, ByVal e As EventArgs)
+        Dim isSelected As Boolean = Me.lvwDeviceList_No.SelectedItems.Count > 0
+        Me.btnOpenDevice_AcsD.Enabled = isSelected
+        Me.mnuOpenDevice.Enabled = isSelected
+        Me.ctmOpenDevice.Enabled = isSelected
+    End Sub
+
+    ''' <summary>
+    ''' 一覧を指定したカラムで並べ替えます. 同じカラムをもう一度指定すると逆順になります.
+    ''' </summary>
+    Private Sub ListSort(ByVal column As Integer)
+        If Me.sorter Is Nothing Then
+            Me.sorter = New Framework.Utilities.ListViewItemComparer(column)
+            Me.sorter.Order = SortOrder.Ascending
+        ElseIf Me.sorter.SortCol = column AndAlso Me.sorter.Order = SortOrder.Ascending Then
+            Me.sorter.Order = SortOrder.Descending
+        Else
+            Me.sorter.SortCol = column
+            Me.sorter.Order = SortOrder.Ascending
+        End If
+        Me.sorterIndex = column
+        Me.IsAscending = (Me.sorter.Order = SortOrder.Ascending)
+        Me.lvwDeviceList_No.ListViewItemSorter = Me.sorter
+        Me.lvwDeviceList_No.Sort()
+    End Sub
+
+    ''' <summary>
+    ''' 選択されたデバイスのアプリケーション設定画面を開きます.
+    ''' </summary>
+    Private Sub navigateOpenDeivce(ByVal sender As Object, ByVal e As EventArgs)
+        If Me.lvwDeviceList_No.SelectedItems.Count = 0 Then
+            Return
+        End If
+
+        Dim devId As DeviceId = CType(Me.lvwDeviceList_No.SelectedItems(0).Tag, DeviceId)
+
+        If Me.checkIsSameApplicationView(devId) Then
+            Return
+        End If
+
+        ' A password that is not saved is asked for on each open.
+        If Not devId.IsDevicePasswordSave AndAlso Not Me.showPasswordView(True, devId) Then
+            Return
+        End If
+        If Not devId.IsAddressOnly AndAlso Not devId.IsOpenApiPasswordSave AndAlso Not Me.showPasswordView(False, devId) Then
+            Return
+        End If
+
+        Dim dev As Framework.Devices.DeviceBaseInformation
+        Dim apps As Framework.Devices.Mosel.PanelApplications.ApplicationList
+        Try
+            Cursor.Current = Cursors.WaitCursor
+            dev = Me.setDeviceFactory().GetDevice(devId)
+            apps = CType(dev.GetApplicationEditor(devId.DeviceOperator).GetApplicationList(0, COUNT_APP), Framework.Devices.Mosel.PanelApplications.ApplicationList)
+        Catch ex As Framework.Devices.DeviceConnectException
+            ShowErrorMessage("Error.Connect", "")
+            Return
+        Catch ex As Framework.Devices.DeviceConnectTimeOutException
+            ShowErrorMessage("DeviceTimeOut", "")
+            Return
+        Catch ex As Framework.Devices.DeviceLockFailedException
+            ShowErrorMessage("Error.DeviceLock", "")
+            Return
+        Catch ex As Framework.Devices.PasswordErrorException
+            ShowErrorMessage("Error.Password", "")
+            Return
+        Catch ex As Framework.Devices.DeviceAuthenticationFailureException
+            ShowErrorMessage("Error.Password", "")
+            Return
+        Catch ex As Framework.Devices.OpenApi.OpenApiException
+            ShowErrorMessage("Error.Password", "")
+            Return
+        Catch ex As System.ApplicationException
+            ShowErrorMessage("Error.GetApplication", "")
+            Return
+        Finally
+            Cursor.Current = Cursors.Default
+        End Try
+
+        Me.setDefaultDataInSetupTool(apps)
+
+        Dim view As New ApplicationView
+        view.ResourceManager = Me.myResMan
+        view.ServerList = Me.myServerList
+        view.TargetData(dev, apps)
+        view.Tag = devId
+        view.MdiParent = Me.MdiParent
+        view.Show()
+    End Sub
 
     ''' <summary>
     ''' 未処理の例外をエラーログに出力します.

@@ -235,6 +235,23 @@ Namespace View
             End With
             deveiceSelectView.Show()
         End Sub
+        ''' <summary>
+        ''' コントロールのEnabledプロパティを更新する
+        ''' </summary>
+        ''' <remarks>The phone book and log wizards read from a RightFax server, so they need one.</remarks>
+        Private Sub myIdle(ByVal sender As Object, ByVal e As System.EventArgs)
+            Dim hasServer As Boolean = Not myServerList Is Nothing AndAlso myServerList.Count > 0
+            Me.mnuPhoneBook.Enabled = hasServer
+            Me.mnuLog.Enabled = hasServer
+        End Sub
+        ''' <summary>
+        ''' ヘルプを開く
+        ''' </summary>
+        ''' <param name="sender">イベント発行元</param>
+        ''' <param name="e">発生したイベント</param>
+        Private Sub mnuHelp_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+            Me.showHelp(Me.HelpProvider1)
+        End Sub
         Private Sub tlbMdiMain_ButtonClick(ByVal sender As Object, ByVal e As System.Windows.Forms.ToolBarButtonClickEventArgs) Handles tlbMdiMain.ButtonClick
             Dim strBtnTag As String
             ' The Tag strings must match those set in the designer ("Device List",

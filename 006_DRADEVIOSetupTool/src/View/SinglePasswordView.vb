@@ -8,6 +8,7 @@ Public Class SinglePasswordView
 
     Private isAdmin As Boolean = False
     Private devinf As Device.DeviceId
+    Private isSave As Boolean = False
 
 #Region " Windows フォーム デザイナで生成されたコード "
 
@@ -41,6 +42,65 @@ Public Class SinglePasswordView
     ''' </summary>
     Private Sub btnCancel_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnCancel_Acs.Click
         Me.DialogResult = Windows.Forms.DialogResult.Cancel
+    End Sub
+
+    ''' <summary>
+    ''' Text shown at the top of the dialog (which password is asked for).
+    ''' </summary>
+    Public Property Explanation() As String
+        Get
+            Return Me.lblExclamation_No.Text
+        End Get
+        Set(ByVal Value As String)
+            Me.lblExclamation_No.Text = Value
+        End Set
+    End Property
+
+    Public ReadOnly Property UserName() As String
+        Get
+            Return Me.txtName_No.Text
+        End Get
+    End Property
+
+    Public ReadOnly Property Password() As String
+        Get
+            Return Me.txtPassword_No.Text
+        End Get
+    End Property
+
+    Public ReadOnly Property IsSavePassword() As Boolean
+        Get
+            Return Me.isSave
+        End Get
+    End Property
+
+    ''' <summary>
+    ''' The admin password has no user name, so the name box is shown for the OpenAPI password only.
+    ''' </summary>
+    Private Sub initialSetting()
+        Me.lblName_Acs.Visible = Not Me.isAdmin
+        Me.txtName_No.Visible = Not Me.isAdmin
+        Me.isSave = Me.chkSavePass_Acs.Checked
+    End Sub
+
+    Private Sub lklHelp_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
+        Me.showHelp(Me.HelpProvider1)
+    End Sub
+
+    ''' <summary>
+    ''' The password and its confirmation must match before the dialog closes with OK.
+    ''' </summary>
+    Private Sub btnOk_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+        If Not Me.txtPassword_No.Text.Equals(Me.txtPassCheck_No.Text) Then
+            ShowErrorMessage("Error.Password", "")
+            Me.txtPassCheck_No.Focus()
+            Return
+        End If
+        Me.DialogResult = Windows.Forms.DialogResult.OK
+    End Sub
+
+    Private Sub chkSavePass_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+        Me.isSave = Me.chkSavePass_Acs.Checked
     End Sub
 
     Public Property IsAdminPasswordForm() As Boolean

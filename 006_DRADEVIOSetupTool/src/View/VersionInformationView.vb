@@ -29,5 +29,14 @@ Namespace View
         Private Sub VersionInformationView_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
             initialSetting()
         End Sub
+
+        ''' <summary>
+        ''' Product name, version and copyright of this program.
+        ''' </summary>
+        Private Sub initialSetting()
+            Me.lblProduceName_No.Text = Application.ProductName
+            Me.lblProductVersion.Text = Me.lblProductVersion.Text & " " & Application.ProductVersion
+            Me.lblCopyRight.Text = String.Format(sCopyright, System.IO.File.GetLastWriteTime(Application.ExecutablePath).Year)
+        End Sub
     End Class
 End Namespace

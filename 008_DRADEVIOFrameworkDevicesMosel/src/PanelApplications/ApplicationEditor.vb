@@ -482,6 +482,7 @@ Friend Class ApplicationEditor
 
             '----Send
             .ServerSetting = setServerInfoToFramework(outData)
+            .ApplicationAccess = setOpenApiInfoToFramework(outData)
 
             '----Fax
             .FaxSetting = setFaxInfoToFramework(outData.FaxSetup)
@@ -844,6 +845,52 @@ Friend Class ApplicationEditor
 #End Region
 
 #Region "Save"
+    ''' <summary>
+    ''' Writes every slot of apps in one locked session: the fax button name and default index, each
+    ''' application that is not blank at its Index, and a delete for a slot that is blank now but
+    ''' held an application in initList (the list as read before editing). A refused lock throws
+    ''' DeviceLockFailedException.
+    ''' </summary>
+    Public Overrides Sub SaveAll(ByVal apps As System.Collections.CollectionBase, ByVal condition As ISaveCondition, ByVal initList As System.Collections.CollectionBase)
+        Dim appList As ApplicationList = CType(apps, ApplicationList)
+        Dim initApps As ApplicationList = CType(initList, ApplicationList)
+        Dim ipData As cDevPanelSetAppScreenIPData
+        Dim opData As cDevPanelSetAppScreenOPData
+        Dim euNo As Integer = 0
+        Dim i As Integer = 0
+        Dim lockParam As New DeviceLockParameterBase
+        lockParam.LockTimeOut = 5
+
+        Me.dev.ConnectDevice()
+        Try
+            Me.dev.loginDevice(Me.ope)
+            Try
+                If Not Me.dev.EnterDeviceLock(lockParam).Result Then
+                    Throw New DeviceLockFailedException(Me.dev.getLastOpenApiErrorDetails())
+                End If
+                Try
+                    setDevicePanelSetting(appList)
+                    For i = 0 To appList.Count - 1
+                        If Not appList(i).IsBlank Then
+                            ipData = setApplicationInfoToSdk(appList(i), CType(condition, AutoSaveCondition))
+                            If Me.dev.DevPanel_SetAppScreen(ipData, opData, euNo) = Me.dev.TYPE_FAIL Then
+                                Me.dev.errorHandler(euNo)
+                            End If
+                        ElseIf i < initApps.Count AndAlso Not initApps(i).IsBlank Then
+                            delApp(appList(i).Index)
+                        End If
+                    Next
+                Finally
+                    Me.dev.ExitDeviceLock(New ExitLockParameterBase)
+                End Try
+            Finally
+                Me.dev.logoutDevice(euNo)
+            End Try
+        Finally
+            Me.dev.disconnectDevice(euNo)
+        End Try
+    End Sub
+
     Protected Overrides Function saveApp(ByVal app As ApplicationBasicInformation, ByVal condition As ISaveCondition) As Integer
         Me.dev.ConnectDevice()
         Me.dev.loginDevice(Operation)
@@ -952,8 +999,40 @@ Friend Class ApplicationEditor
 
 #End Region
 
+    ''' <summary>
+    ''' Every application the device lists, of the kind asked for (static or dynamic), with the fax
+    ''' button name and default index.
+    ''' </summary>
     Protected Overrides Function getAllApp(ByVal appType As ApplicationTypes) As System.Collections.CollectionBase
-        Return Nothing
+        Me.dev.ConnectDevice()
+        Me.dev.loginDevice(Me.ope)
+        Dim App As ApplicationInformation
+        Dim appList As New ApplicationList
+        Dim err As Integer = 0
+        Dim i As Integer = 0
+        Dim ipData As cDevPanelGetAppScreenListIPData
+        Dim opData As cDevPanelGetAppScreenListOPData
+
+        Try
+            getDevicePanelSetting(appList)
+            ipData.FuncGroup = eComDevPanelFuncGroup.Scan
+            Select Case Me.dev.DevPanel_GetAppScreenList(ipData, opData, err)
+                Case Me.dev.TYPE_FAIL
+                    Me.dev.errorHandler(err)
+                Case Me.dev.TYPE_SUCCESS
+                    For i = 0 To opData.List.ArraySize - 1
+                        App = CType(Me.getSpecifyApp(opData.List.AppInfoMini(i).Index, True), ApplicationInformation)
+                        If appType = ApplicationTypes.AllApplication OrElse _
+                                App.IsApplicationDynamic = (appType = ApplicationTypes.DynamicApplication) Then
+                            appList.Add(App)
+                        End If
+                    Next
+            End Select
+        Finally
+            Me.dev.logoutDevice(err)
+            Me.dev.disconnectDevice(err)
+        End Try
+        Return appList
     End Function
 
     Protected Overrides Function getApp(ByVal Index As Integer) As ApplicationBasicInformation

@@ -1,5 +1,6 @@
 Imports System.Windows.Forms
 Imports DRADEVIO.Framework.Devices.Mosel.PanelApplications
+Imports DRADEVIO.SetupTool.Device.Applications
 
 Namespace View.ApplicationSetting
 ''' <summary>
@@ -61,6 +62,52 @@ Partial Public Class ApplicactionRootPanel
 
             Return Nothing
         End Function
+        ''' <summary>
+        ''' アプリケーション名と通信サーバを表示する。空きスロットでは追加だけができる
+        ''' </summary>
+    Private Sub ApplicactionRootPanel_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        Dim app As ApplicationInformation = myAppPck.EditAppData
+        Dim name As String
+
+        myOwner.InitStringTypeTextBox(lblAppliName_Acs, txtAppliName_No, lblMaxStr, getStringValidation(txtAppliName_No))
+        txtAppliName_No.Text = app.Name
+        If Not app.ServerSetting Is Nothing Then
+            name = getServerName(CType(app.ServerSetting, FtpServerSetting))
+            If name Is Nothing Then
+                name = app.ServerSetting.Address
+            End If
+            txtTergetServer_No.Text = name
+        End If
+
+        txtAppliName_No.Enabled = Not app.IsBlank
+        btnClrAppli_Acs.Enabled = Not app.IsBlank
+        btnAddApp_AcsD.Enabled = app.IsBlank
+    End Sub
+
+        ''' <summary>
+        ''' 入力中のアプリケーション名をツリーへ通知する
+        ''' </summary>
+    Private Sub txtAppliName_No_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        Dim args As New EditApplicationNameEventArgs
+        If myAppPck.EditAppData.IsBlank Then
+            Return
+        End If
+        args.ApplicationName = txtAppliName_No.Text
+        Me.raiseEditApplicationNameEvent(Me, args)
+    End Sub
+
+        ''' <summary>
+        ''' アプリケーション名を確定する（Define.xml の規則に反する場合はメッセージを表示）
+        ''' </summary>
+    Public Overrides Sub setEditAppData()
+        If myAppPck.EditAppData.IsBlank Then
+            Return
+        End If
+        myAppPck.EditAppData.Name = txtAppliName_No.Text
+        If myOwner.HasStringTypeError(txtAppliName_No, getStringValidation(txtAppliName_No), True) Then
+            raiseDataStateChanged(DataStateTypes.ErrorDataExist)
+        End If
+    End Sub
 #End Region
 
 End Class

@@ -1,6 +1,6 @@
 Namespace View.ApplicationSetting
 Partial Class CoverSheetTypeEditor
-    Inherits DRADEVIO.SetupTool.View.SettingPanelBase
+    Inherits DRADEVIO.SetupTool.View.ApplicationSetting.SettingPanelBase
 
     Protected Overrides Sub Dispose(ByVal disposing As Boolean)
         If disposing AndAlso components IsNot Nothing Then

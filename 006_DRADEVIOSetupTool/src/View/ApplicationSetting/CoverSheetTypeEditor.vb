@@ -35,6 +35,69 @@ Namespace View.ApplicationSetting
         ''' sheets to sheets without clearing it. Returns False after showing an error message on
         ''' any failure.
         ''' </summary>
+        ''' <summary>
+        ''' アイテムの内容を表示する
+        ''' </summary>
+        Private Sub CoverSheetTypeEditor_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+            Dim item As SetupItem = getEditItem()
+            scrn = CType(myAppPck.EditAppData.PanelFirstScreen, SetupChildScreen)
+            index = setItemIndex(myNodeInfo.NodeType)
+            typeItem = CType(item.Value, StringTypeItem)
+
+            myOwner.InitStringTypeTextBox(lblButtonName_Acs, txtButtonName_No, lblMaxStr, getStringValidation(txtButtonName_No))
+            myOwner.InitStringTypeTextBox(lblMessage_Acs, txtMessage_No, Nothing, getStringValidation(txtMessage_No))
+            myOwner.InitStringTypeTextBox(lblValue_Acs, txtValue_No, Nothing, getStringValidation(txtValue_No))
+
+            showItemCommon(item, chkEnable_Acs, txtItemName_No, txtButtonName_No, cmbButtonKind_No, txtMessage_No)
+            txtValue_No.Text = typeItem.DefaultValue
+            grpItem.Enabled = chkEnable_Acs.Checked
+            timerFocus.Enabled = True
+        End Sub
+
+        Private Sub chkEnable_Acs_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+            grpItem.Enabled = chkEnable_Acs.Checked
+        End Sub
+
+        Private Sub timerFocus_Tick(ByVal sender As Object, ByVal e As System.EventArgs)
+            timerFocus.Enabled = False
+            chkEnable_Acs.Focus()
+        End Sub
+
+        ''' <summary>
+        ''' アプリケーションのRightFaxサーバからカバーシートの一覧を読み、選んだものをデフォルトにする
+        ''' </summary>
+        Private Sub btnReference_AcsD_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+            Dim sheets As New ArrayList
+            Dim view As CoverSheetSelectView
+            If Not getCoverSheet(CType(myAppPck.EditAppData.ServerSetting, FtpServerSetting), sheets) Then
+                Return
+            End If
+            view = New CoverSheetSelectView
+            Try
+                view.ResourceManager = myResMan
+                view.TargetCoverSheetList = sheets
+                If view.ShowDialog(Me) = Windows.Forms.DialogResult.OK AndAlso Not view.SelectedCoverSheet Is Nothing Then
+                    txtValue_No.Text = view.SelectedCoverSheet
+                End If
+            Finally
+                view.Dispose()
+                view = Nothing
+            End Try
+        End Sub
+
+        ''' <summary>
+        ''' 入力内容をアイテムへ確定する
+        ''' </summary>
+        Public Overrides Sub setEditAppData()
+            Dim item As SetupItem = scrn.Items(index)
+            Dim hasError As Boolean = setItemCommon(item, chkEnable_Acs, txtButtonName_No, cmbButtonKind_No, txtMessage_No)
+            typeItem.DefaultValue = txtValue_No.Text
+            If Not hasError AndAlso item.Enabled Then
+                hasError = myOwner.HasStringTypeError(txtValue_No, getStringValidation(txtValue_No), True)
+            End If
+            setItemDataStatus(item, hasError)
+        End Sub
+
         Private Function getCoverSheet(ByVal serverData As FtpServerSetting, _
                                        ByVal sheets As ArrayList) As Boolean
             Dim nIndex As Integer = 0

@@ -1,6 +1,7 @@
 Imports DRADEVIO.Framework.Devices.Mosel.PanelApplications
 Imports DRADEVIO.SetupTool.Device.Applications
 Imports System.Text.RegularExpressions
+Imports DRADEVIO.Framework.Utilities
 
 Namespace View.ApplicationSetting
 Partial Public Class ServerSettingPanel
@@ -47,5 +48,102 @@ Partial Public Class ServerSettingPanel
             Return str
         End If
     End Function
+
+    ''' <summary>必須マーク付きのアカウント・パスワードのラベル</summary>
+    Private userIdLabel As String
+    Private passwordLabel As String
+
+    ''' <summary>
+    ''' 入力規則を設定し、アプリケーションのサーバを表示する
+    ''' </summary>
+    Private Sub ServerSettingPanel_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+        server = CType(myAppPck.EditAppData.ServerSetting, FtpServerSetting)
+
+        myOwner.InitStringTypeTextBox(lblIpAddress_Acs, txtIpAddress_No, Nothing, getStringValidation(txtIpAddress_No))
+        myOwner.InitStringTypeTextBox(lblFtpFilePath_Acs, txtFtpFilePath_No, Nothing, getStringValidation(txtFtpFilePath_No))
+        myOwner.InitStringTypeTextBox(lblFtpUserId_Acs, txtFtpUserId_No, Nothing, getStringValidation(txtFtpUserId_No))
+        myOwner.InitStringTypeTextBox(lblFtpPassword_Acs, txtFtpPassword_No, Nothing, getStringValidation(txtFtpPassword_No))
+        myOwner.InitNumberTypeTextBox(lblFtpPortNumber_Acs, txtFtpPortNumber_No, lblLimitNumber, getNumberValidation(txtFtpPortNumber_No))
+        userIdLabel = lblFtpUserId_Acs.Text
+        passwordLabel = lblFtpPassword_Acs.Text
+
+        setView()
+        timerFocus.Enabled = True
+    End Sub
+
+    ''' <summary>
+    ''' アノニマスではアカウントとパスワードを入力しない（必須マークも外す）
+    ''' </summary>
+    Private Sub chkAnonymous_Acs_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+        Dim anonymous As Boolean = chkAnonymous_Acs.Checked
+        txtFtpUserId_No.Enabled = Not anonymous
+        txtFtpPassword_No.Enabled = Not anonymous
+        If anonymous Then
+            lblFtpUserId_Acs.Text = deleteNecessaryMark(userIdLabel)
+            lblFtpPassword_Acs.Text = deleteNecessaryMark(passwordLabel)
+        Else
+            lblFtpUserId_Acs.Text = userIdLabel
+            lblFtpPassword_Acs.Text = passwordLabel
+        End If
+    End Sub
+
+    Private Sub timerFocus_Tick(ByVal sender As Object, ByVal e As System.EventArgs)
+        timerFocus.Enabled = False
+        txtIpAddress_No.Focus()
+    End Sub
+
+    ''' <summary>
+    ''' サーバの設定内容を表示する
+    ''' </summary>
+    Private Sub setView()
+        With server
+            txtIpAddress_No.Text = .Address
+            txtFtpFilePath_No.Text = .DataTxAddress
+            txtFtpUserId_No.Text = .LoginId
+            txtFtpPassword_No.Text = .LoginPassword
+            txtFtpPortNumber_No.Text = .Port.ToString()
+            chkProxy_Acs.Checked = .UseProxy
+            chkPasvMode_Acs.Checked = .IsPassiveMode
+            chkAnonymous_Acs.Checked = .AnonymouseAccess
+        End With
+        chkAnonymous_Acs_CheckedChanged(chkAnonymous_Acs, EventArgs.Empty)
+    End Sub
+
+    ''' <summary>
+    ''' 入力内容をサーバ設定へ確定する。Define.xml の規則に反する項目があればエラーとする
+    ''' </summary>
+    Public Overrides Sub setEditAppData()
+        Dim hasError As Boolean
+        'サーバ一覧から選択したサーバは一覧と共有しない
+        If Not server Is myAppPck.EditAppData.ServerSetting Then
+            server = CType(server.Clone, FtpServerSetting)
+        End If
+        With server
+            .Address = txtIpAddress_No.Text
+            .DataTxAddress = txtFtpFilePath_No.Text
+            .AnonymouseAccess = chkAnonymous_Acs.Checked
+            .LoginId = txtFtpUserId_No.Text
+            .LoginPassword = txtFtpPassword_No.Text
+            If StringUtils.IsNumberOnly(txtFtpPortNumber_No.Text) AndAlso txtFtpPortNumber_No.Text.Length < 10 Then
+                .Port = CLng(txtFtpPortNumber_No.Text)
+            End If
+            .UseProxy = chkProxy_Acs.Checked
+            .IsPassiveMode = chkPasvMode_Acs.Checked
+        End With
+        myAppPck.EditAppData.ServerSetting = server
+
+        hasError = myOwner.HasStringTypeError(txtIpAddress_No, getStringValidation(txtIpAddress_No), True) _
+            OrElse myOwner.HasStringTypeError(txtFtpFilePath_No, getStringValidation(txtFtpFilePath_No), True) _
+            OrElse (Not chkAnonymous_Acs.Checked AndAlso myOwner.HasStringTypeError(txtFtpUserId_No, getStringValidation(txtFtpUserId_No), True)) _
+            OrElse (Not chkAnonymous_Acs.Checked AndAlso myOwner.HasStringTypeError(txtFtpPassword_No, getStringValidation(txtFtpPassword_No), True)) _
+            OrElse myOwner.HasNumberTypeError(txtFtpPortNumber_No, getNumberValidation(txtFtpPortNumber_No), True)
+        If hasError Then
+            server.DataStatus = DRADEVIO.Framework.Devices.ApplicationData.DataStatusTypes.invalid
+            raiseDataStateChanged(DataStateTypes.ErrorDataExist)
+        ElseIf server.DataStatus = DRADEVIO.Framework.Devices.ApplicationData.DataStatusTypes.invalid Then
+            server.DataStatus = DRADEVIO.Framework.Devices.ApplicationData.DataStatusTypes.crean
+            raiseDataStateChanged(DataStateTypes.NoUpdateData)
+        End If
+    End Sub
 End Class
 End Namespace

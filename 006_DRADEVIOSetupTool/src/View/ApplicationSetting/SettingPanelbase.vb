@@ -125,6 +125,90 @@ Public Class SettingPanelBase
     End Sub
 
     ''' <summary>
+    ''' Define.xml の文字列入力規則を取得する（キーは「名前空間.パネル名.コントロール名」）
+    ''' </summary>
+    Protected Function getStringValidation(ByVal ctrl As Control) As Validation.StringTypeValidation
+        Return SetupToolShared.DefineList.GetStringTypeValidation(getClassFullPath() & "." & ctrl.Name)
+    End Function
+
+    ''' <summary>
+    ''' Define.xml の数値入力規則を取得する
+    ''' </summary>
+    Protected Function getNumberValidation(ByVal ctrl As Control) As Validation.NumberTypeValidation
+        Return SetupToolShared.DefineList.GetNumberTypeValidation(getClassFullPath() & "." & ctrl.Name)
+    End Function
+
+    ''' <summary>
+    ''' 編集中ノードのデータ状態の変更を通知する
+    ''' </summary>
+    Protected Sub raiseDataStateChanged(ByVal state As DataStateTypes)
+        Dim args As New DateStateChangedEventArgs
+        With args
+            .AppIndex = myNodeInfo.ParentApplicationIndex
+            .TargetNodeType = myNodeInfo.NodeType
+            .DataStatus = state
+        End With
+        raiseDateStateChangedEvent(Me, args)
+    End Sub
+
+    ''' <summary>
+    ''' 編集中の拡張アイテム
+    ''' </summary>
+    Protected Function getEditItem() As SetupItem
+        Return CType(myAppPck.EditAppData.PanelFirstScreen, SetupChildScreen).Items(setItemIndex(myNodeInfo.NodeType))
+    End Function
+
+    ''' <summary>
+    ''' 拡張アイテム編集パネル共通：有効、アイテム名、ボタン名、ボタン種類、メッセージを表示する
+    ''' </summary>
+    Protected Sub showItemCommon(ByVal item As SetupItem, ByVal chkEnable As CheckBox, ByVal txtItemName As TextBox, _
+                                 ByVal txtButtonName As TextBox, ByVal cmbButtonKind As ComboBox, ByVal txtMessage As TextBox)
+        cmbButtonKind.Items.Clear()
+        For Each kind As ValueListItem In DRADEVIO.SetupTool.Device.DeviceSetting.creatInstance(myResMan).getButtonShowType()
+            cmbButtonKind.Items.Add(kind.Text)
+        Next
+        If CInt(item.OperationType) < cmbButtonKind.Items.Count Then
+            cmbButtonKind.SelectedIndex = CInt(item.OperationType)
+        End If
+        chkEnable.Checked = item.Enabled
+        txtItemName.Text = ExtensionElementList(setItemIndex(myNodeInfo.NodeType)).ElementName
+        txtButtonName.Text = item.Text
+        txtMessage.Text = item.Value.Message
+    End Sub
+
+    ''' <summary>
+    ''' 拡張アイテム編集パネル共通の項目を確定する。有効なアイテムは Define.xml の規則で調べる
+    ''' </summary>
+    ''' <returns>True: 規則に反する入力がある</returns>
+    Protected Function setItemCommon(ByVal item As SetupItem, ByVal chkEnable As CheckBox, _
+                                     ByVal txtButtonName As TextBox, ByVal cmbButtonKind As ComboBox, ByVal txtMessage As TextBox) As Boolean
+        item.Enabled = chkEnable.Checked
+        item.Text = txtButtonName.Text
+        If cmbButtonKind.SelectedIndex >= 0 Then
+            item.OperationType = CType(cmbButtonKind.SelectedIndex, SetupItemOperationType)
+        End If
+        item.Value.Message = txtMessage.Text
+        If Not item.Enabled Then
+            Return False
+        End If
+        Return myOwner.HasStringTypeError(txtButtonName, getStringValidation(txtButtonName), True) _
+            OrElse myOwner.HasStringTypeError(txtMessage, getStringValidation(txtMessage), True)
+    End Function
+
+    ''' <summary>
+    ''' 入力検査の結果をアイテムのデータ状態に反映し、ツリーへ通知する
+    ''' </summary>
+    Protected Sub setItemDataStatus(ByVal item As SetupItem, ByVal hasError As Boolean)
+        If hasError Then
+            item.DataStatus = DRADEVIO.Framework.Devices.ApplicationData.DataStatusTypes.invalid
+            raiseDataStateChanged(DataStateTypes.ErrorDataExist)
+        ElseIf item.DataStatus = DRADEVIO.Framework.Devices.ApplicationData.DataStatusTypes.invalid Then
+            item.DataStatus = DRADEVIO.Framework.Devices.ApplicationData.DataStatusTypes.crean
+            raiseDataStateChanged(DataStateTypes.NoUpdateData)
+        End If
+    End Sub
+
+    ''' <summary>
     ''' Index取得
     ''' </summary>
     ''' <param name="itemType"></param>

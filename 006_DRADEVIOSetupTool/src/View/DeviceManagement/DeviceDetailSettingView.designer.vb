@@ -1,6 +1,6 @@
 Namespace View.DeviceManagement
 Partial Class DeviceDetailSettingView
-    Inherits DRADEVIO.SetupTool.View.DeviceManagement.BaseForm
+    Inherits DRADEVIO.SetupTool.View.BaseForm
 
     'Form overrides dispose to clean up the component list.
     Protected Overrides Sub Dispose(ByVal disposing As Boolean)

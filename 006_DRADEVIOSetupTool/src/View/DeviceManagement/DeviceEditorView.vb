@@ -41,5 +41,58 @@ Public Class DeviceEditorView
         End Set
     End Property
 
+    Private Sub DeviceEditorView_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+        txtAddress_No.Text = dev.IpAddress
+        txtModelName_No.Text = dev.ProductName
+        txtRegiName_No.Text = dev.RegistName
+        txtNickName_No.Text = dev.SysName
+        txtPass_No.Text = dev.DeviceOperator.Password
+        txtPassCheck_No.Text = dev.DeviceOperator.Password
+        chkPassSave_Acs.Checked = dev.IsDevicePasswordSave
+    End Sub
+
+    ''' <summary>
+    ''' Etched lines set the device information off from the password part and the buttons.
+    ''' </summary>
+    Private Sub DeviceEditorView_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs)
+        ControlPaint.DrawBorder3D(e.Graphics, 4, 164, Me.ClientSize.Width - 8, 2, Border3DStyle.Etched, Border3DSide.Top)
+        ControlPaint.DrawBorder3D(e.Graphics, 4, btnOk_Acs.Top - 8, Me.ClientSize.Width - 8, 2, Border3DStyle.Etched, Border3DSide.Top)
+    End Sub
+
+    ''' <summary>
+    ''' The admin password and its confirmation must match; the password is kept only when it is to
+    ''' be saved.
+    ''' </summary>
+    Private Sub btnOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        If Not txtPass_No.Text.Equals(txtPassCheck_No.Text) Then
+            ShowErrorMessage("Error.Password", "")
+            txtPassCheck_No.Focus()
+            Return
+        End If
+        dev.RegistName = txtRegiName_No.Text
+        If dev.IsDevicePasswordSave Then
+            dev.DeviceOperator.Password = txtPass_No.Text
+        Else
+            dev.DeviceOperator.Password = ""
+        End If
+        Me.DialogResult = DialogResult.OK
+    End Sub
+
+    Private Sub chkPassSave_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        dev.IsDevicePasswordSave = chkPassSave_Acs.Checked
+    End Sub
+
+    ''' <summary>
+    ''' Checks the connection with the admin password typed in the dialog.
+    ''' </summary>
+    Private Sub btnConnect_Acs_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        dev.DeviceOperator.Password = txtPass_No.Text
+        ShowConnectTestResult(dev)
+    End Sub
+
+    Private Sub lklHelp_Acs_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
+        Me.showHelp(Me.HelpProvider1)
+    End Sub
+
 End Class
 End Namespace

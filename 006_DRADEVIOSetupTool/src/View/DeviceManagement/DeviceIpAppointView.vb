@@ -128,6 +128,86 @@ Partial Public Class DeviceIpAppointView
         Return True
 
     End Function
+    Private Sub DeviceIpAppointView_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+        setDefaultData()
+        dev.IsDevicePasswordSave = chkPassSave_Acs.Checked
+    End Sub
+
+    ''' <summary>
+    ''' The address, registered name and admin password typed so far.
+    ''' </summary>
+    Private Sub setInputData()
+        dev.IpAddress = txtAddress_No.Text.Trim
+        dev.RegistName = txtRegiName_No.Text
+        dev.DeviceOperator.Password = txtPass_No.Text
+    End Sub
+
+    Private Sub btnConnect_Acs_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        setInputData()
+        ShowConnectTestResult(dev)
+    End Sub
+
+    Private Sub chkPassSave_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        dev.IsDevicePasswordSave = chkPassSave_Acs.Checked
+    End Sub
+
+    ''' <summary>
+    ''' Refuses an empty address, a mismatched confirmation and a device already registered under
+    ''' the same address or MAC address; the admin password is kept only when it is to be saved.
+    ''' </summary>
+    Private Sub btnOk_Acs_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        If txtAddress_No.Text.Trim.Length = 0 Then
+            ShowNecessaryInputErrorMessage()
+            txtAddress_No.Focus()
+            Return
+        End If
+        If Not txtPass_No.Text.Equals(txtPassCheck_No.Text) Then
+            ShowErrorMessage("Error.Password", "")
+            txtPassCheck_No.Focus()
+            Return
+        End If
+
+        setInputData()
+        If checkDuplicate(dev.IpAddress) Then
+            ShowErrorMessage("Error.SameDevice", "")
+            Return
+        End If
+        Dim mac As String = extractMacAddress(getArpTable(dev.IpAddress), dev.IpAddress)
+        If Not mac Is Nothing Then
+            dev.MacAddress = mac
+            If Not checkDuplicateMacAddress() Then
+                Return
+            End If
+        End If
+
+        If Not dev.IsDevicePasswordSave Then
+            dev.DeviceOperator.Password = ""
+        End If
+        checkIsAddressOnly(dev)
+        Me.DialogResult = DialogResult.OK
+    End Sub
+
+    ''' <summary>
+    ''' The ARP table lines for the address ("arp -a address"); empty when no arp command runs.
+    ''' </summary>
+    Private Function getArpTable(ByVal address As String) As String
+        Dim info As New ProcessStartInfo("arp", "-a " & address)
+        info.UseShellExecute = False
+        info.RedirectStandardOutput = True
+        info.CreateNoWindow = True
+        Try
+            Using arp As Process = Process.Start(info)
+                Return arp.StandardOutput.ReadToEnd()
+            End Using
+        Catch ex As System.ComponentModel.Win32Exception
+            Return ""
+        End Try
+    End Function
+
+    Private Sub lklHelp_Acs_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
+        Me.showHelp(Me.HelpProvider1)
+    End Sub
+
     Public ReadOnly Property AddNewDevice() As DeviceId
         Get
             Return dev

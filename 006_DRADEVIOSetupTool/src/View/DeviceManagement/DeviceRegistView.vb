@@ -173,6 +173,115 @@ Public Class DeviceRegistView
 
     End Sub
 
+    Private Sub DeviceRegistView_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+        Me.setListViewColumnResource(Me.lvwDeviceList_No)
+        Me.SetDeviceListView(devList)
+        AddHandler Application.Idle, AddressOf myIdle
+    End Sub
+
+    ''' <summary>
+    ''' Lists the given devices: address, model name, registered name, nickname (sysName).
+    ''' </summary>
+    Private Sub SetDeviceListView(ByVal list As Device.DeviceIdList)
+        Dim index As Integer = 0
+        Dim item As ListViewItem
+
+        Me.lvwDeviceList_No.BeginUpdate()
+        Me.lvwDeviceList_No.Items.Clear()
+        For index = 0 To list.Count - 1
+            item = New ListViewItem(list(index).IpAddress, 0)
+            item.SubItems.Add(list(index).ProductName)
+            item.SubItems.Add(list(index).RegistName)
+            item.SubItems.Add(list(index).SysName)
+            item.Tag = list(index)
+            Me.lvwDeviceList_No.Items.Add(item)
+        Next
+        Me.lvwDeviceList_No.EndUpdate()
+    End Sub
+
+    ''' <summary>
+    ''' Edits the first selected device in DeviceEditorView; OK replaces it and rewrites the file.
+    ''' </summary>
+    Private Sub editDeviceData()
+        If Me.lvwDeviceList_No.SelectedItems.Count = 0 Then
+            Return
+        End If
+
+        Dim index As Integer = deleteDeviceList(Me.lvwDeviceList_No.SelectedItems(0).Text)
+        Dim target As DeviceEditorView = New DeviceEditorView
+
+        target.ResourceManager = myResMan
+        target.TargetDevice = CType(devList(index).Clone(), Device.DeviceId)
+        Try
+            If target.ShowDialog(Me) = DialogResult.OK Then
+                devList(index) = target.TargetDevice
+                saveDeviceListToFile()
+                Me.SetDeviceListView(devList)
+                isUpDate = True
+            End If
+        Finally
+            target.Dispose()
+            target = Nothing
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Removes the selected devices after the confirmation and rewrites the file.
+    ''' </summary>
+    Private Sub deleteDeviceData()
+        If Me.lvwDeviceList_No.SelectedItems.Count = 0 Then
+            Return
+        End If
+        If Me.ShowQuestionMessage("Question.Delete", "") <> DialogResult.Yes Then
+            Return
+        End If
+
+        Dim item As ListViewItem
+        For Each item In Me.lvwDeviceList_No.SelectedItems
+            devList.RemoveAt(deleteDeviceList(item.Text))
+        Next
+        saveDeviceListToFile()
+        Me.SetDeviceListView(devList)
+        isUpDate = True
+    End Sub
+
+    ''' <summary>
+    ''' Edit works on one selected device, Delete on one or more.
+    ''' </summary>
+    Private Sub myIdle(ByVal sender As Object, ByVal e As System.EventArgs)
+        Dim count As Integer = Me.lvwDeviceList_No.SelectedItems.Count
+        Me.btnEdit_AcsD.Enabled = (count = 1)
+        Me.ctmEdit.Enabled = (count = 1)
+        Me.btnDelete_Acs.Enabled = (count > 0)
+        Me.ctmDelete.Enabled = (count > 0)
+    End Sub
+
+    ''' <summary>
+    ''' Sorts by the clicked column; a second click on the same column reverses the order.
+    ''' </summary>
+    Private Sub lvwDeviceList_No_ColumnClick(ByVal sender As Object, ByVal e As System.Windows.Forms.ColumnClickEventArgs)
+        If sorter Is Nothing Then
+            sorter = New Utilities.ListViewItemComparer(e.Column)
+            sorter.Order = SortOrder.Ascending
+        ElseIf sorter.SortCol = e.Column AndAlso sorter.Order = SortOrder.Ascending Then
+            sorter.Order = SortOrder.Descending
+        Else
+            sorter.SortCol = e.Column
+            sorter.Order = SortOrder.Ascending
+        End If
+        sorterIndex = e.Column
+        Me.lvwDeviceList_No.ListViewItemSorter = sorter
+        Me.lvwDeviceList_No.Sort()
+    End Sub
+
+    Private Sub lklHelp_Acs_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
+        Me.showHelp(Me.HelpProvider1)
+    End Sub
+
+    Private Sub btnIp_AcsD_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        addIpAppointDevice()
+    End Sub
+
     Public Property TargetDeviceList() As Device.DeviceIdList
         Get
             Return devList
@@ -185,6 +294,7 @@ Public Class DeviceRegistView
     Private Sub DeviceRegistView_Closed(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Closed
         ' The result reflects whether any addition was saved in this session, overriding the
         ' Cancel set by the close button.
+        RemoveHandler Application.Idle, AddressOf myIdle
         If Me.isUpDate Then
             DialogResult = DialogResult.OK
         Else

@@ -5,6 +5,7 @@ Partial Class DeviceSearchView
     'フォームがコンポーネントの一覧をクリーンアップするために dispose をオーバーライドします。
     Protected Overloads Overrides Sub Dispose(ByVal disposing As Boolean)
         If disposing Then
+            RemoveHandler Application.Idle, AddressOf myIdle
             If Not (components Is Nothing) Then
                 components.Dispose()
             End If

@@ -20,6 +20,7 @@ Public Class DeviceSearchView
 
     Private Const STRING_SELECTED_DEVICE As String = "DRADEVIO.SetupTool.View.DeviceManagement.DeviceSearchView.Selected"
     Private Const STRING_UNSELECT_DEVICE As String = "DRADEVIO.SetupTool.View.DeviceManagement.DeviceSearchView.UnSelect"
+    Private Const STRING_DEVICE_COUNT As String = "DRADEVIO.SetupTool.View.DeviceManagement.DeviceSearchView.Count"
 
     Private Const IP_SEP As Char = "."c
 
@@ -282,7 +283,7 @@ Public Class DeviceSearchView
         Dim viList As ListViewItem = New ListViewItem("", 0)
 
         ' duplicate ip address 
-        If IsSameIpAddress(deviceData.MacAddress) Then
+        If IsSameIpAddress(deviceData.SearchedAddress) Then
             Return
 
         End If
@@ -333,6 +334,143 @@ Public Class DeviceSearchView
                 Exit Sub
             End If
         Next
+    End Sub
+
+    ''' <summary>
+    ''' Fills the timeout choices, reads the search ranges and runs the first search.
+    ''' </summary>
+    Private Sub DeviceSearchView_Load(ByVal sender As Object, ByVal e As EventArgs)
+        Me.setListViewColumnResource(Me.lvwSearchedDevice_No)
+        Me.cmbTimeout_No.Items.AddRange(getComboValueList().ToArray())
+        updateTimeout()
+        initSettingManager()
+        rangeCount = Me.SnmpSettingManager.SettingList.Count
+        updateCountLabel()
+        AddHandler Application.Idle, AddressOf myIdle
+        doDiscover()
+    End Sub
+
+    ''' <summary>
+    ''' Runs one SNMP search over every saved search range while the progress window is shown. The
+    ''' list is refilled from the devices found.
+    ''' </summary>
+    Private Sub doDiscover()
+        Dim setting As Hashtable
+
+        Me.lvwSearchedDevice_No.Items.Clear()
+        isSelected = False
+        isSearchEnd = False
+        DiscoveredDeviceList = New ArrayList
+        SettingList = New ArrayList
+        For Each setting In Me.SnmpSettingManager.SettingList
+            SettingList.Add(New CSnmpSearchSetting(setting))
+        Next
+
+        m_Timeout = Convert.ToInt32(Me.cmbTimeout_No.SelectedItem)
+        DeviceDiscover = New CDeviceDiscover(SettingList)
+        DeviceDiscover.BroadcastTimeout = m_Timeout
+        AddHandler DeviceDiscover.OnDeviceDiscover, AddressOf onDeviceDiscovered
+        AddHandler DeviceDiscover.OnStatusUpdate, AddressOf onStatusUpdate
+
+        ProgressForm = New FCommonProgress
+        Try
+            discover()
+            ProgressForm.ShowDialog(Me)
+        Finally
+            RemoveHandler DeviceDiscover.OnDeviceDiscover, AddressOf onDeviceDiscovered
+            RemoveHandler DeviceDiscover.OnStatusUpdate, AddressOf onStatusUpdate
+            ProgressForm.Dispose()
+            ProgressForm = Nothing
+        End Try
+
+        isSearchEnd = True
+        updateCountLabel()
+    End Sub
+
+    ''' <summary>
+    ''' True when the list already shows a device at this address (found through another range).
+    ''' </summary>
+    Private Function IsSameIpAddress(ByVal address As String) As Boolean
+        Dim item As ListViewItem
+        For Each item In Me.lvwSearchedDevice_No.Items
+            If DirectCast(item.Tag, SearchedDeviceInformation).DeviceInformation.IpAddress.Equals(address) Then
+                Return True
+            End If
+        Next
+        Return False
+    End Function
+
+    Private Sub updateCountLabel()
+        Me.lblCount.Text = String.Format(myResMan.GetString(STRING_DEVICE_COUNT), Me.lvwSearchedDevice_No.Items.Count)
+    End Sub
+
+    ''' <summary>
+    ''' The devices marked as selected, to be registered.
+    ''' </summary>
+    Private Function getSelectedDevice() As DeviceIdList
+        Dim list As New DeviceIdList
+        Dim item As ListViewItem
+        For Each item In Me.lvwSearchedDevice_No.Items
+            If DirectCast(item.Tag, SearchedDeviceInformation).IsSelected Then
+                list.Add(DirectCast(item.Tag, SearchedDeviceInformation).DeviceInformation)
+            End If
+        Next
+        Return list
+    End Function
+
+    ''' <summary>
+    ''' Marks (or unmarks) the highlighted rows; the first column shows the state.
+    ''' </summary>
+    Private Sub setSelectState(ByVal state As Boolean)
+        Dim item As ListViewItem
+        For Each item In Me.lvwSearchedDevice_No.SelectedItems
+            DirectCast(item.Tag, SearchedDeviceInformation).IsSelected = state
+            If state Then
+                item.Text = myResMan.GetString(STRING_SELECTED_DEVICE)
+            Else
+                item.Text = myResMan.GetString(STRING_UNSELECT_DEVICE)
+            End If
+        Next
+        isSelected = getSelectedDevice().Count > 0
+    End Sub
+
+    Private Sub btnSelect_Acs_Click(ByVal sender As Object, ByVal e As EventArgs)
+        setSelectState(True)
+    End Sub
+
+    Private Sub btnRelease_Acs_Click(ByVal sender As Object, ByVal e As EventArgs)
+        setSelectState(False)
+    End Sub
+
+    ''' <summary>
+    ''' OK needs a marked device; Select and Release need highlighted rows; a search needs a range.
+    ''' </summary>
+    Private Sub myIdle(ByVal sender As Object, ByVal e As EventArgs)
+        Me.btnOk_Acs.Enabled = isSelected
+        Me.btnSelect_Acs.Enabled = Me.lvwSearchedDevice_No.SelectedItems.Count > 0
+        Me.btnRelease_Acs.Enabled = Me.lvwSearchedDevice_No.SelectedItems.Count > 0
+        Me.btnResearch_Acs.Enabled = rangeCount > 0
+    End Sub
+
+    ''' <summary>
+    ''' Sorts by the clicked column; a second click on the same column reverses the order.
+    ''' </summary>
+    Private Sub lvwSearchedDevice_No_ColumnClick(ByVal sender As Object, ByVal e As ColumnClickEventArgs)
+        If sorter Is Nothing Then
+            sorter = New ListViewItemComparer(e.Column)
+            sorter.Order = SortOrder.Ascending
+        ElseIf sorter.SortCol = e.Column AndAlso sorter.Order = SortOrder.Ascending Then
+            sorter.Order = SortOrder.Descending
+        Else
+            sorter.SortCol = e.Column
+            sorter.Order = SortOrder.Ascending
+        End If
+        Me.lvwSearchedDevice_No.ListViewItemSorter = sorter
+        Me.lvwSearchedDevice_No.Sort()
+    End Sub
+
+    Private Sub lklHelp_Acs_LinkClicked(ByVal sender As Object, ByVal e As LinkLabelLinkClickedEventArgs)
+        Me.showHelp(Me.HelpProvider1)
     End Sub
 
     Private Sub initSettingManager()

@@ -6,6 +6,7 @@ Partial Class ServerListView
     Protected Overrides Sub Dispose(ByVal disposing As Boolean)
         If disposing Then
             If Not (components Is Nothing) Then
+                RemoveHandler Application.Idle, AddressOf myIdle
                 components.Dispose()
             End If
         End If

@@ -143,8 +143,8 @@ Public Class ServerListView
                 Me.myServerList.RemoveAt(Me.lvwServerList_No.SelectedIndices(i))
             Next
 
-            ''リストを書き込む
-            DRADEVIO.Framework.Utilities.XmlSerializeUtility.Save(Me.ServerFilePath, Me.myServerList)
+            ''リストを書き込む(パスワードは暗号化して)
+            Me.saveServerList()
 
             '一覧再取得
             Me.setListView()
@@ -186,6 +186,17 @@ Public Class ServerListView
 #End Region
 
 #Region "private"
+    ''' <summary>
+    ''' 項目選択中処理: edit needs exactly one selected row, delete at least one.
+    ''' </summary>
+    Private Sub myIdle(ByVal sender As Object, ByVal e As System.EventArgs)
+        Dim count As Integer = Me.lvwServerList_No.SelectedItems.Count
+        Me.btnEdit_AcsD.Enabled = (count = 1)
+        Me.ctmEdit.Enabled = (count = 1)
+        Me.btnDelete_Acs.Enabled = (count > 0)
+        Me.ctmDelete.Enabled = (count > 0)
+    End Sub
+
     ''' <summary>
     ''' リストに保存
     ''' </summary>

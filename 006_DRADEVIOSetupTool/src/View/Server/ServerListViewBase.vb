@@ -31,6 +31,32 @@ Public Class ServerListViewBase
     End Sub
 #End Region
 
+#Region " イベント "
+    Private Sub ServerListViewBase_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        ' 画面表示位置を決める
+        Me.showDialogPosition()
+    End Sub
+
+    Private Sub lklHelp_Acs_LinkClicked(ByVal sender As System.Object, ByVal e As LinkLabelLinkClickedEventArgs)
+        Me.showHelp(Me.HelpProvider1)
+    End Sub
+#End Region
+
+    ''' <summary>
+    ''' サーバーリストを一覧に表示する: one row per server in list order (number, name), the
+    ''' server in the row's Tag.
+    ''' </summary>
+    Protected Sub setListView()
+        Dim item As ListViewItem
+        Me.lvwServerList_No.Items.Clear()
+        For i As Integer = 0 To Me.myServerList.Count - 1
+            item = New ListViewItem((i + 1).ToString(), 0)
+            item.SubItems.Add(Me.myServerList(i).ServerName)
+            item.Tag = Me.myServerList(i)
+            Me.lvwServerList_No.Items.Add(item)
+        Next
+    End Sub
+
 
 End Class
 End Namespace

@@ -49,6 +49,13 @@ Partial Public Class ServerSelectView
         Me.DialogResult = Windows.Forms.DialogResult.OK
     End Sub
 
+    ''' <summary>
+    ''' OK needs a selected server.
+    ''' </summary>
+    Private Sub myIdle(ByVal sender As Object, ByVal e As System.EventArgs)
+        Me.btnOk_Acs.Enabled = (Me.lvwServerList_No.SelectedItems.Count > 0)
+    End Sub
+
     Public ReadOnly Property GetTargetServer() As FtpServerSetting
         Get
             ' Call only after OK with an item selected: with an empty list SelectedItems(0)

@@ -56,6 +56,81 @@ Partial Public Class ServerSettingView
     End Function
 
 
+    ''' <summary>
+    ''' Anonymous access needs no user and password, so their boxes are off while it is checked.
+    ''' </summary>
+    Private Sub chkAnonymous_Acs_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkAnonymous_Acs.CheckedChanged
+        Me.txtFtpUserId_No.Enabled = Not Me.chkAnonymous_Acs.Checked
+        Me.txtFtpPassword_No.Enabled = Not Me.chkAnonymous_Acs.Checked
+    End Sub
+
+    Private Sub lklHelp_Acs_LinkClicked(ByVal sender As Object, ByVal e As LinkLabelLinkClickedEventArgs) Handles lklHelp_Acs.LinkClicked
+        Me.showHelp(Me.HelpProvider1)
+    End Sub
+
+    ''' <summary>
+    ''' Labels, box lengths and the port range label from the Define.xml rules of this form's boxes.
+    ''' </summary>
+    Private Sub initPanel()
+        With SetupToolShared.DefineList
+            Me.InitStringTypeTextBox(Me.lblIpAddress_Acs, Me.txtIpAddress_No, Nothing, .GetStringTypeValidation(getDefineId(Me.txtIpAddress_No)))
+            Me.InitStringTypeTextBox(Me.lblFtpFilePath_Acs, Me.txtFtpFilePath_No, Nothing, .GetStringTypeValidation(getDefineId(Me.txtFtpFilePath_No)))
+            Me.InitStringTypeTextBox(Me.lblFtpUserId_Acs, Me.txtFtpUserId_No, Nothing, .GetStringTypeValidation(getDefineId(Me.txtFtpUserId_No)))
+            Me.InitStringTypeTextBox(Me.lblFtpPassword_Acs, Me.txtFtpPassword_No, Nothing, .GetStringTypeValidation(getDefineId(Me.txtFtpPassword_No)))
+            Me.InitNumberTypeTextBox(Me.lblFtpPortNumber_Acs, Me.txtFtpPortNumber_No, Me.lblLimitNumber, .GetNumberTypeValidation(getDefineId(Me.txtFtpPortNumber_No)))
+        End With
+    End Sub
+
+    ''' <summary>Define.xml id of a box, e.g. "DRADEVIO.SetupTool.View.Server.ServerSettingView.txtIpAddress_No".</summary>
+    Private Function getDefineId(ByVal ctrl As Control) As String
+        Return Me.myRootNameSpace & "." & Me.Name & "." & ctrl.Name
+    End Function
+
+    Private Sub setView()
+        With Me.server
+            Me.txtServerName_No.Text = .ServerName
+            Me.txtIpAddress_No.Text = .Address
+            Me.txtFtpFilePath_No.Text = .DataTxAddress
+            Me.txtFtpUserId_No.Text = .LoginId
+            Me.txtFtpPassword_No.Text = .LoginPassword
+            Me.txtFtpPortNumber_No.Text = .Port.ToString()
+            Me.chkAnonymous_Acs.Checked = .AnonymouseAccess
+            Me.chkProxy_Acs.Checked = .UseProxy
+            Me.chkPasvMode_Acs.Checked = .IsPassiveMode
+        End With
+    End Sub
+
+    ''' <summary>
+    ''' True at the first box that breaks its Define.xml rule; its message is shown and it gets the
+    ''' focus. User and password are not checked for anonymous access.
+    ''' </summary>
+    Private Function checkHasErrorParameter() As Boolean
+        With SetupToolShared.DefineList
+            If Me.HasStringTypeError(Me.txtIpAddress_No, .GetStringTypeValidation(getDefineId(Me.txtIpAddress_No)), True) Then Return True
+            If Me.HasStringTypeError(Me.txtFtpFilePath_No, .GetStringTypeValidation(getDefineId(Me.txtFtpFilePath_No)), True) Then Return True
+            If Not Me.chkAnonymous_Acs.Checked Then
+                If Me.HasStringTypeError(Me.txtFtpUserId_No, .GetStringTypeValidation(getDefineId(Me.txtFtpUserId_No)), True) Then Return True
+                If Me.HasStringTypeError(Me.txtFtpPassword_No, .GetStringTypeValidation(getDefineId(Me.txtFtpPassword_No)), True) Then Return True
+            End If
+            If Me.HasNumberTypeError(Me.txtFtpPortNumber_No, .GetNumberTypeValidation(getDefineId(Me.txtFtpPortNumber_No)), True) Then Return True
+        End With
+        Return False
+    End Function
+
+    Private Sub setEditData()
+        With Me.server
+            .ServerName = Me.txtServerName_No.Text
+            .Address = Me.txtIpAddress_No.Text
+            .DataTxAddress = Me.txtFtpFilePath_No.Text
+            .LoginId = Me.txtFtpUserId_No.Text
+            .LoginPassword = Me.txtFtpPassword_No.Text
+            .Port = CLng(Me.txtFtpPortNumber_No.Text)
+            .AnonymouseAccess = Me.chkAnonymous_Acs.Checked
+            .UseProxy = Me.chkProxy_Acs.Checked
+            .IsPassiveMode = Me.chkPasvMode_Acs.Checked
+        End With
+    End Sub
+
     Public Property IsEditSetting() As Boolean
         Get
             Return Me.isEdit

@@ -43,6 +43,28 @@ Public Partial Class WizardBaseForm
     'イベントハンドル
     '----------------------------------------------------------
     '----------------------------------------------------------
+    '[関数] WizardBaseForm_Load
+    '[機能] シナリオを取得し、最初のシーンを開始する
+    '----------------------------------------------------------
+    Private Sub WizardBaseForm_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        ' The Next text from the resources is kept for scenes that give no text of their own.
+        nextText = btnNext_Acs.Text
+        wizScenario = getScenario()
+        currIndex = 0
+        startScene(currIndex)
+    End Sub
+
+    Private Sub pnlTop_Paint(ByVal sender As Object, ByVal e As PaintEventArgs)
+        ' An etched line along the bottom edge sets the header off from the client area.
+        ControlPaint.DrawBorder3D(e.Graphics, 0, pnlTop_No.Height - 2, pnlTop_No.Width, 2, Border3DStyle.Etched, Border3DSide.Top)
+    End Sub
+
+    Private Sub pnlBottum_Paint(ByVal sender As Object, ByVal e As PaintEventArgs)
+        ' An etched line along the top edge sets the button bar off from the client area.
+        ControlPaint.DrawBorder3D(e.Graphics, 0, 0, pnlBottom_No.Width, 2, Border3DStyle.Etched, Border3DSide.Top)
+    End Sub
+
+    '----------------------------------------------------------
     '[関数] btnBack_Click
     '[機能] 戻る実行
     '----------------------------------------------------------
@@ -93,6 +115,47 @@ Public Partial Class WizardBaseForm
             Return False
         End If
     End Function
+
+    '----------------------------------------------------------
+    '[関数] startScene
+    '[機能] 指定されたシーンを開始する
+    '----------------------------------------------------------
+    Private Sub startScene(ByVal index As Integer)
+        Dim scene As WizardScene = wizScenario(index)
+        ' The leaving stage's result goes to the next stage (the last page tells success or error).
+        Dim wizardRef As Boolean = currStage.WizardRaf
+
+        ' The leaving stage hands its data to the wizard before it is disposed, so getStage can
+        ' pass it on.
+        disposeStage(currStage)
+        currStage = getStage(scene.PanelTypeKey, wizardRef)
+
+        With scene
+            lblTitle_No.Text = .HeaderText
+            lblExplanation_No.Text = .ExplanationText
+            lblProcess_No.Text = String.Format("{0}/{1}", index + 1, wizScenario.Count)
+            btnBack_Acs.Enabled = .BackButtonEnabled
+            btnNext_Acs.Enabled = .NextButtonEnabled
+            btnCancel_Acs.Enabled = .CancelButtonEnabled
+            If .NextButtonText.Length > 0 Then
+                btnNext_Acs.Text = .NextButtonText
+            Else
+                btnNext_Acs.Text = nextText
+            End If
+        End With
+
+        currStage.Show(pnlClient_No, Me)
+        If scene.IsInitialFocusToStage Then
+            currStage.Focus()
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' A stage turns the Next button on or off through SceneStageBase.ChangeNextButtonStatus.
+    ''' </summary>
+    Public Overrides Sub ChangeViewState(ByVal state As ViewStatusBase)
+        btnNext_Acs.Enabled = DirectCast(state, WizardViewStatus).NextButtonEnabled
+    End Sub
 
     '----------------------------------------------------------
     '[関数] disposeStage

@@ -58,9 +58,10 @@ Public Class FileNotification : Implements ICloneable
     End Function
 
     ''' <summary>
-    ''' This returns Nothing here, which makes Clone fall back to MemberwiseClone.
+    ''' Every field is a value, so a memberwise copy is enough, as in the subclasses.
     ''' </summary>
     Protected Overridable Function getCloneInstance() As FileNotification
+        Return DirectCast(MemberwiseClone, FileNotification)
     End Function
 
     Public Function Equals(ByVal notify As FileNotification) As Boolean

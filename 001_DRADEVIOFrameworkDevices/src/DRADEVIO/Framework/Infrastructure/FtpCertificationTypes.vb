@@ -13,5 +13,12 @@ Public Enum FtpCertificationTypes
     NtlmV1Mode
     NtlmV2Mode
     NdsMode
+    ''' <summary>
+    ''' Names the device model and the setup tool use. Normal and Anonymous are the basic mode
+    ''' (anonymous access itself is FtpServer.AnonymouseAccess); Auto lets the server choose.
+    ''' </summary>
+    Normal = BasicMode
+    Anonymous = BasicMode
+    Auto = NdsMode + 1
 End Enum
 End Namespace

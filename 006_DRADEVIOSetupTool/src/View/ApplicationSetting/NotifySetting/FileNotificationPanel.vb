@@ -3,6 +3,7 @@ Imports DRADEVIO.Framework.Core
 Imports DRADEVIO.Framework.Devices
 Imports DRADEVIO.Framework.Devices.Address
 Imports DRADEVIO.Framework.Devices.Mosel.PanelApplications
+Imports DRADEVIO.Framework.Devices.Mosel.PanelApplications.RightFaxNotification
 Imports DRADEVIO.SetupTool.Model
 
 Namespace View.ApplicationSetting.NotifySetting
@@ -30,6 +31,48 @@ Namespace View.ApplicationSetting.NotifySetting
             AddHandler Load, AddressOf FileNotificationPanel_Load
             ' The designer starts grpFile disabled, with the Error option already checked.
             AddHandler chkFile_Acs.CheckedChanged, AddressOf chkFile_Acs_CheckedChanged
+        End Sub
+
+
+        Private Sub FileNotificationPanel_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+            Dim notify As FileNotification
+            '一覧の中のファイル通知
+            For i As Integer = 0 To myNotifyList.Count - 1
+                If myNotifyList(i).GetType().Name.Equals(NOTIFICATION_FILE_EVENT) Then
+                    index = i
+                End If
+            Next
+            notify = myNotifyList(index)
+            chkFile_Acs.Checked = notify.Enabled
+            Select Case notify.Timing
+                Case NotificationTimings.Successful
+                    rdoFileSuccess_Acs.Checked = True
+                Case NotificationTimings.Always
+                    rdoFileAlways_Acs.Checked = True
+                Case Else
+                    rdoFileError_Acs.Checked = True
+            End Select
+            grpFile.Enabled = chkFile_Acs.Checked
+        End Sub
+
+        Private Sub chkFile_Acs_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+            grpFile.Enabled = chkFile_Acs.Checked
+        End Sub
+
+        ''' <summary>
+        ''' 入力内容をファイル通知へ確定する
+        ''' </summary>
+        Protected Overrides Sub setEditNotifyData(ByVal notifyList As NotificationInformationList)
+            With notifyList(index)
+                .Enabled = chkFile_Acs.Checked
+                If rdoFileSuccess_Acs.Checked Then
+                    .Timing = NotificationTimings.Successful
+                ElseIf rdoFileAlways_Acs.Checked Then
+                    .Timing = NotificationTimings.Always
+                Else
+                    .Timing = NotificationTimings.ErrorOnly
+                End If
+            End With
         End Sub
 
     End Class

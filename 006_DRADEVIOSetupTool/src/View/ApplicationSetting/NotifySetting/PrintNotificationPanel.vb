@@ -1,3 +1,4 @@
+Imports DRADEVIO.Framework.Devices.Mosel.PanelApplications.RightFaxNotification
 Namespace View.ApplicationSetting.NotifySetting
 Public Class PrintNotificationPanel
 
@@ -16,6 +17,71 @@ Public Class PrintNotificationPanel
 
 
     Private Sub PrintNotificationPanel_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
+        Dim notify As PrintNotification
+        '一覧の中の印刷通知
+        For i As Integer = 0 To myNotifyList.Count - 1
+            If myNotifyList(i).GetType().Name.Equals(NOTIFICATION_PRINT_EVENT) Then
+                index = i
+            End If
+        Next
+        notify = CType(myNotifyList(index), PrintNotification)
+
+        myOwner.InitStringTypeTextBox(Nothing, txtQue_No, Nothing, getStringValidation(txtQue_No))
+        myOwner.InitNumberTypeTextBox(Nothing, txtPort_No, lblPort, getNumberValidation(txtPort_No))
+
+        chkPrint_Acs.Checked = notify.Enabled
+        rdoPort_Acs.Checked = notify.UsePort
+        rdoQue_Acs.Checked = Not notify.UsePort
+        If notify.UsePort Then
+            txtPort_No.Text = notify.Parameter
+        Else
+            txtQue_No.Text = notify.Parameter
+        End If
+        Select Case notify.Timing
+            Case NotificationTimings.Successful
+                rdoPrintSuccess_Acs.Checked = True
+            Case NotificationTimings.Always
+                rdoPrintAlways_Acs.Checked = True
+            Case Else
+                rdoPrintError_Acs.Checked = True
+        End Select
+        EnableOrDiaableControls(chkPrint_Acs.Checked)
+    End Sub
+
+    ''' <summary>
+    ''' 入力内容を印刷通知へ確定する。有効な通知は Define.xml の規則で調べる
+    ''' </summary>
+    Protected Overrides Sub setEditNotifyData(ByVal notifyList As NotificationInformationList)
+        Dim notify As PrintNotification = CType(notifyList(index), PrintNotification)
+        Dim hasError As Boolean = False
+        With notify
+            .Enabled = chkPrint_Acs.Checked
+            .UsePort = rdoPort_Acs.Checked
+            If .UsePort Then
+                .Parameter = txtPort_No.Text
+            Else
+                .Parameter = txtQue_No.Text
+            End If
+            If rdoPrintSuccess_Acs.Checked Then
+                .Timing = NotificationTimings.Successful
+            ElseIf rdoPrintAlways_Acs.Checked Then
+                .Timing = NotificationTimings.Always
+            Else
+                .Timing = NotificationTimings.ErrorOnly
+            End If
+            If .Enabled Then
+                If .UsePort Then
+                    hasError = myOwner.HasNumberTypeError(txtPort_No, getNumberValidation(txtPort_No), True)
+                Else
+                    hasError = myOwner.HasStringTypeError(txtQue_No, getStringValidation(txtQue_No), True)
+                End If
+            End If
+            If hasError Then
+                .DataStatus = DRADEVIO.Framework.Devices.ApplicationData.DataStatusTypes.invalid
+            ElseIf .DataStatus = DRADEVIO.Framework.Devices.ApplicationData.DataStatusTypes.invalid Then
+                .DataStatus = DRADEVIO.Framework.Devices.ApplicationData.DataStatusTypes.crean
+            End If
+        End With
     End Sub
 
     Private Sub rdoPort_Acs_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rdoPort_Acs.CheckedChanged

@@ -1,7 +1,7 @@
 Namespace View.ApplicationSetting.ScanSetting
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class DirectionModePanel
-    Inherits DRADEVIO.SetupTool.View.ApplicationSetting.ScanItemPanelBase
+    Inherits DRADEVIO.SetupTool.View.ApplicationSetting.ScanSetting.ScanItemPanelBase
 
     'Form overrides dispose to clean up the component list.
     <System.Diagnostics.DebuggerNonUserCode()> _

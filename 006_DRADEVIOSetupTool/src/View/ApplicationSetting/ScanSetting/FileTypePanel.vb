@@ -10,5 +10,33 @@ Public Class FileTypePanel
         AddHandler Me.Load, AddressOf FileTypePanel_Load
     End Sub
 
+    ''' <summary>
+    ''' ファイル形式（TIFF、PDF）を表示する
+    ''' </summary>
+    Private Sub FileTypePanel_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+        cmbValue_No.Items.Clear()
+        For Each value As ValueListItem In DRADEVIO.SetupTool.Device.DeviceSetting.creatInstance(myResMan).getScanItem("File Type")
+            cmbValue_No.Items.Add(value.Text)
+        Next
+        chkVisible_Acs.Checked = myScan.FileFormatEnabled
+        If myScan.FileFormat = DRADEVIO.Framework.Devices.ScanSetting.FileFormatTypes.PdfFormat Then
+            cmbValue_No.SelectedIndex = 1
+        Else
+            cmbValue_No.SelectedIndex = 0
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' 選択したファイル形式を確定する
+    ''' </summary>
+    Protected Overrides Sub setEditScanData(ByVal scan As DRADEVIO.Framework.Devices.Mosel.PanelShared.FaxSetupInformation)
+        scan.FileFormatEnabled = chkVisible_Acs.Checked
+        If cmbValue_No.SelectedIndex = 1 Then
+            scan.FileFormat = DRADEVIO.Framework.Devices.ScanSetting.FileFormatTypes.PdfFormat
+        Else
+            scan.FileFormat = DRADEVIO.Framework.Devices.ScanSetting.FileFormatTypes.TiffFormat
+        End If
+    End Sub
+
 End Class
 End Namespace

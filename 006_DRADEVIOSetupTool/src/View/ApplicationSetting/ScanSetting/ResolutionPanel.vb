@@ -9,5 +9,33 @@ Namespace View.ApplicationSetting.ScanSetting
             AddHandler Load, AddressOf ResolutionPanel_Load
         End Sub
 
+        ''' <summary>
+        ''' 解像度（ノーマル、ファイン）を表示する
+        ''' </summary>
+        Private Sub ResolutionPanel_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+            cmbValue_No.Items.Clear()
+            For Each value As ValueListItem In DRADEVIO.SetupTool.Device.DeviceSetting.creatInstance(myResMan).getScanItem("Resolution")
+                cmbValue_No.Items.Add(value.Text)
+            Next
+            chkVisible_Acs.Checked = myScan.ResolutionEnabled
+            If myScan.Resolution = DRADEVIO.Framework.Devices.ScanSetting.FaxSetupResolutionTypes.Fine Then
+                cmbValue_No.SelectedIndex = 1
+            Else
+                cmbValue_No.SelectedIndex = 0
+            End If
+        End Sub
+
+        ''' <summary>
+        ''' 選択した解像度を確定する
+        ''' </summary>
+        Protected Overrides Sub setEditScanData(ByVal scan As DRADEVIO.Framework.Devices.Mosel.PanelShared.FaxSetupInformation)
+            scan.ResolutionEnabled = chkVisible_Acs.Checked
+            If cmbValue_No.SelectedIndex = 1 Then
+                scan.Resolution = DRADEVIO.Framework.Devices.ScanSetting.FaxSetupResolutionTypes.Fine
+            Else
+                scan.Resolution = DRADEVIO.Framework.Devices.ScanSetting.FaxSetupResolutionTypes.Normal
+            End If
+        End Sub
+
     End Class
 End Namespace

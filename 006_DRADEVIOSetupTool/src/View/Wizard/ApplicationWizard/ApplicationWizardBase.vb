@@ -9,6 +9,7 @@ Imports DRADEVIO.Framework.Utilities
 Imports DRADEVIO.Framework.Devices.Mosel.PanelApplications
 Imports System.IO
 Imports System.ComponentModel
+Imports ApplicationInformation = DRADEVIO.Framework.Devices.Mosel.PanelApplications.ApplicationInformation
 
 Namespace View.Wizard.ApplicationWizard
 ''' <summary>
@@ -221,6 +222,13 @@ Public Class ApplicationWizardBase
 
         MyBase.OnLoad(e)
 
+    End Sub
+
+    ''' <summary>
+    ''' ヘルプを表示する
+    ''' </summary>
+    Protected Overrides Sub clickLinkHelp()
+        showHelp(HelpProvider1)
     End Sub
 
     ''' <summary>

@@ -22,8 +22,66 @@ Public Class ExtensionPanel
 
         'この呼び出しは、Windows フォーム デザイナで必要です。
         InitializeComponent()
+        AddHandler Me.Load, AddressOf ExtensionPanel_Load
 
     End Sub
+
+    ''' <summary>
+    ''' アプリケーションの拡張アイテムを、使用するかどうかのチェック付きで表示する
+    ''' </summary>
+    Private Sub ExtensionPanel_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+        screen = DirectCast(app.PanelFirstScreen, SetupChildScreen)
+        myOwner.SetPanelColumnResource(lvwItems_No, getClassFullPath())
+        lvwItems_No.Items.Clear()
+        For i As Integer = 0 To screen.Items.Count - 1
+            Dim item As SetupItem = screen.Items(i)
+            Dim lvi As New ListViewItem("")
+            lvi.Checked = item.Enabled
+            lvi.SubItems.Add(getItemName(item.TagName))
+            lvi.SubItems.Add(item.Text)
+            lvi.SubItems.Add(getItemValueString(item.Value))
+            lvwItems_No.Items.Add(lvi)
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' タグ名に対応する拡張アイテムの名前
+    ''' </summary>
+    Private Function getItemName(ByVal tagName As String) As String
+        For i As Integer = 0 To ExtensionElementList.Count - 1
+            If ExtensionElementList(i).TagName.Equals(tagName) Then
+                Return ExtensionElementList(i).ElementName
+            End If
+        Next
+        Return tagName
+    End Function
+
+    ''' <summary>
+    ''' アイテムの設定値を表示用の文字列にする
+    ''' </summary>
+    Private Function getItemValueString(ByVal value As SetupItemTypeBase) As String
+        If TypeOf value Is StringTypeItem Then
+            Return DirectCast(value, StringTypeItem).DefaultValue
+        ElseIf TypeOf value Is SelectTypeItem Then
+            Dim sel As SelectTypeItem = DirectCast(value, SelectTypeItem)
+            If sel.DefaultIndex >= 0 AndAlso sel.DefaultIndex < sel.Choices.Count Then
+                Return sel.Choices(sel.DefaultIndex).Name
+            End If
+        ElseIf TypeOf value Is DateTimeTypeItem Then
+            Return getDateTimeTypeValueString(DirectCast(value, DateTimeTypeItem).DisplayType)
+        End If
+        Return ""
+    End Function
+
+    ''' <summary>
+    ''' チェックしたアイテムを使用する
+    ''' </summary>
+    Public Overrides Function CanMoveNext() As Wizard.CanMoveResult
+        For i As Integer = 0 To lvwItems_No.Items.Count - 1
+            screen.Items(i).Enabled = lvwItems_No.Items(i).Checked
+        Next
+        Return New Wizard.CanMoveResult
+    End Function
 
     ''' <summary>
     ''' 日付形式：型定数を形式文字列へ変換

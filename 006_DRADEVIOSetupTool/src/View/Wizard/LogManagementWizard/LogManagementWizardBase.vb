@@ -20,6 +20,11 @@ Public Class LogManagementWizardBase
         End Set
     End Property
 
+    ''' <summary>ヘルプリンク: the wizard's help topic.</summary>
+    Protected Overrides Sub clickLinkHelp()
+        Me.showHelp(Me.HelpProvider1)
+    End Sub
+
     ''' <summary>破棄する時の処理
     ''' </summary>
     Protected Overrides Sub disposeStage(ByVal stage As SceneStageBase)

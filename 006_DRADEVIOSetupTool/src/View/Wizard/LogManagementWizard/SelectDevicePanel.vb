@@ -28,6 +28,76 @@ Public Class SelectDevicePanel
     '------------------------------------------------------------------------------------------------------------------------
 
     ''' <summary>
+    ''' ロード時処理: a root node with one node per server, in server list order, so a node's
+    ''' Index is its server's index. Servers whose folders were read before (the wizard came back
+    ''' to this page) are not read again.
+    ''' </summary>
+    Private Sub SelectDevicePanel_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Dim root As TreeNode
+        Dim node As TreeNode
+        Dim counter As Integer = 0
+
+        If myFolderList Is Nothing Then
+            myFolderList = New DeviceFolderList
+        End If
+        lvwDevice_No.CheckBoxes = True
+        myOwner.SetPanelColumnResource(lvwDevice_No, getClassFullPath())
+
+        root = New TreeNode(myResMan.GetString(getClassFullPath() & "." & NODE_LOG_MANAGEMENT), 0, 0)
+        root.Tag = New LogManagementNodeInformation(True, SetupTool.LogManagement.LogManagementNodeTypes.LogManagementNode, myServerList)
+        For counter = 0 To myServerList.Count - 1
+            node = New TreeNode(myServerList(counter).ServerName, 1, 1)
+            node.Tag = New ServerNodeInformation(getExistDeviceFolderList(counter).Count > 0, SetupTool.LogManagement.LogManagementNodeTypes.ServerNode, Nothing)
+            root.Nodes.Add(node)
+        Next
+        trvLogManagement_No.Nodes.Add(root)
+        root.Expand()
+    End Sub
+
+    ''' <summary>
+    ''' A selected server node lists its device folders, read over FTP the first time.
+    ''' </summary>
+    Private Sub trvLogManagement_No_AfterSelect(ByVal sender As Object, ByVal e As TreeViewEventArgs) Handles trvLogManagement_No.AfterSelect
+        Dim folders As DeviceFolderList
+        Dim dev As SetupTool.Device.DeviceId
+        Dim item As ListViewItem
+        Dim counter As Integer = 0
+
+        lvwDevice_No.Items.Clear()
+        If Not TypeOf e.Node.Tag Is ServerNodeInformation Then
+            Return
+        End If
+
+        Try
+            Me.Cursor = Cursors.WaitCursor
+            If Not getLogManagementData(e.Node) Then
+                Return
+            End If
+        Finally
+            Me.Cursor = Cursors.Default
+        End Try
+
+        folders = CType(e.Node.Tag, ServerNodeInformation).DeviceList
+        For counter = 0 To folders.Count - 1
+            ' A folder is named after its device's address; a folder of no registered device
+            ' shows the address only.
+            dev = getDeviceInformationInSetupTool(folders(counter).DeviceFolderName)
+            item = New ListViewItem("", 2)
+            item.SubItems.Add(dev.RegistName)
+            item.SubItems.Add(dev.SysName)
+            item.SubItems.Add(folders(counter).DeviceFolderName)
+            item.SubItems.Add(dev.ProductName)
+            item.Checked = folders(counter).IsSelected
+            item.Tag = folders(counter)
+            lvwDevice_No.Items.Add(item)
+        Next
+    End Sub
+
+    Private Sub lvwDevice_No_ItemCheck(ByVal sender As Object, ByVal e As ItemCheckEventArgs) Handles lvwDevice_No.ItemCheck
+        CType(lvwDevice_No.Items(e.Index).Tag, DeviceFolderData).IsSelected = (e.NewValue = CheckState.Checked)
+    End Sub
+
+    ''' <summary>
     ''' 次パネルに遷移可能かを確認します。
     ''' </summary>
     ''' <returns>次パネルへの遷移可否</returns>

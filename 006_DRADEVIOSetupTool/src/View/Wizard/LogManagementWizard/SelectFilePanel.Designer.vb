@@ -1,6 +1,6 @@
 Namespace View.Wizard.LogManagementWizard
 Partial Class SelectFilePanel
-    Inherits DRADEVIO.SetupTool.View.Wizard.LogManagementPanelBase
+    Inherits DRADEVIO.SetupTool.View.Wizard.LogManagementWizard.LogManagementPanelBase
 
     'UserControl はコンポーネント一覧をクリーンアップするために dispose をオーバーライドします。
     <System.Diagnostics.DebuggerNonUserCode()> _

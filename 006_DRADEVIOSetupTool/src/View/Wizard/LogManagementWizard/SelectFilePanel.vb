@@ -49,6 +49,39 @@ Public Class SelectFilePanel
 
     End Sub
     ''' <summary>
+    ''' 保存先フォルダの選択: Next is on once a folder is chosen.
+    ''' </summary>
+    Private Sub btnBrows_AcsD_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBrows_AcsD.Click
+        Using dlg As New FolderBrowserDialog
+            dlg.SelectedPath = savePath
+            If dlg.ShowDialog(Me) = DialogResult.OK Then
+                savePath = dlg.SelectedPath
+                txtFile_No.Text = savePath
+                ChangeNextButtonStatus(True)
+            End If
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' Saves the logs of the ticked folders, then deletes them on the server unless they are to
+    ''' be left there.
+    ''' </summary>
+    Private Function doLogProcessing() As Boolean
+        Try
+            Me.Cursor = Cursors.WaitCursor
+            If Not saveLogData() Then
+                Return False
+            End If
+            If Not chkFileDelete_Acs.Checked Then
+                Return deleteLogFromServer(selectedFolderList)
+            End If
+            Return True
+        Finally
+            Me.Cursor = Cursors.Default
+        End Try
+    End Function
+
+    ''' <summary>
     ''' 次パネルに遷移可能かを確認します。
     ''' </summary>
     ''' <returns>次パネルへの遷移可否</returns>

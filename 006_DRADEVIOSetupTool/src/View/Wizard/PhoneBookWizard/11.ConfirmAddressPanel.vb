@@ -6,6 +6,7 @@ Imports DRADEVIO.SetupTool.PhoneBook.Biz
 Imports DRADEVIO.Framework.Devices
 Imports DRADEVIO.Framework.Devices.Mosel.PanelApplications
 Imports DRADEVIO.Framework.utilities
+Imports Address = DRADEVIO.RightFaxLibrary.Sif.PhoneBookEntryType
 
 Namespace View.Wizard.PhoneBookWizard
 
@@ -43,10 +44,10 @@ Public Class ConfirmAddressPanel
             Next userIndex
         Next macIndex
 
-        ' Rows are added in the same order as addrList, so row index matches collection index,
-        ' which the delete handler relies on.
+        ' The sorter below reorders the rows, so each row carries its entry for the delete handler.
         For Each user As Address In addrList
             Dim lvwitem As New ListViewItem(user.Id)
+            lvwitem.Tag = user
             '/ Type
             lvwitem.SubItems.Add(user.Type.ToString)
             '/ Address
@@ -74,12 +75,13 @@ Public Class ConfirmAddressPanel
     End Sub
 
     ''' <summary>
-    ''' Each pass removes the first selected row. The collection entry goes first because the row's
-    ''' Index is only valid while the row is still in the list.
+    ''' Each pass removes the first selected row and its entry, which is no longer selected for the
+    ''' next steps.
     ''' </summary>
     Private Sub btnDelete_Acs_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDelete_Acs.Click
         While lvwAddress_No.SelectedItems.Count > 0
-            addrList.RemoveAt(lvwAddress_No.SelectedItems.Item(0).Index)
+            DirectCast(lvwAddress_No.SelectedItems.Item(0).Tag, Address).IsSelected = False
+            DirectCast(addrList, IList).Remove(lvwAddress_No.SelectedItems.Item(0).Tag)
             lvwAddress_No.SelectedItems.Item(0).Remove()
         End While
 

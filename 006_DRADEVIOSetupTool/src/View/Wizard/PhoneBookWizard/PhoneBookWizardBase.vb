@@ -14,6 +14,11 @@ Namespace View.Wizard.PhoneBookWizard
         End Sub
 
 #Region "スーパークラス(WizardBaseForm)のオーバーライドメソッド群です"
+        ''' <summary>ヘルプリンク: the wizard's help topic.</summary>
+        Protected Overrides Sub clickLinkHelp()
+            Me.showHelp(Me.HelpProvider1)
+        End Sub
+
         '-------------------------------------------------------------------------
         ' 機能 : ステージを破棄します。
         ' 引数 : ARG1 - stage : ステージ情報

@@ -37,6 +37,44 @@ Namespace View.Wizard.PhoneBookWizard
         Private Sub SelectAddressPanel_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
             initTreeView()
         End Sub
+
+        ''' <summary>
+        ''' A root node with one node per server, in server list order, so a node's Index is its
+        ''' server's index. A server whose phonebook was read before (the wizard came back to this
+        ''' page) shows its groups again; any other gets an empty child, so that it can be
+        ''' expanded, which reads its phonebook.
+        ''' </summary>
+        Private Sub initTreeView()
+            Dim root As System.Windows.Forms.TreeNode
+            Dim node As System.Windows.Forms.TreeNode
+            Dim isRead As Boolean
+            Dim n As Integer = 0
+
+            If mySifList Is Nothing Then
+                mySifList = New RightFaxLibrary.Sif.SifCollection
+            End If
+            lvwAddressList_No.CheckBoxes = True
+            myOwner.SetPanelColumnResource(lvwAddressList_No, getClassFullPath())
+
+            root = New System.Windows.Forms.TreeNode(myResMan.GetString(getClassFullPath() & "." & NODE_PHONE_BOOK), 0, 0)
+            root.Tag = New PhonebookNodeInformation(True, PhoneBook.PhonebookNodeTypes.PhonebookNode, myServerList)
+            trvServerList_No.Nodes.Add(root)
+            For n = 0 To myServerList.Count - 1
+                node = New System.Windows.Forms.TreeNode(myServerList(n).ServerName, 1, 1)
+                node.Tag = New ServerNodeInformation(False, PhoneBook.PhonebookNodeTypes.ServerNode, Nothing)
+                root.Nodes.Add(node)
+                isRead = False
+                For Each sif As RightFaxLibrary.Sif.SIFType In mySifList
+                    isRead = isRead OrElse sif.ServerIndex = n
+                Next
+                If isRead Then
+                    createTargetAddressNode(node)
+                Else
+                    node.Nodes.Add(New System.Windows.Forms.TreeNode)
+                End If
+            Next
+            root.Expand()
+        End Sub
 #End Region
 
 #Region "オーバーライドメソッド一覧"
@@ -221,6 +259,39 @@ Namespace View.Wizard.PhoneBookWizard
         End Sub
 
 #End Region
+
+        ''' <summary>
+        ''' A group node lists the phonebook entries of its users, a user node the user's own.
+        ''' </summary>
+        Private Sub trvServerList_No_AfterSelect(ByVal sender As Object, ByVal e As System.Windows.Forms.TreeViewEventArgs)
+            Dim users As New RightFaxLibrary.Sif.UserCollection
+            Dim item As System.Windows.Forms.ListViewItem
+            Dim n As Integer = 0
+
+            lvwAddressList_No.Items.Clear()
+            If TypeOf e.Node.Tag Is GroupNodeInformation Then
+                users = DirectCast(e.Node.Tag, GroupNodeInformation).UserList
+            ElseIf TypeOf e.Node.Tag Is UserNodeInformation Then
+                users.Add(DirectCast(e.Node.Tag, UserNodeInformation).User)
+            End If
+
+            For Each user As RightFaxLibrary.Sif.UserPhonebookType In users
+                For n = 0 To user.PhoneBook.GetUpperBound(0)
+                    item = New System.Windows.Forms.ListViewItem("", 4)
+                    item.SubItems.Add(user.PhoneBook(n).ID)
+                    item.SubItems.Add(user.PhoneBook(n).Type.ToString)
+                    item.SubItems.Add(user.PhoneBook(n).Address)
+                    item.SubItems.Add(user.PhoneBook(n).Name)
+                    item.Checked = user.PhoneBook(n).IsSelected
+                    item.Tag = New AddressListItemInformation(user.PhoneBook(n), lvwAddressList_No.Items.Count)
+                    lvwAddressList_No.Items.Add(item)
+                Next
+            Next
+        End Sub
+
+        Private Sub lvwAddressList_No_ItemCheck(ByVal sender As Object, ByVal e As System.Windows.Forms.ItemCheckEventArgs)
+            DirectCast(lvwAddressList_No.Items(e.Index).Tag, AddressListItemInformation).Address.IsSelected = (e.NewValue = CheckState.Checked)
+        End Sub
 
 #Region "その他"
 

@@ -24,6 +24,82 @@ Public Class SelectDestination
 
 #Region "IWizardDevelopment" '全体に必要な情報
 #End Region
+    Private Sub SelectDestination_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Me.chkIsSaveFile_Acs_CheckedChanged(Me, e)
+    End Sub
+
+    ''' <summary>
+    ''' The destination is a device or, when checked, a file; Next needs the chosen one.
+    ''' </summary>
+    Private Sub chkIsSaveFile_Acs_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkIsSaveFile_Acs.CheckedChanged
+        btnFile_AcsD.Enabled = chkIsSaveFile_Acs.Checked
+        btnDevice_AcsD.Enabled = Not chkIsSaveFile_Acs.Checked
+        txtPassword_No.Enabled = Not chkIsSaveFile_Acs.Checked
+        If chkIsSaveFile_Acs.Checked Then
+            ChangeNextButtonStatus(path.Length > 0)
+        Else
+            ChangeNextButtonStatus(devId IsNot Nothing)
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' 書込み先デバイスの選択: the admin password is asked when it is not saved with the device.
+    ''' </summary>
+    Private Sub btnDevice_AcsD_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDevice_AcsD.Click
+        Dim dev As DeviceId
+        Using dlg As New DeviceSelectDialog
+            dlg.ResourceManager = myResMan
+            dlg.TargetDeviceList = myDevList
+            If dlg.ShowDialog(myOwner) = DialogResult.OK AndAlso dlg.lvwDeviceList_No.SelectedItems.Count > 0 Then
+                dev = CType(dlg.lvwDeviceList_No.SelectedItems(0).Tag, DeviceId)
+                If dev.IsDevicePasswordSave OrElse showPasswordView(dev) Then
+                    devId = dev
+                    txtDevice_No.Text = devId.IpAddress
+                    txtPassword_No.Text = devId.DeviceOperator.Password
+                    ChangeNextButtonStatus(True)
+                End If
+            End If
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' 保存先ファイルの選択: the filter index chosen (1 CSV, 2 text) decides the format.
+    ''' </summary>
+    Private Sub btnFile_AcsD_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFile_AcsD.Click
+        Using dlg As New SaveFileDialog
+            dlg.Filter = myResMan.GetString(Me.GetType.Namespace & "." & Me.Name & ".String.FileFilter")
+            dlg.FilterIndex = saveFormatIndex
+            If dlg.ShowDialog(myOwner) = DialogResult.OK Then
+                path = dlg.FileName
+                saveFormatIndex = dlg.FilterIndex
+                txtFile_No.Text = path
+                ChangeNextButtonStatus(True)
+            End If
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' Writes the confirmed entries to the file, or registers them in the device's address book.
+    ''' A failed registration goes on to the wizard's error page.
+    ''' </summary>
+    Public Overrides Function CanMoveNext() As CanMoveResult
+        Dim addrs As New UserSetting.AddressInformationBaseList
+        setSelectedAddressList(addrs)
+        If chkIsSaveFile_Acs.Checked Then
+            ' exportToFile appends, so an existing file is replaced first.
+            IO.File.Delete(path)
+            If saveFormatIndex = 2 Then
+                exportToFile(path, getExportTextData(addrs))
+            Else
+                exportToFile(path, getExportCsvData(addrs))
+            End If
+        Else
+            devId.DeviceOperator.Password = txtPassword_No.Text
+            ' AddressRegistration returns Nothing when every entry is registered.
+            Me.WizardRaf = addressRegisterToDevice(addrs) Is Nothing
+        End If
+        Return New CanMoveResult
+    End Function
     ''' <summary>
     ''' Only OpenApiException, DeviceConnectTimeOutException and ApplicationException are caught;
     ''' each shows its message and returns an empty SpeedDialRegistResult. Other exceptions reach
@@ -165,10 +241,11 @@ Public Class SelectDestination
                 .Name = list(ind).Name
                 .Id = list(ind).ID
                 .Index = ind + 1  'globalAddressDB(Index) = ind + 1 differ from phonebook entry index
-                ' Item types other than User and Group leave AddressType at its default.
                 Select Case list(ind).Type
                     Case Sif.PhoneBookItemType.User
                         .AddressType = Framework.Devices.UserSetting.AddressTypes.User
+                    Case Sif.PhoneBookItemType.Email
+                        .AddressType = Framework.Devices.UserSetting.AddressTypes.Email
                     Case Sif.PhoneBookItemType.Group
                         .AddressType = Framework.Devices.UserSetting.AddressTypes.Group
                 End Select
