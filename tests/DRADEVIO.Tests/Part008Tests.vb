@@ -182,7 +182,7 @@ Public Class Part008Tests
     Public Sub AddressRegistrationStoresEachEntryUnderItsSpeedDialNumber()
         Dim dev As StandardModel = Device(Id("127.0.0.83", "8383"))
         Dim addrs As New AddressInformationBaseList
-        addrs.Add(New User.AddressInformation With {.Index = 1, .Name = "Alice Anderson of the accounting department", .Address = "0311112222", .AddressType = AddressTypes.User})
+        addrs.Add(New User.AddressInformation With {.Index = 1, .Name = "Alice Anderson of the accounting department", .Address = "0311112222", .AddressType = AddressTypes.Fax})
         addrs.Add(New User.AddressInformation With {.Index = 2, .Name = "bob", .Address = "bob@example.com", .AddressType = AddressTypes.Email})
 
         Assert.Null(dev.GetApplicationEditor(dev.Id.DeviceOperator).AddressRegistration(addrs))

@@ -12,12 +12,12 @@ Public Enum AddressTypes
     ''' </summary>
     EmailType = 1
     ''' <summary>
-    ''' Names the device model and the setup tool use. The device registers fax and e-mail
-    ''' addresses only, so a phone-book user and a group are registered as fax addresses.
+    ''' Names the device model and the setup tool use; the device registers fax and e-mail
+    ''' addresses only.
     ''' </summary>
     Fax = FaxType
     Email = EmailType
-    User = FaxType
-    Group = FaxType
+    User
+    Group
 End Enum
 End Namespace

@@ -58,8 +58,7 @@ Namespace Sif
         Fax
         Email
         Group
-        ''' <summary>An individual entry (a fax number) is a user entry of the device address book.</summary>
-        User = Fax
+        User
     End Enum
 
     <XmlType([Namespace]:="http://www.captaris.com/mfp-metadata")> _

@@ -165,6 +165,7 @@ Public Class DeviceSelectView
         ' Application.Idle is a shared event and holds a reference to this form. Without removal
         ' it would keep calling applicationIdle after disposal.
         RemoveHandler Application.Idle, AddressOf Me.applicationIdle
+        RemoveHandler Application.ThreadException, AddressOf Me.SetupToolExceptionHandler
         RemoveHandler btnOpenDevice_AcsD.Click, AddressOf Me.navigateOpenDeivce
         RemoveHandler mnuOpenDevice.Click, AddressOf Me.navigateOpenDeivce
         RemoveHandler ctmOpenDevice.Click, AddressOf Me.navigateOpenDeivce
@@ -389,7 +390,6 @@ Public Class DeviceSelectView
     ''' フォームを閉じる際の処理
     ''' </summary>
     Private Sub DeviceSelectView_Closed(ByVal sender As Object, ByVal e As System.EventArgs)
-        RemoveHandler Application.ThreadException, AddressOf Me.SetupToolExceptionHandler
         Me.tmrDeviceList.Enabled = False
         Me.saveFormStyle()
     End Sub

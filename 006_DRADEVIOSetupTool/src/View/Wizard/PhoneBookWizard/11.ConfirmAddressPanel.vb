@@ -72,6 +72,7 @@ Public Class ConfirmAddressPanel
         Me.col3.Text = My.Resources.ItemName
 
         Call modResources.SetListViewHeaderSize(lvwAddress_No)
+        Me.lblCount_No.Text = addrList.Count.ToString()
     End Sub
 
     ''' <summary>
@@ -84,6 +85,7 @@ Public Class ConfirmAddressPanel
             DirectCast(addrList, IList).Remove(lvwAddress_No.SelectedItems.Item(0).Tag)
             lvwAddress_No.SelectedItems.Item(0).Remove()
         End While
+        Me.lblCount_No.Text = addrList.Count.ToString()
 
     End Sub
 
