@@ -1,6 +1,5 @@
 Imports System.IO
 Imports System.Linq
-Imports System.Runtime.CompilerServices
 Imports System.Threading
 Imports DRADEVIO.bt.psda.Core.Library.DeviceDiscoveryLib.DataModel
 Imports DRADEVIO.bt.psda.Core.Library.DeviceDiscoveryLib.SNMP
@@ -16,12 +15,8 @@ Imports Xunit
 Public Class Part002Tests
 
     Public Sub New()
-        Environment.SetEnvironmentVariable("DRADEVIO_SIMULATED_DEVICES", Path.Combine(Path.GetDirectoryName(SourceFile()), "Part002Devices.xml"))
+        UseSimulatedDevices("Part002Devices.xml")
     End Sub
-
-    Private Shared Function SourceFile(<CallerFilePath> Optional ByVal file As String = "") As String
-        Return file
-    End Function
 
     Private Shared Function Setting(ByVal mode As String, ByVal ip As String, ByVal mask As String) As Hashtable
         Dim h As New Hashtable

@@ -1,6 +1,5 @@
 Imports System.IO
 Imports System.Reflection
-Imports System.Runtime.CompilerServices
 Imports DRADEVIO.Framework.Devices
 Imports DRADEVIO.Framework.Devices.Mosel
 Imports DRADEVIO.Framework.Devices.Mosel.PanelApplications
@@ -19,61 +18,20 @@ Imports Xunit
 <Collection("SimulatedDevices")>
 Public Class Part006ApplicationTests
 
-    Private Shared ReadOnly src As String = Path.GetFullPath(Path.Combine(Path.GetDirectoryName(SourceFile()), "..", "..", "006_DRADEVIOSetupTool", "src"))
     Private ReadOnly resMan As New ResourceManagerWrapper(GetType(ApplicationView).Assembly, "DRADEVIO.SetupTool", "en-US")
     Private ReadOnly host As New Form With {.IsMdiContainer = True}
 
     Public Sub New()
-        Environment.SetEnvironmentVariable("DRADEVIO_SIMULATED_DEVICES", Path.Combine(Path.GetDirectoryName(SourceFile()), "Part006Devices.xml"))
-        SetupToolShared.ResourceLoader = resMan
-        SetupToolShared.DefineList = CType(XmlSerializeUtility.Load(Path.Combine(src, "SystemData", "Define.xml"), GetType(Validation.ValidationCollection)), Validation.ValidationCollection)
+        UseSimulatedDevices("Part006Devices.xml")
+        UseProgramResources(resMan)
         ' The wizard reads Template.xml from the per-user SystemData folder that the program's start fills.
         Dim data As String = New BaseForm().SystemDataDirectory
         Directory.CreateDirectory(data)
-        File.Copy(Path.Combine(src, "SystemData", "Template.xml"), Path.Combine(data, "Template.xml"), True)
+        File.Copy(Path.Combine(ProgramSource(), "SystemData", "Template.xml"), Path.Combine(data, "Template.xml"), True)
         host.Show()
     End Sub
 
-    Private Shared Function SourceFile(<CallerFilePath> Optional ByVal file As String = "") As String
-        Return file
-    End Function
-
 #Region "helpers"
-    ''' <summary>Reads a (non-public) property or field, looking through the base classes.</summary>
-    Private Shared Function [Get](Of T)(ByVal obj As Object, ByVal name As String) As T
-        Dim flags As BindingFlags = BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.DeclaredOnly
-        Dim type As Type = obj.GetType()
-        Do While type IsNot Nothing
-            Dim p As PropertyInfo = type.GetProperty(name, flags)
-            If p IsNot Nothing Then Return CType(p.GetValue(obj, Nothing), T)
-            Dim f As FieldInfo = type.GetField(name, flags)
-            If f IsNot Nothing Then Return CType(f.GetValue(obj), T)
-            type = type.BaseType
-        Loop
-        Throw New MissingMemberException(obj.GetType().Name, name)
-    End Function
-
-    ''' <summary>Calls a (non-public) handler or method of the form.</summary>
-    Private Shared Sub [Call](ByVal obj As Object, ByVal name As String, ParamArray args As Object())
-        Dim type As Type = obj.GetType()
-        Do While type IsNot Nothing
-            Dim m As MethodInfo = type.GetMethod(name, BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.DeclaredOnly)
-            If m IsNot Nothing Then
-                m.Invoke(obj, args)
-                Return
-            End If
-            type = type.BaseType
-        Loop
-        Throw New MissingMethodException(obj.GetType().Name, name)
-    End Sub
-
-    Private Shared Function NewId(ByVal address As String, ByVal password As String) As DeviceId
-        Dim devId As New DeviceId
-        devId.IpAddress = address
-        devId.OpenApiSetting.TimeOut = 18000
-        devId.DeviceOperator.Password = password
-        Return devId
-    End Function
 
     ''' <summary>The printer's five slots as DeviceSelectView prepares them for the window (J6).</summary>
     Private Function ReadApps(ByVal dev As DeviceBaseInformation) As ApplicationList
@@ -178,7 +136,7 @@ Public Class Part006ApplicationTests
 
     <Fact>
     Public Sub OpenAddEditEveryPanelKindWriteAndReadBack()
-        Dim devId As DeviceId = NewId("127.0.0.61", "6161")
+        Dim devId As DeviceId = NewDeviceId(Of DeviceId)("127.0.0.61", "6161")
         Dim view As ApplicationView = Open(devId)
         ' J20: the device node, five blank slots.
         Assert.Equal(5, Tree(view).Nodes(0).Nodes.Count)
@@ -236,7 +194,7 @@ Public Class Part006ApplicationTests
         view.Close()
         Assert.Equal("", devId.DeviceOperator.Password)
 
-        Dim apps As ApplicationList = ReadApps(New DeviceFactory(resMan).GetDevice(NewId("127.0.0.61", "6161")))
+        Dim apps As ApplicationList = ReadApps(New DeviceFactory(resMan).GetDevice(NewDeviceId(Of DeviceId)("127.0.0.61", "6161")))
         Dim app As ApplicationInformation = apps(0)
         Assert.Equal("RFax", apps.ButtonName)
         Assert.Equal(0, apps.DefaultIndex)
@@ -257,7 +215,7 @@ Public Class Part006ApplicationTests
 
     <Fact>
     Public Sub WriteRefusesEmptySlotsAndMoreThanFifteenItemsAndPanelsRefuseDefineRuleBreaks()
-        Dim devId As DeviceId = NewId("127.0.0.62", "6262")
+        Dim devId As DeviceId = NewDeviceId(Of DeviceId)("127.0.0.62", "6262")
         Dim view As ApplicationView = Open(devId)
         Using d As New Dialogs
             view.btnWrite_AcsD_Click(view, EventArgs.Empty)
@@ -288,7 +246,7 @@ Public Class Part006ApplicationTests
 
     <Fact>
     Public Sub SaveImportClearAndMoveApplications()
-        Dim view As ApplicationView = Open(NewId("127.0.0.63", "6363"))
+        Dim view As ApplicationView = Open(NewDeviceId(Of DeviceId)("127.0.0.63", "6363"))
         Choose(view, AppNode(view, 0))
         AddApplication(view, "First", {0})
         Dim apps As ApplicationList = [Get](Of ApplicationList)(view, "appList")

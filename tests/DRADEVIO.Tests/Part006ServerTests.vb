@@ -2,7 +2,6 @@ Imports System.IO
 Imports System.Net
 Imports System.Net.Sockets
 Imports System.Reflection
-Imports System.Runtime.CompilerServices
 Imports DRADEVIO.Framework.Devices.Mosel.PanelApplications
 Imports DRADEVIO.Framework.Utilities
 Imports DRADEVIO.SetupTool
@@ -35,8 +34,7 @@ Public MustInherit Class Part006UiTestBase
     Protected Sub New()
         Environment.SetEnvironmentVariable("XDG_DATA_HOME", Path.Combine(Root, "home"))
         Directory.CreateDirectory(SystemData())
-        SetupToolShared.ResourceLoader = ResMan
-        SetupToolShared.DefineList = CType(XmlSerializeUtility.Load(Path.Combine(SourceDir(), "..", "..", "006_DRADEVIOSetupTool", "src", "SystemData", "Define.xml"), GetType(Validation.ValidationCollection)), Validation.ValidationCollection)
+        UseProgramResources(ResMan)
         Owner.Show()
         driver.Start()
     End Sub
@@ -50,10 +48,6 @@ Public MustInherit Class Part006UiTestBase
         Environment.SetEnvironmentVariable("XDG_DATA_HOME", oldXdg)
         Directory.Delete(Root, True)
     End Sub
-
-    Protected Shared Function SourceDir(<CallerFilePath> Optional ByVal file As String = "") As String
-        Return Path.GetDirectoryName(file)
-    End Function
 
     ''' <summary>The program's SystemData folder under this test's data folder.</summary>
     Protected Function SystemData() As String
@@ -81,29 +75,9 @@ Public MustInherit Class Part006UiTestBase
         Return New FtpServerSetting With {.ServerName = name, .Address = "127.0.0.1", .Port = port, .DataTxAddress = "/", .LoginId = "user", .LoginPassword = "pass", .IsPassiveMode = True}
     End Function
 
-    Protected Shared Function Member(ByVal obj As Object, ByVal name As String) As Object
-        Dim t As Type = obj.GetType()
-        While t IsNot Nothing
-            Dim p As PropertyInfo = t.GetProperty(name, BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.DeclaredOnly)
-            If p IsNot Nothing Then Return p.GetValue(obj, Nothing)
-            Dim f As FieldInfo = t.GetField(name, BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.DeclaredOnly)
-            If f IsNot Nothing Then Return f.GetValue(obj)
-            t = t.BaseType
-        End While
-        Throw New MissingMemberException(obj.GetType().Name, name)
-    End Function
-
     Protected Shared Sub SetField(ByVal obj As Object, ByVal name As String, ByVal value As Object)
         obj.GetType().GetField(name, BindingFlags.Instance Or BindingFlags.NonPublic).SetValue(obj, value)
     End Sub
-
-    Protected Shared Function Call_(ByVal obj As Object, ByVal name As String, ByVal ParamArray args() As Object) As Object
-        Dim t As Type = obj.GetType()
-        While t.GetMethod(name, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.DeclaredOnly) Is Nothing
-            t = t.BaseType
-        End While
-        Return t.GetMethod(name, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.DeclaredOnly).Invoke(obj, args)
-    End Function
 
     Protected Shared Sub Click(ByVal form As Control, ByVal button As String)
         Application.DoEvents()
@@ -232,7 +206,7 @@ Public Class Part006ServerTests
         Assert.Contains("RF2b", saved)
         Assert.DoesNotContain("secret2", saved)
         Dim loaded As FtpServerSettingList = CType(XmlSerializeUtility.Load(Path.Combine(SystemData(), "ServerList.xml"), GetType(FtpServerSettingList)), FtpServerSettingList)
-        Call_(New ServerListView, "decodingServerPassword", loaded)
+        [Call](New ServerListView, "decodingServerPassword", loaded)
         Assert.Equal("secret2", loaded(0).LoginPassword)
     End Sub
 

@@ -17,7 +17,7 @@ Public Class Part006WizardTests
     Inherits Part006UiTestBase
 
     Public Sub New()
-        Environment.SetEnvironmentVariable("DRADEVIO_SIMULATED_DEVICES", Path.Combine(SourceDir(), "Part006WizardDevices.xml"))
+        UseSimulatedDevices("Part006WizardDevices.xml")
     End Sub
 
     Private Function Stage(ByVal wizard As WizardBaseForm) As SceneStageBase

@@ -1,7 +1,5 @@
-Imports System.IO
 Imports System.Linq
 Imports System.Reflection
-Imports System.Runtime.CompilerServices
 Imports System.Threading
 Imports DRADEVIO.Framework.Devices
 Imports DRADEVIO.Framework.Devices.Search
@@ -15,12 +13,8 @@ Imports Xunit
 Public Class Part007Tests
 
     Public Sub New()
-        Environment.SetEnvironmentVariable("DRADEVIO_SIMULATED_DEVICES", Path.Combine(Path.GetDirectoryName(SourceFile()), "Part007Devices.xml"))
+        UseSimulatedDevices("Part007Devices.xml")
     End Sub
-
-    Private Shared Function SourceFile(<CallerFilePath> Optional ByVal file As String = "") As String
-        Return file
-    End Function
 
     Private Shared Function PingRange(ByVal startAddress As String, ByVal endAddress As String) As SnmpV1Ping
         Dim ping As New SnmpV1Ping

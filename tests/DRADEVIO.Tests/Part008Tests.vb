@@ -1,6 +1,4 @@
-Imports System.IO
 Imports System.Reflection
-Imports System.Runtime.CompilerServices
 Imports DRADEVIO.Framework.Devices
 Imports DRADEVIO.Framework.Devices.Mosel
 Imports DRADEVIO.Framework.Devices.Mosel.PanelApplications
@@ -21,21 +19,8 @@ Public Class Part008Tests
     Private ReadOnly resMan As New ResourceManagerWrapper(GetType(DRADEVIO.SetupTool.View.ApplicationView).Assembly, "DRADEVIO.SetupTool", "en-US")
 
     Public Sub New()
-        Environment.SetEnvironmentVariable("DRADEVIO_SIMULATED_DEVICES", Path.Combine(Path.GetDirectoryName(SourceFile()), "Part008Devices.xml"))
+        UseSimulatedDevices("Part008Devices.xml")
     End Sub
-
-    Private Shared Function SourceFile(<CallerFilePath> Optional ByVal file As String = "") As String
-        Return file
-    End Function
-
-    ''' <summary>A registered device as the program keeps it: address, time-out and admin password.</summary>
-    Private Shared Function Id(ByVal address As String, ByVal password As String) As DeviceIdentity
-        Dim devId As New DeviceIdentity
-        devId.IpAddress = address
-        devId.OpenApiSetting.TimeOut = 18000
-        devId.DeviceOperator.Password = password
-        Return devId
-    End Function
 
     Private Function Device(ByVal devId As DeviceIdentity) As StandardModel
         Return DirectCast(New DeviceFactory(resMan).GetDevice(devId), StandardModel)
@@ -103,7 +88,7 @@ Public Class Part008Tests
 
     <Fact>
     Public Sub ProbingAPrinterFillsItsProductIdAndGivesAStandardModel()
-        Dim devId As DeviceIdentity = Id("127.0.0.81", "8181")
+        Dim devId As DeviceIdentity = NewDeviceId(Of DeviceIdentity)("127.0.0.81", "8181")
         Dim dev As DeviceBaseInformation = New DeviceFactory(resMan).GetDevice(devId)
         Assert.IsType(Of StandardModel)(dev)
         Assert.Equal("1.3.6.1.4.1.18334.1.1.1.2.1.1.2.1", devId.ProductId)
@@ -111,7 +96,7 @@ Public Class Part008Tests
 
     <Fact>
     Public Sub TheAdminPasswordLogsInAndAWrongOneRaisesPasswordError()
-        Dim dev As StandardModel = Device(Id("127.0.0.81", "8181"))
+        Dim dev As StandardModel = Device(NewDeviceId(Of DeviceIdentity)("127.0.0.81", "8181"))
         dev.ConnectDevice()
         dev.Login(dev.Id.DeviceOperator)
         dev.logoutDevice(0)
@@ -123,7 +108,7 @@ Public Class Part008Tests
 
     <Fact>
     Public Sub GeneralInformationAndTheThreeFlagsAreReadAsBaseFormDoes()
-        Dim dev As StandardModel = Device(Id("127.0.0.81", "8181"))
+        Dim dev As StandardModel = Device(NewDeviceId(Of DeviceIdentity)("127.0.0.81", "8181"))
         dev.ConnectDevice()
         dev.Login(dev.Id.DeviceOperator)
         Dim flags As Boolean() = {dev.getIsFax, dev.getIsPrefixSuffix, dev.getIsHdd}
@@ -135,7 +120,7 @@ Public Class Part008Tests
 
     <Fact>
     Public Sub OneSavedApplicationReadsBackAloneAndInTheListOfSlots0To4()
-        Dim dev As StandardModel = Device(Id("127.0.0.81", "8181"))
+        Dim dev As StandardModel = Device(NewDeviceId(Of DeviceIdentity)("127.0.0.81", "8181"))
         Dim app As ApplicationInformation = NewApp("Walkup", 2)
         Dim cond As New AutoSaveCondition
         cond.IsOverWrite = True
@@ -151,7 +136,7 @@ Public Class Part008Tests
 
     <Fact>
     Public Sub SaveAllWritesTheSlotsTheFaxButtonAndDeletesASlotEmptiedSinceReading()
-        Dim dev As StandardModel = Device(Id("127.0.0.82", "8282"))
+        Dim dev As StandardModel = Device(NewDeviceId(Of DeviceIdentity)("127.0.0.82", "8282"))
         Dim cond As New AutoSaveCondition
         cond.IsOverWrite = True
         Dim before As New ApplicationList
@@ -180,7 +165,7 @@ Public Class Part008Tests
 
     <Fact>
     Public Sub AddressRegistrationStoresEachEntryUnderItsSpeedDialNumber()
-        Dim dev As StandardModel = Device(Id("127.0.0.83", "8383"))
+        Dim dev As StandardModel = Device(NewDeviceId(Of DeviceIdentity)("127.0.0.83", "8383"))
         Dim addrs As New AddressInformationBaseList
         addrs.Add(New User.AddressInformation With {.Index = 1, .Name = "Alice Anderson of the accounting department", .Address = "0311112222", .AddressType = AddressTypes.Fax})
         addrs.Add(New User.AddressInformation With {.Index = 2, .Name = "bob", .Address = "bob@example.com", .AddressType = AddressTypes.Email})
@@ -196,21 +181,21 @@ Public Class Part008Tests
 
     <Fact>
     Public Sub AnUnknownAddressAndATimeOutRaiseTheConnectExceptions()
-        Assert.Throws(Of DeviceConnectException)(Sub() Call New DeviceFactory(resMan).GetDevice(Id("127.0.0.99", "")))
+        Assert.Throws(Of DeviceConnectException)(Sub() Call New DeviceFactory(resMan).GetDevice(NewDeviceId(Of DeviceIdentity)("127.0.0.99", "")))
         Dim handler As MethodInfo = GetType(StandardModel).GetMethod("errorHandler", BindingFlags.NonPublic Or BindingFlags.Instance)
-        Dim raised As Exception = Assert.Throws(Of TargetInvocationException)(Sub() handler.Invoke(Device(Id("127.0.0.81", "8181")), New Object() {3})).InnerException
+        Dim raised As Exception = Assert.Throws(Of TargetInvocationException)(Sub() handler.Invoke(Device(NewDeviceId(Of DeviceIdentity)("127.0.0.81", "8181")), New Object() {3})).InnerException
         Assert.IsType(Of DeviceConnectTimeOutException)(raised)
         Assert.Equal(resMan.GetString("DRADEVIO.SetupTool.Devices.Message.Log.Error.Timeout"), raised.Message)
     End Sub
 
     <Fact>
     Public Sub ALockHeldElsewhereRefusesSaveAllAndAMissingSlotReadsBlank()
-        Dim holder As StandardModel = Device(Id("127.0.0.84", "8484"))
+        Dim holder As StandardModel = Device(NewDeviceId(Of DeviceIdentity)("127.0.0.84", "8484"))
         holder.ConnectDevice()
         holder.Login(holder.Id.DeviceOperator)
         Assert.True(holder.EnterDeviceLock(New DeviceLockParameterBase).Result)
         Try
-            Dim dev As StandardModel = Device(Id("127.0.0.84", "8484"))
+            Dim dev As StandardModel = Device(NewDeviceId(Of DeviceIdentity)("127.0.0.84", "8484"))
             Dim apps As New ApplicationList
             apps.Add(NewApp("Locked", 1))
             Assert.Throws(Of DeviceLockFailedException)(Sub() dev.GetApplicationEditor(dev.Id.DeviceOperator).SaveAll(apps, New AutoSaveCondition, New ApplicationList))
@@ -220,7 +205,7 @@ Public Class Part008Tests
             holder.disconnectDevice(0)
         End Try
 
-        Dim missing As ApplicationBasicInformation = Device(Id("127.0.0.84", "8484")).GetApplicationEditor(New [Operator] With {.Password = "8484"}).GetApplication(1)
+        Dim missing As ApplicationBasicInformation = Device(NewDeviceId(Of DeviceIdentity)("127.0.0.84", "8484")).GetApplicationEditor(New [Operator] With {.Password = "8484"}).GetApplication(1)
         Assert.Equal("", missing.Name)
     End Sub
 

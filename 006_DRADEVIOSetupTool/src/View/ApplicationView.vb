@@ -1626,15 +1626,10 @@ Namespace View
             'Commit
             contr.setEditAppData()
             For i = 0 To Math.Min(list.Count, appList.Count) - 1
-                With list.Item(i)
-                    If .IsBlank Then
-                        setDefaultAppData(list.Item(i))
-                    End If
-                    .Index = i
-                    .NowIndex = i
-                    .InitIndex = appList.Item(i).InitIndex
-                End With
-                appList.Item(i) = list.Item(i)
+                If list.Item(i).IsBlank Then
+                    setDefaultAppData(list.Item(i))
+                End If
+                setAppToSlot(list.Item(i), i)
             Next
             isAddApp = True
             Try
@@ -1884,13 +1879,8 @@ Namespace View
                 wizard = Nothing
             End Try
 
-            With newApp
-                .IsBlank = False
-                .Index = idx
-                .NowIndex = idx
-                .InitIndex = appList(idx).InitIndex
-            End With
-            appList(idx) = newApp
+            newApp.IsBlank = False
+            setAppToSlot(newApp, idx)
 
             'ノードの作り直し
             node = trvApplication_No.Nodes(0).Nodes(idx)
@@ -1901,11 +1891,7 @@ Namespace View
             addAppNode(node, idx)
             isAddApp = True
             Try
-                If trvApplication_No.SelectedNode Is node Then
-                    showSettingPanel(node)
-                Else
-                    trvApplication_No.SelectedNode = node
-                End If
+                selectAppNode(node)
             Finally
                 isAddApp = False
             End Try
@@ -1933,27 +1919,45 @@ Namespace View
             End If
 
             blank = New Mosel.PanelApplications.ApplicationInformation
-            With blank
-                .IsBlank = True
-                .Index = idx
-                .NowIndex = idx
-                .InitIndex = appList(idx).InitIndex
-            End With
+            blank.IsBlank = True
             setDefaultAppData(blank)
-            appList(idx) = blank
+            setAppToSlot(blank, idx)
 
             isAddApp = True
             Try
                 clearAppNode(node, idx)
-                If trvApplication_No.SelectedNode Is node Then
-                    showSettingPanel(node)
-                Else
-                    trvApplication_No.SelectedNode = node
-                End If
+                selectAppNode(node)
             Finally
                 isAddApp = False
             End Try
             refreshNodeStatus()
+        End Sub
+
+        '------------------------------------------------------------------
+        ' <summary>
+        ' アプリケーションをスロットに置き、スロットのインデックスを引き継ぐ
+        ' </summary>
+        '------------------------------------------------------------------
+        Private Sub setAppToSlot(ByVal app As Mosel.PanelApplications.ApplicationInformation, ByVal idx As Integer)
+            With app
+                .Index = idx
+                .NowIndex = idx
+                .InitIndex = appList(idx).InitIndex
+            End With
+            appList(idx) = app
+        End Sub
+
+        '------------------------------------------------------------------
+        ' <summary>
+        ' 作り直したアプリケーションのノードを選択する（選択済みならパネルを表示し直す）
+        ' </summary>
+        '------------------------------------------------------------------
+        Private Sub selectAppNode(ByVal node As TreeNode)
+            If trvApplication_No.SelectedNode Is node Then
+                showSettingPanel(node)
+            Else
+                trvApplication_No.SelectedNode = node
+            End If
         End Sub
 
         '------------------------------------------------------------------

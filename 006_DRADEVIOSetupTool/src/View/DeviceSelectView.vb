@@ -468,7 +468,8 @@ Public Class DeviceSelectView
         Try
             Cursor.Current = Cursors.WaitCursor
             dev = Me.setDeviceFactory().GetDevice(devId)
-            apps = CType(dev.GetApplicationEditor(devId.DeviceOperator).GetApplicationList(0, COUNT_APP), Framework.Devices.Mosel.PanelApplications.ApplicationList)
+            ' The device numbers its slots from 1 (ApplicationView writes slot i as i + 1).
+            apps = CType(dev.GetApplicationEditor(devId.DeviceOperator).GetApplicationList(1, COUNT_APP + 1), Framework.Devices.Mosel.PanelApplications.ApplicationList)
         Catch ex As Framework.Devices.DeviceConnectException
             ShowErrorMessage("Error.Connect", "")
             Return

@@ -137,13 +137,7 @@ Partial Public Class ServerSettingPanel
             OrElse (Not chkAnonymous_Acs.Checked AndAlso myOwner.HasStringTypeError(txtFtpUserId_No, getStringValidation(txtFtpUserId_No), True)) _
             OrElse (Not chkAnonymous_Acs.Checked AndAlso myOwner.HasStringTypeError(txtFtpPassword_No, getStringValidation(txtFtpPassword_No), True)) _
             OrElse myOwner.HasNumberTypeError(txtFtpPortNumber_No, getNumberValidation(txtFtpPortNumber_No), True)
-        If hasError Then
-            server.DataStatus = DRADEVIO.Framework.Devices.ApplicationData.DataStatusTypes.invalid
-            raiseDataStateChanged(DataStateTypes.ErrorDataExist)
-        ElseIf server.DataStatus = DRADEVIO.Framework.Devices.ApplicationData.DataStatusTypes.invalid Then
-            server.DataStatus = DRADEVIO.Framework.Devices.ApplicationData.DataStatusTypes.crean
-            raiseDataStateChanged(DataStateTypes.NoUpdateData)
-        End If
+        setItemDataStatus(server, hasError)
     End Sub
 End Class
 End Namespace

@@ -196,9 +196,9 @@ Public Class SettingPanelBase
     End Function
 
     ''' <summary>
-    ''' 入力検査の結果をアイテムのデータ状態に反映し、ツリーへ通知する
+    ''' 入力検査の結果をアイテム（またはサーバ設定）のデータ状態に反映し、ツリーへ通知する
     ''' </summary>
-    Protected Sub setItemDataStatus(ByVal item As SetupItem, ByVal hasError As Boolean)
+    Protected Sub setItemDataStatus(ByVal item As Object, ByVal hasError As Boolean)
         If hasError Then
             item.DataStatus = DRADEVIO.Framework.Devices.ApplicationData.DataStatusTypes.invalid
             raiseDataStateChanged(DataStateTypes.ErrorDataExist)

@@ -21,24 +21,13 @@ Namespace View.ApplicationSetting.NotifySetting
         Private Sub EmailNotificationPanel_Load(ByVal sender As Object, ByVal e As System.EventArgs)
             Dim notify As RightFaxNotification.EmailNotification
             '一覧の中のEメール通知
-            For i As Integer = 0 To myNotifyList.Count - 1
-                If myNotifyList(i).GetType().Name.Equals(NOTIFICATION_EMAIL_EVENT) Then
-                    index = i
-                End If
-            Next
+            index = getNotifyIndex(NOTIFICATION_EMAIL_EVENT)
             notify = CType(myNotifyList(index), RightFaxNotification.EmailNotification)
 
             myOwner.InitStringTypeTextBox(lblAddress_Acs, txtAddress_No, Nothing, getStringValidation(txtAddress_No))
             chkEmail_Acs.Checked = notify.Enabled
             txtAddress_No.Text = notify.ToAddress
-            Select Case notify.Timing
-                Case RightFaxNotification.NotificationTimings.Successful
-                    rdoEmailSuccess_Acs.Checked = True
-                Case RightFaxNotification.NotificationTimings.Always
-                    rdoEmailAlways_Acs.Checked = True
-                Case Else
-                    rdoEmailError_Acs.Checked = True
-            End Select
+            showTiming(notify.Timing, rdoEmailSuccess_Acs, rdoEmailAlways_Acs, rdoEmailError_Acs)
             chkEmail_Acs_CheckedChanged(chkEmail_Acs, EventArgs.Empty)
         End Sub
 
@@ -52,26 +41,17 @@ Namespace View.ApplicationSetting.NotifySetting
         ''' 入力内容をEメール通知へ確定する。有効な通知は Define.xml の規則で調べる
         ''' </summary>
         Protected Overrides Sub setEditNotifyData(ByVal notifyList As RightFaxNotification.NotificationInformationList)
+            Dim notify As RightFaxNotification.EmailNotification = CType(notifyList(index), RightFaxNotification.EmailNotification)
             Dim hasError As Boolean = False
-            With CType(notifyList(index), RightFaxNotification.EmailNotification)
+            With notify
                 .Enabled = chkEmail_Acs.Checked
                 .ToAddress = txtAddress_No.Text
-                If rdoEmailSuccess_Acs.Checked Then
-                    .Timing = RightFaxNotification.NotificationTimings.Successful
-                ElseIf rdoEmailAlways_Acs.Checked Then
-                    .Timing = RightFaxNotification.NotificationTimings.Always
-                Else
-                    .Timing = RightFaxNotification.NotificationTimings.ErrorOnly
-                End If
+                .Timing = getTiming(rdoEmailSuccess_Acs, rdoEmailAlways_Acs)
                 If .Enabled Then
                     hasError = myOwner.HasStringTypeError(txtAddress_No, getStringValidation(txtAddress_No), True)
                 End If
-                If hasError Then
-                    .DataStatus = DRADEVIO.Framework.Devices.ApplicationData.DataStatusTypes.invalid
-                ElseIf .DataStatus = DRADEVIO.Framework.Devices.ApplicationData.DataStatusTypes.invalid Then
-                    .DataStatus = DRADEVIO.Framework.Devices.ApplicationData.DataStatusTypes.crean
-                End If
             End With
+            setNotifyDataStatus(notify, hasError)
         End Sub
 
     End Class

@@ -37,21 +37,10 @@ Namespace View.ApplicationSetting.NotifySetting
         Private Sub FileNotificationPanel_Load(ByVal sender As Object, ByVal e As System.EventArgs)
             Dim notify As FileNotification
             '一覧の中のファイル通知
-            For i As Integer = 0 To myNotifyList.Count - 1
-                If myNotifyList(i).GetType().Name.Equals(NOTIFICATION_FILE_EVENT) Then
-                    index = i
-                End If
-            Next
+            index = getNotifyIndex(NOTIFICATION_FILE_EVENT)
             notify = myNotifyList(index)
             chkFile_Acs.Checked = notify.Enabled
-            Select Case notify.Timing
-                Case NotificationTimings.Successful
-                    rdoFileSuccess_Acs.Checked = True
-                Case NotificationTimings.Always
-                    rdoFileAlways_Acs.Checked = True
-                Case Else
-                    rdoFileError_Acs.Checked = True
-            End Select
+            showTiming(notify.Timing, rdoFileSuccess_Acs, rdoFileAlways_Acs, rdoFileError_Acs)
             grpFile.Enabled = chkFile_Acs.Checked
         End Sub
 
@@ -65,13 +54,7 @@ Namespace View.ApplicationSetting.NotifySetting
         Protected Overrides Sub setEditNotifyData(ByVal notifyList As NotificationInformationList)
             With notifyList(index)
                 .Enabled = chkFile_Acs.Checked
-                If rdoFileSuccess_Acs.Checked Then
-                    .Timing = NotificationTimings.Successful
-                ElseIf rdoFileAlways_Acs.Checked Then
-                    .Timing = NotificationTimings.Always
-                Else
-                    .Timing = NotificationTimings.ErrorOnly
-                End If
+                .Timing = getTiming(rdoFileSuccess_Acs, rdoFileAlways_Acs)
             End With
         End Sub
 

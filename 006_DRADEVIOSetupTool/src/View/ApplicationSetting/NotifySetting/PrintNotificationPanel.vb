@@ -19,11 +19,7 @@ Public Class PrintNotificationPanel
     Private Sub PrintNotificationPanel_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         Dim notify As PrintNotification
         '一覧の中の印刷通知
-        For i As Integer = 0 To myNotifyList.Count - 1
-            If myNotifyList(i).GetType().Name.Equals(NOTIFICATION_PRINT_EVENT) Then
-                index = i
-            End If
-        Next
+        index = getNotifyIndex(NOTIFICATION_PRINT_EVENT)
         notify = CType(myNotifyList(index), PrintNotification)
 
         myOwner.InitStringTypeTextBox(Nothing, txtQue_No, Nothing, getStringValidation(txtQue_No))
@@ -37,14 +33,7 @@ Public Class PrintNotificationPanel
         Else
             txtQue_No.Text = notify.Parameter
         End If
-        Select Case notify.Timing
-            Case NotificationTimings.Successful
-                rdoPrintSuccess_Acs.Checked = True
-            Case NotificationTimings.Always
-                rdoPrintAlways_Acs.Checked = True
-            Case Else
-                rdoPrintError_Acs.Checked = True
-        End Select
+        showTiming(notify.Timing, rdoPrintSuccess_Acs, rdoPrintAlways_Acs, rdoPrintError_Acs)
         EnableOrDiaableControls(chkPrint_Acs.Checked)
     End Sub
 
@@ -62,13 +51,7 @@ Public Class PrintNotificationPanel
             Else
                 .Parameter = txtQue_No.Text
             End If
-            If rdoPrintSuccess_Acs.Checked Then
-                .Timing = NotificationTimings.Successful
-            ElseIf rdoPrintAlways_Acs.Checked Then
-                .Timing = NotificationTimings.Always
-            Else
-                .Timing = NotificationTimings.ErrorOnly
-            End If
+            .Timing = getTiming(rdoPrintSuccess_Acs, rdoPrintAlways_Acs)
             If .Enabled Then
                 If .UsePort Then
                     hasError = myOwner.HasNumberTypeError(txtPort_No, getNumberValidation(txtPort_No), True)
@@ -76,12 +59,8 @@ Public Class PrintNotificationPanel
                     hasError = myOwner.HasStringTypeError(txtQue_No, getStringValidation(txtQue_No), True)
                 End If
             End If
-            If hasError Then
-                .DataStatus = DRADEVIO.Framework.Devices.ApplicationData.DataStatusTypes.invalid
-            ElseIf .DataStatus = DRADEVIO.Framework.Devices.ApplicationData.DataStatusTypes.invalid Then
-                .DataStatus = DRADEVIO.Framework.Devices.ApplicationData.DataStatusTypes.crean
-            End If
         End With
+        setNotifyDataStatus(notify, hasError)
     End Sub
 
     Private Sub rdoPort_Acs_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rdoPort_Acs.CheckedChanged

@@ -14,10 +14,7 @@ Public Class FileTypePanel
     ''' ファイル形式（TIFF、PDF）を表示する
     ''' </summary>
     Private Sub FileTypePanel_Load(ByVal sender As Object, ByVal e As System.EventArgs)
-        cmbValue_No.Items.Clear()
-        For Each value As ValueListItem In DRADEVIO.SetupTool.Device.DeviceSetting.creatInstance(myResMan).getScanItem("File Type")
-            cmbValue_No.Items.Add(value.Text)
-        Next
+        setScanItemList(cmbValue_No, "File Type")
         chkVisible_Acs.Checked = myScan.FileFormatEnabled
         If myScan.FileFormat = DRADEVIO.Framework.Devices.ScanSetting.FileFormatTypes.PdfFormat Then
             cmbValue_No.SelectedIndex = 1

@@ -13,10 +13,7 @@ Namespace View.ApplicationSetting.ScanSetting
         ''' 解像度（ノーマル、ファイン）を表示する
         ''' </summary>
         Private Sub ResolutionPanel_Load(ByVal sender As Object, ByVal e As System.EventArgs)
-            cmbValue_No.Items.Clear()
-            For Each value As ValueListItem In DRADEVIO.SetupTool.Device.DeviceSetting.creatInstance(myResMan).getScanItem("Resolution")
-                cmbValue_No.Items.Add(value.Text)
-            Next
+            setScanItemList(cmbValue_No, "Resolution")
             chkVisible_Acs.Checked = myScan.ResolutionEnabled
             If myScan.Resolution = DRADEVIO.Framework.Devices.ScanSetting.FaxSetupResolutionTypes.Fine Then
                 cmbValue_No.SelectedIndex = 1

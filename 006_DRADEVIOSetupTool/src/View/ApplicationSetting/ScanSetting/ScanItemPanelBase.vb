@@ -31,6 +31,16 @@ Namespace View.ApplicationSetting.ScanSetting
         Protected Overridable Sub setEditScanData(ByVal scan As FaxSetupInformation)
         End Sub
 
+        ''' <summary>
+        ''' 本体の読取り項目（key）の値の一覧をコンボボックスに表示する
+        ''' </summary>
+        Protected Sub setScanItemList(ByVal combo As ComboBox, ByVal key As String)
+            combo.Items.Clear()
+            For Each value As ValueListItem In DRADEVIO.SetupTool.Device.DeviceSetting.creatInstance(myResMan).getScanItem(key)
+                combo.Items.Add(value.Text)
+            Next
+        End Sub
+
 #End Region
 
     End Class
