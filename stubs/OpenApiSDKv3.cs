@@ -30,6 +30,7 @@ namespace DRADEVIO.OpenApiSDKv3.Outer
         private const string AlreadyExistSpecifiedID = "GeneralAlreadyExistSpecifiedID";
         private const string DeviceLocked = "GeneralDeviceLocked";
         private const string DeviceNotLocked = "GeneralDeviceNotLocked";
+        private const string AddressBookFull = "GeneralOverMaxNumber";
 
         /// <summary>Raised on a search thread for the devices found, and last with SearchEnd = True.</summary>
         public event DiscoveryCallbackEventHandler DiscoveryCallback;
@@ -284,7 +285,15 @@ namespace DRADEVIO.OpenApiSDKv3.Outer
         public bool Regist_Abbr(ref cRegistAbbrIPData ipData, ref cRegistAbbrOPData opData, ref int errCode)
         {
             if (Check(ref errCode) != RESULT_SUCCESS) return LockedFail(ref errCode);
-            lock (device) device.AddressBook[ipData.Abbr.AbbrNo] = Copy(ipData.Abbr);
+            lock (device)
+            {
+                if (!device.AddressBook.ContainsKey(ipData.Abbr.AbbrNo) && device.AddressBook.Count >= device.AddressBookSize)
+                {
+                    Fail(ref errCode, eComErrorCode.OpenApi, AddressBookFull);
+                    return false;
+                }
+                device.AddressBook[ipData.Abbr.AbbrNo] = Copy(ipData.Abbr);
+            }
             return true;
         }
 

@@ -87,6 +87,8 @@ namespace DRADEVIO.Stubs
                 dev.IsFax = Flag(e, "IsFax");
                 dev.IsPrefixSuffix = Flag(e, "IsPrefixSuffix");
                 dev.IsHdd = Flag(e, "IsHdd");
+                int size;
+                if (int.TryParse(Text(e, "AddressBookSize"), out size)) dev.AddressBookSize = size;
                 list.Add(dev);
             }
             return list;
@@ -125,6 +127,8 @@ namespace DRADEVIO.Stubs
         public bool IsFax;
         public bool IsPrefixSuffix;
         public bool IsHdd;
+        /// <summary>How many address-book entries the printer holds (AddressBookSize in the file; no limit when absent).</summary>
+        public int AddressBookSize = int.MaxValue;
 
         // State shared by every SDK instance in the process (lock this object while using it)
         /// <summary>Panel application slots keyed by AppInfoMini.Index.</summary>

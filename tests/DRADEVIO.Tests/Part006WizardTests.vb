@@ -180,6 +180,14 @@ Public Class Part006WizardTests
         Messages.Clear()
         Assert.Equal(ResMan.GetString("DRADEVIO_SetupTool_Message_WizardError"), RunPhonebook(devices, pickPrinter))
         Assert.Equal(Message("Error.GetApplication"), Messages.Last())
+
+        ' A full address book refuses the second entry: the wizard ends on its error page.
+        printer.DeviceOperator.Password = "7070"
+        book.Clear()
+        Messages.Clear()
+        DRADEVIO.Stubs.SimulatedDevices.Find("127.0.0.70").AddressBookSize = 1
+        Assert.Equal(ResMan.GetString("DRADEVIO_SetupTool_Message_WizardError"), RunPhonebook(devices, pickPrinter))
+        Assert.Equal(1, book.Count)
     End Sub
 
 End Class
