@@ -1,6 +1,5 @@
 Imports System.IO
 Imports System.Reflection
-Imports System.Runtime.CompilerServices
 Imports DRADEVIO.Framework.Security
 Imports DRADEVIO.Framework.Utilities
 Imports DRADEVIO.SetupTool
@@ -18,7 +17,6 @@ Imports Xunit
 Public Class Part006StartTests
     Implements IDisposable
 
-    Private Shared ReadOnly src As String = Path.GetFullPath(Path.Combine(Path.GetDirectoryName(SourceFile()), "..", "..", "006_DRADEVIOSetupTool", "src"))
     Private ReadOnly resMan As New ResourceManagerWrapper(GetType(MainForm).Assembly, "DRADEVIO.SetupTool", "en-US")
     Private ReadOnly oldData As String = Environment.GetEnvironmentVariable("XDG_DATA_HOME")
     Private ReadOnly data As String = Path.Combine(Path.GetTempPath(), "Part006Start_" & Guid.NewGuid().ToString("N"))
@@ -27,7 +25,7 @@ Public Class Part006StartTests
 
     Public Sub New()
         Environment.SetEnvironmentVariable("XDG_DATA_HOME", data)
-        Environment.SetEnvironmentVariable("DRADEVIO_SIMULATED_DEVICES", Path.Combine(Path.GetDirectoryName(SourceFile()), "Part006DeviceDevices.xml"))
+        UseSimulatedDevices("Part006DeviceDevices.xml")
         SetupToolShared.ResourceLoader = resMan
         SetupToolShared.FormFeatures = Nothing
         Directory.CreateDirectory(shipped)
@@ -39,27 +37,13 @@ Public Class Part006StartTests
         If Directory.Exists(data) Then Directory.Delete(data, True)
     End Sub
 
-    Private Shared Function SourceFile(<CallerFilePath> Optional ByVal file As String = "") As String
-        Return file
-    End Function
-
-    Private Shared Function [Get](Of T)(ByVal obj As Object, ByVal name As String) As T
-        Dim type As Type = obj.GetType()
-        Do While type IsNot Nothing
-            Dim p As PropertyInfo = type.GetProperty(name, BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.DeclaredOnly)
-            If p IsNot Nothing Then Return CType(p.GetValue(obj, Nothing), T)
-            Dim f As FieldInfo = type.GetField(name, BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.DeclaredOnly)
-            If f IsNot Nothing Then Return CType(f.GetValue(obj), T)
-            type = type.BaseType
-        Loop
-        Throw New MissingMemberException(obj.GetType().Name, name)
-    End Function
-
-    ''' <summary>Answers message boxes (keeping their texts) and hands every other open form to OnForm.</summary>
+    ''' <summary>Answers message boxes (keeping their texts) and hands every other open form to OnForm.
+    ''' After a minute it closes every open form and notes it in Texts, so the test cannot hang.</summary>
     Private Class Dialogs
         Implements IDisposable
         Public ReadOnly Texts As New List(Of String)
         Public OnForm As Action(Of Form)
+        Private ReadOnly started As Date = Date.Now
         Private WithEvents timer As New Timer With {.Interval = 100}
 
         Public Sub New()
@@ -68,7 +52,10 @@ Public Class Part006StartTests
 
         Private Sub timer_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles timer.Tick
             For Each f As Form In New List(Of Form)(Application.OpenForms.Cast(Of Form)())
-                If f.GetType().Name.Contains("MessageBox") Then
+                If Date.Now - started > TimeSpan.FromSeconds(60) Then
+                    Texts.Add("Not answered: " & f.GetType().Name)
+                    f.Close()
+                ElseIf f.GetType().Name.Contains("MessageBox") Then
                     Dim field As FieldInfo = f.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic)
                     Texts.Add(If(field Is Nothing, f.Text, CStr(field.GetValue(f))))
                     f.DialogResult = DialogResult.OK
@@ -85,7 +72,7 @@ Public Class Part006StartTests
 
     <Fact>
     Public Sub StartOpensTheMainWindowWithTheRegisteredDevicesAndKeepsItsLayout()
-        File.Copy(Path.Combine(src, "SystemData", "Define.xml"), Path.Combine(shipped, "Define.xml"), True)
+        File.Copy(Path.Combine(ProgramSource(), "SystemData", "Define.xml"), Path.Combine(shipped, "Define.xml"), True)
         Dim local As String = Path.Combine(data, "DRADEVIO", "RfSetupTool", "SystemData")
         Directory.CreateDirectory(local)
         Dim devId As New DeviceId With {.IpAddress = "127.0.0.71", .ProductName = "Test MFP 71", .RegistName = "Front desk", .SysName = "MFP-71", .MacAddress = "00:20:6B:00:00:71"}

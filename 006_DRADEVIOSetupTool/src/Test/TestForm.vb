@@ -93,6 +93,64 @@ Namespace Test
         End Sub
 
         ''' <summary>
+        ''' Writes DeviceList.xml with one device: the address in TextBox5 and the admin password in
+        ''' TextBox6, encrypted as the program stores it.
+        ''' </summary>
+        Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click
+            Dim devList As New Device.DeviceIdList
+            Dim devId As New Device.DeviceId
+
+            devId.IpAddress = TextBox5.Text
+            devId.MacAddress = getLocalMacAddress()
+            devId.DeviceOperator.Password = TextBox6.Text
+            devList.Add(devId)
+
+            encodingDevicePassword(devList)
+            Utilities.XmlSerializeUtility.Save(DeviceListFileName, devList)
+            MessageBox.Show("ok")
+        End Sub
+
+        ''' <summary>
+        ''' Encrypts TextBox1 with this machine's MAC address as the key into TextBox4.
+        ''' </summary>
+        Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button6.Click
+            TextBox4.Text = CryptoRijndael.Encode(getLocalMacAddress(), TextBox1.Text)
+        End Sub
+
+        ''' <summary>
+        ''' Decrypts TextBox2 with this machine's MAC address as the key into TextBox3.
+        ''' </summary>
+        Private Sub Button7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button7.Click
+            TextBox3.Text = CryptoRijndael.Decode(getLocalMacAddress(), TextBox2.Text)
+        End Sub
+
+        ''' <summary>
+        ''' Reads DeviceList.xml back and shows the first device's address and decrypted admin
+        ''' password in TextBox5 and TextBox6.
+        ''' </summary>
+        Private Sub Button8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button8.Click
+            Dim devList As Device.DeviceIdList
+
+            devList = CType(Utilities.XmlSerializeUtility.Load(DeviceListFileName, GetType(Device.DeviceIdList)), Device.DeviceIdList)
+            decodingDevicePassowrd(devList)
+            If devList.Count > 0 Then
+                TextBox5.Text = devList(0).IpAddress
+                TextBox6.Text = devList(0).DeviceOperator.Password
+            End If
+        End Sub
+
+        ''' <summary>
+        ''' Shows this machine's IP address, subnet mask, MAC address and network range.
+        ''' </summary>
+        Private Sub Button10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button10.Click
+            TextBox7.Text = LocalEnvironment.MachineIpAddress.ToString()
+            TextBox8.Text = LocalEnvironment.MachineSubnetMask.ToString()
+            TextBox9.Text = getLocalMacAddress()
+            TextBox10.Text = LocalEnvironment.NetworkSegment.StartAddress
+            TextBox11.Text = LocalEnvironment.NetworkSegment.EndAddress
+        End Sub
+
+        ''' <summary>
         ''' Runs the adapter enumeration for the local machine.
         ''' </summary>
         Private Sub Button9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button9.Click
