@@ -46,7 +46,7 @@ Public Class Part006ApplicationTests
         Dim view As New ApplicationView
         view.ResourceManager = resMan
         Dim servers As New FtpServerSettingList
-        servers.Add(New FtpServerSetting With {.ServerName = "RF1", .Address = "127.0.0.1", .Port = 2121, .LoginId = "rf"})
+        servers.Add(New FtpServerSetting With {.ServerName = "RF1", .Address = "127.0.0.1", .Port = 2121, .LoginId = "rf", .LoginPassword = "pw", .DataTxAddress = "in"})
         view.ServerList = servers
         view.TargetData(dev, ReadApps(dev))
         view.Tag = devId
@@ -109,16 +109,19 @@ Public Class Part006ApplicationTests
         Return [Get](Of Control)(wizard, "pnlClient_No").Controls(0)
     End Function
 
-    ''' <summary>App > Add through the wizard: manual setup, the name, the extension items to use.</summary>
-    Private Shared Sub AddApplication(ByVal view As ApplicationView, ByVal name As String, ByVal items As Integer())
+    ''' <summary>App > Add through the wizard: manual setup, the name, the extension items to use;
+    ''' or, given a template, that template with its own name and items.</summary>
+    Private Shared Sub AddApplication(ByVal view As ApplicationView, ByVal name As String, ByVal items As Integer(), Optional ByVal template As Integer = -1)
         Using d As New Dialogs
             d.Wizard = Sub(w)
-                           [Get](Of RadioButton)(Stage(w), "rdoManual_Acs").Checked = True
+                           [Get](Of RadioButton)(Stage(w), "rdoManual_Acs").Checked = template < 0
+                           [Get](Of RadioButton)(Stage(w), "rdoTemplate_Acs").Checked = template >= 0
+                           If template >= 0 Then [Get](Of ComboBox)(Stage(w), "cmbTemplate_No").SelectedIndex = template
                            NextStep(w)
-                           [Get](Of TextBox)(Stage(w), "txtAppName_No").Text = name
+                           If template < 0 Then [Get](Of TextBox)(Stage(w), "txtAppName_No").Text = name
                            NextStep(w)
                            Dim list As ListView = [Get](Of ListView)(Stage(w), "lvwItems_No")
-                           For Each i As Integer In items
+                           For Each i As Integer In If(items, {})
                                list.Items(i).Checked = True
                            Next
                            NextStep(w)
@@ -251,13 +254,18 @@ Public Class Part006ApplicationTests
         AddApplication(view, "First", {0})
         Dim apps As ApplicationList = [Get](Of ApplicationList)(view, "appList")
 
-        ' J36 writes the list as File > Save File does; J24 empties the slot after asking.
+        ' J36 writes the list as File > Save File does; J24 empties the slot after asking, by the
+        ' root panel's Clear button, which a used slot shows in place of Add.
         Dim file As String = Path.Combine(Path.GetTempPath(), "Part006Apps.xml")
         XmlSerializeUtility.Save(file, apps)
+        Dim root As Control = Choose(view, AppNode(view, 0))
+        Assert.Equal({True, False}, {[Get](Of Button)(root, "btnClrAppli_Acs").Visible, [Get](Of Button)(root, "btnAddApp_AcsD").Visible})
         Using d As New Dialogs With {.Answer = DialogResult.Yes}
-            [Call](view, "mnuClear_Click", view, EventArgs.Empty)
+            [Get](Of Button)(root, "btnClrAppli_Acs").PerformClick()
             Assert.Single(d.Texts)
         End Using
+        root = [Get](Of Control)(view, "contr")
+        Assert.Equal({False, True}, {[Get](Of Button)(root, "btnClrAppli_Acs").Visible, [Get](Of Button)(root, "btnAddApp_AcsD").Visible})
         Assert.True(apps(0).IsBlank)
         Assert.Equal("01 ", AppNode(view, 0).Text)
         Assert.Equal(0, AppNode(view, 0).Nodes.Count)
@@ -278,6 +286,21 @@ Public Class Part006ApplicationTests
         [Call](view, "mnuUp_Click", view, EventArgs.Empty)
         Assert.Equal("First", apps(0).Name)
         Assert.Equal(5, apps.Count)
+
+        ' Every shipped template (J23) meets Define.xml's rules with its items left as they come.
+        For t As Integer = 0 To 3
+            Choose(view, AppNode(view, t + 1))
+            AddApplication(view, Nothing, Nothing, t)
+            Dim nodes As List(Of TreeNode) = AppNode(view, t + 1).Nodes.Cast(Of TreeNode)().SelectMany(Function(n) n.Nodes.Cast(Of TreeNode)().Prepend(n)).ToList()
+            Using d As New Dialogs
+                For Each node As TreeNode In nodes
+                    Choose(view, node)
+                Next
+                Choose(view, AppNode(view, t + 1))
+                Assert.Empty(d.Texts)
+            End Using
+            Assert.DoesNotContain(nodes, Function(n) n.Text.EndsWith(" !"))
+        Next
         view.Close()
     End Sub
 

@@ -83,19 +83,31 @@ Public Class Part006StartTests
         XmlSerializeUtility.Save(Path.Combine(local, "DeviceList.xml"), list)
 
         Dim rows As New List(Of String)
+        Dim about As String = Nothing
+        Dim asked As Boolean = False
         Dim ticks As Integer = 0
         Using d As New Dialogs
             d.OnForm = Sub(f)
+                           If TypeOf f Is VersionInformationView Then
+                               about = [Get](Of Label)(f, "lblProductVersion").Text
+                               f.Close()
+                               Return
+                           End If
                            If Not TypeOf f Is MainForm Then Return
                            ticks += 1
                            For Each child As Form In f.MdiChildren
-                               If TypeOf child Is DeviceSelectView Then
+                               If TypeOf child Is DeviceSelectView AndAlso rows.Count = 0 Then
                                    For Each item As ListViewItem In [Get](Of ListView)(child, "lvwDeviceList_No").Items
                                        rows.Add(String.Join("|", item.SubItems.Cast(Of ListViewItem.ListViewSubItem)().Select(Function(s) s.Text)))
                                    Next
                                End If
                            Next
-                           If rows.Count > 0 OrElse ticks > 50 Then f.Close()
+                           If rows.Count > 0 AndAlso Not asked Then
+                               ' Help > About, after this tick (the dialog is read and closed by a later one).
+                               asked = True
+                               f.BeginInvoke(New MethodInvoker(AddressOf [Get](Of MenuItem)(f, "mnuAbout").PerformClick))
+                           End If
+                           If about IsNot Nothing OrElse ticks > 50 Then f.Close()
                        End Sub
             Dim app As SetupToolApplication = SetupToolApplication.CreateInstance("Part006StartTests")
             Try
@@ -107,6 +119,7 @@ Public Class Part006StartTests
         End Using
 
         Assert.Equal({"127.0.0.71|Test MFP 71|Front desk|MFP-71"}, rows)
+        Assert.EndsWith(" 1.1.1.403", about)
         Assert.True(File.Exists(Path.Combine(local, "Define.xml")))
         Assert.NotNull(SetupToolShared.DefineList)
         ' Closing the main window stored its layout for ViewInfo.xml.

@@ -174,12 +174,12 @@ Public Class Part006WizardTests
         Assert.Equal("0311112222", book(1).SendConfiguration.AddressInfo.FaxMode.PhoneNumber)
         Assert.Equal("bob@example.com", book(2).SendConfiguration.AddressInfo.EmailMode.To)
 
-        ' A wrong admin password (008 raises PasswordErrorException, an ApplicationException, which
-        ' addressRegisterToDevice reports as Error.GetApplication), then the wizard's error page.
+        ' A wrong admin password is reported as such, then the wizard's error page; nothing is written.
         printer.DeviceOperator.Password = "wrong"
         Messages.Clear()
         Assert.Equal(ResMan.GetString("DRADEVIO_SetupTool_Message_WizardError"), RunPhonebook(devices, pickPrinter))
-        Assert.Equal(Message("Error.GetApplication"), Messages.Last())
+        Assert.Equal(Message("Error.Password"), Messages.Last())
+        Assert.Equal(2, book.Count)
 
         ' A full address book refuses the second entry: the wizard ends on its error page.
         printer.DeviceOperator.Password = "7070"

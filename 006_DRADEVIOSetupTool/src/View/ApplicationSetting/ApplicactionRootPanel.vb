@@ -82,6 +82,8 @@ Partial Public Class ApplicactionRootPanel
         txtAppliName_No.Enabled = Not app.IsBlank
         btnClrAppli_Acs.Enabled = Not app.IsBlank
         btnAddApp_AcsD.Enabled = app.IsBlank
+        btnClrAppli_Acs.Visible = Not app.IsBlank
+        btnAddApp_AcsD.Visible = app.IsBlank
     End Sub
 
         ''' <summary>

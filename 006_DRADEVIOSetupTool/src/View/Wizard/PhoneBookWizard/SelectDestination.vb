@@ -101,7 +101,7 @@ Public Class SelectDestination
         Return New CanMoveResult
     End Function
     ''' <summary>
-    ''' Only OpenApiException, DeviceConnectTimeOutException and ApplicationException are caught;
+    ''' Only OpenApiException, DeviceConnectTimeOutException, PasswordErrorException and ApplicationException are caught;
     ''' each shows its message and returns an empty SpeedDialRegistResult. Other exceptions reach
     ''' the caller. The Finally block restores the cursor on every path.
     ''' </summary>
@@ -118,6 +118,10 @@ Public Class SelectDestination
         Catch exc As Devices.DeviceConnectTimeOutException
             ' タイムアウト
             Me.myOwner.ShowErrorMessage("DeviceTimeOut", "")
+            Return New Mosel.PanelApplications.SpeedDialRegistResult
+
+        Catch excp As Devices.PasswordErrorException
+            Me.myOwner.ShowErrorMessage("Error.Password", "")
             Return New Mosel.PanelApplications.SpeedDialRegistResult
 
         Catch excp As System.ApplicationException
