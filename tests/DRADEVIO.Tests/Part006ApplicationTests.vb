@@ -114,9 +114,11 @@ Public Class Part006ApplicationTests
     Private Shared Sub AddApplication(ByVal view As ApplicationView, ByVal name As String, ByVal items As Integer(), Optional ByVal template As Integer = -1)
         Using d As New Dialogs
             d.Wizard = Sub(w)
-                           [Get](Of RadioButton)(Stage(w), "rdoManual_Acs").Checked = template < 0
-                           [Get](Of RadioButton)(Stage(w), "rdoTemplate_Acs").Checked = template >= 0
-                           If template >= 0 Then [Get](Of ComboBox)(Stage(w), "cmbTemplate_No").SelectedIndex = template
+                           If template < 0 Then
+                               [Get](Of RadioButton)(Stage(w), "rdoManual_Acs").Checked = True
+                           Else
+                               [Get](Of ComboBox)(Stage(w), "cmbTemplate_No").SelectedIndex = template
+                           End If
                            NextStep(w)
                            If template < 0 Then [Get](Of TextBox)(Stage(w), "txtAppName_No").Text = name
                            NextStep(w)

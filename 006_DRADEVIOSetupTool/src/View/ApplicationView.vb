@@ -1631,14 +1631,10 @@ Namespace View
                 End If
                 setAppToSlot(list.Item(i), i)
             Next
-            isAddApp = True
-            Try
-                setTreeView()
-                trvApplication_No.SelectedNode = trvApplication_No.Nodes(0)
-            Finally
-                isAddApp = False
-            End Try
-            refreshNodeStatus()
+            rebuildTree(Sub()
+                            setTreeView()
+                            trvApplication_No.SelectedNode = trvApplication_No.Nodes(0)
+                        End Sub)
         End Sub
 
         Private Sub trvApplication_No_AfterSelect(ByVal sender As Object, ByVal e As System.Windows.Forms.TreeViewEventArgs) Handles trvApplication_No.AfterSelect
@@ -1889,13 +1885,7 @@ Namespace View
             node.Text = newNode.Text
             node.Tag = newNode.Tag
             addAppNode(node, idx)
-            isAddApp = True
-            Try
-                selectAppNode(node)
-            Finally
-                isAddApp = False
-            End Try
-            refreshNodeStatus()
+            rebuildTree(Sub() selectAppNode(node))
         End Sub
 
         '------------------------------------------------------------------
@@ -1923,14 +1913,10 @@ Namespace View
             setDefaultAppData(blank)
             setAppToSlot(blank, idx)
 
-            isAddApp = True
-            Try
-                clearAppNode(node, idx)
-                selectAppNode(node)
-            Finally
-                isAddApp = False
-            End Try
-            refreshNodeStatus()
+            rebuildTree(Sub()
+                            clearAppNode(node, idx)
+                            selectAppNode(node)
+                        End Sub)
         End Sub
 
         '------------------------------------------------------------------
@@ -1945,6 +1931,21 @@ Namespace View
                 .InitIndex = appList(idx).InitIndex
             End With
             appList(idx) = app
+        End Sub
+
+        '------------------------------------------------------------------
+        ' <summary>
+        ' ツリーを作り直す間は表示中のパネルを確定せず、終わったらノードの状態を更新する
+        ' </summary>
+        '------------------------------------------------------------------
+        Private Sub rebuildTree(ByVal change As Action)
+            isAddApp = True
+            Try
+                change()
+            Finally
+                isAddApp = False
+            End Try
+            refreshNodeStatus()
         End Sub
 
         '------------------------------------------------------------------
@@ -1990,14 +1991,10 @@ Namespace View
             End If
             setApplicationListIndex(appList)
 
-            isAddApp = True
-            Try
-                setTreeView()
-                trvApplication_No.SelectedNode = trvApplication_No.Nodes(0).Nodes(newIdx)
-            Finally
-                isAddApp = False
-            End Try
-            refreshNodeStatus()
+            rebuildTree(Sub()
+                            setTreeView()
+                            trvApplication_No.SelectedNode = trvApplication_No.Nodes(0).Nodes(newIdx)
+                        End Sub)
         End Sub
 
         '------------------------------------------------------------------
