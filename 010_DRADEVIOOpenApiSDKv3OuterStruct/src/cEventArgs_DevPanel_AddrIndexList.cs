@@ -49,6 +49,7 @@ namespace DRADEVIO.OpenApiSDKv3.Outer.Struct
 					if( pcIdxInfLst != System.IntPtr.Zero )
 					{
 						System.Runtime.InteropServices.Marshal.FreeHGlobal( pcIdxInfLst );
+						pcIdxInfLst = System.IntPtr.Zero;
 					}
 					
 					pcIdxInfLst = System.Runtime.InteropServices.Marshal.AllocHGlobal(System.Runtime.InteropServices.Marshal.SizeOf(value));
