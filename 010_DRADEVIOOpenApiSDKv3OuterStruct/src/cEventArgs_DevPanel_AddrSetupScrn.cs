@@ -53,6 +53,7 @@ namespace DRADEVIO.OpenApiSDKv3.Outer.Struct
 					if( pcSetupScrn != System.IntPtr.Zero )
 					{
 						System.Runtime.InteropServices.Marshal.FreeHGlobal( pcSetupScrn );
+						pcSetupScrn = System.IntPtr.Zero;
 					}
 					
 					pcSetupScrn = System.Runtime.InteropServices.Marshal.AllocHGlobal(System.Runtime.InteropServices.Marshal.SizeOf(value));
