@@ -65,6 +65,7 @@ namespace DRADEVIO.OpenApiSDKv3.Outer.Struct
 					if( pcAddrLst != System.IntPtr.Zero )
 					{
 						System.Runtime.InteropServices.Marshal.FreeHGlobal( pcAddrLst );
+						pcAddrLst = System.IntPtr.Zero;
 					}
 
 					pcAddrLst = System.Runtime.InteropServices.Marshal.AllocHGlobal(System.Runtime.InteropServices.Marshal.SizeOf(value));
