@@ -142,7 +142,8 @@ namespace  DRADEVIO.OpenApiSDKv3.Outer.Struct
 			{
 				// If the read fails, the slot keeps what it held before. The caller then gets the
 				// previous or Init-created entry instead of an exception.
-				tmpSearchInf[index] = (cDiscoveredDeviceInf)Marshal.PtrToStructure( pcAdvertiseInf[ index ], typeof(cDiscoveredDeviceInf));
+				if ( pcAdvertiseInf[ index ] != IntPtr.Zero )
+					tmpSearchInf[index] = (cDiscoveredDeviceInf)Marshal.PtrToStructure( pcAdvertiseInf[ index ], typeof(cDiscoveredDeviceInf));
 			}
 			catch( Exception E)
 			{
@@ -199,7 +200,8 @@ namespace  DRADEVIO.OpenApiSDKv3.Outer.Struct
 			try
 			{
 				// On a failed read the slot keeps its earlier value, as in GetSearchInf.
-				tmpParaInf[index] = (cDiscoveredDeviceInf)Marshal.PtrToStructure( pcParaInf[ index ], typeof(cDiscoveredDeviceInf));
+				if ( pcParaInf[ index ] != IntPtr.Zero )
+					tmpParaInf[index] = (cDiscoveredDeviceInf)Marshal.PtrToStructure( pcParaInf[ index ], typeof(cDiscoveredDeviceInf));
 			}
 			catch( Exception E)
 			{
