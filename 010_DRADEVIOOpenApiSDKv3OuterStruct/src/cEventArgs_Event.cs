@@ -92,6 +92,7 @@ namespace DRADEVIO.OpenApiSDKv3.Outer.Struct
 					if( pcStatusInf != System.IntPtr.Zero )
 					{
 						System.Runtime.InteropServices.Marshal.FreeHGlobal( pcStatusInf );    
+						pcStatusInf = System.IntPtr.Zero;
 					}
 					
 					pcStatusInf = System.Runtime.InteropServices.Marshal.AllocHGlobal(System.Runtime.InteropServices.Marshal.SizeOf(value));
@@ -162,7 +163,10 @@ namespace DRADEVIO.OpenApiSDKv3.Outer.Struct
 				{
 					// Only this instance's second buffer is replaced; pcStatusInf is untouched.
 					if( pcStatusParaInf != System.IntPtr.Zero )
+					{
 						System.Runtime.InteropServices.Marshal.FreeHGlobal( pcStatusParaInf );    
+						pcStatusParaInf = System.IntPtr.Zero;
+					}
 					pcStatusParaInf = System.Runtime.InteropServices.Marshal.AllocHGlobal(System.Runtime.InteropServices.Marshal.SizeOf(value));
 					Marshal.StructureToPtr( value, pcStatusParaInf, false);
 				}
