@@ -44,6 +44,7 @@ namespace DRADEVIO.OpenApiSDKv3.Outer.Struct
 					if( pcJobStatusInf != System.IntPtr.Zero )
 					{
 						System.Runtime.InteropServices.Marshal.FreeHGlobal( pcJobStatusInf );
+						pcJobStatusInf = System.IntPtr.Zero;
 					}
 					
 					pcJobStatusInf = System.Runtime.InteropServices.Marshal.AllocHGlobal(System.Runtime.InteropServices.Marshal.SizeOf(value));
