@@ -11,7 +11,7 @@ Imports DRADEVIO.SetupTool.View.Wizard.ApplicationWizard
 Imports Xunit
 
 ''' <summary>
-''' 006 application window (issues 9 and 10): ApplicationView with its panels and the application
+''' 006 application window: ApplicationView with its panels and the application
 ''' wizard, driven through the forms' own handlers on the printers of Part006Devices.xml. Message
 ''' boxes and the wizard dialog are answered by <see cref="Dialogs"/>.
 ''' </summary>
@@ -33,7 +33,7 @@ Public Class Part006ApplicationTests
 
 #Region "helpers"
 
-    ''' <summary>The printer's five slots as DeviceSelectView prepares them for the window (J6).</summary>
+    ''' <summary>The printer's five slots as DeviceSelectView prepares them for the window.</summary>
     Private Function ReadApps(ByVal dev As DeviceBaseInformation) As ApplicationList
         Dim apps As ApplicationList = CType(dev.GetApplicationEditor(dev.Id.DeviceOperator).GetApplicationList(1, BaseForm.COUNT_APP + 1), ApplicationList)
         [Call](New DeviceSelectView(), "setDefaultDataInSetupTool", apps)
@@ -143,11 +143,11 @@ Public Class Part006ApplicationTests
     Public Sub OpenAddEditEveryPanelKindWriteAndReadBack()
         Dim devId As DeviceId = NewDeviceId(Of DeviceId)("127.0.0.61", "6161")
         Dim view As ApplicationView = Open(devId)
-        ' J20: the device node, five blank slots.
+        ' The device node, five blank slots.
         Assert.Equal(5, Tree(view).Nodes(0).Nodes.Count)
         Assert.IsType(Of SetupTool.View.ApplicationSetting.DeviceInformationPanel)([Get](Of Control)(view, "contr"))
 
-        ' J23: Add (ID, Auth, Sub, DSDT and CS in use) fills slot 1 with the four function nodes.
+        ' Add (ID, Auth, Sub, DSDT and CS in use) fills slot 1 with the four function nodes.
         Choose(view, AppNode(view, 0))
         AddApplication(view, "Walkup", {0, 7, 9, 10, 13})
         Dim node As TreeNode = AppNode(view, 0)
@@ -156,7 +156,7 @@ Public Class Part006ApplicationTests
         Dim ext As TreeNode = node.Nodes(1)
 
         Using d As New Dialogs
-            ' J21 device panel, J22/J26 root panel (rename shows in the tree at once), J27 server panel.
+            ' Device panel, root panel (rename shows in the tree at once), server panel.
             Dim device As Control = Choose(view, Tree(view).Nodes(0))
             [Get](Of TextBox)(device, "txtButtonName_No").Text = "RFax"
             [Get](Of ComboBox)(device, "cmbDefault_No").SelectedIndex = 0
@@ -169,7 +169,7 @@ Public Class Part006ApplicationTests
             [Get](Of TextBox)(server, "txtFtpUserId_No").Text = "rf"
             [Get](Of TextBox)(server, "txtFtpPassword_No").Text = "pw"
             [Get](Of TextBox)(server, "txtFtpPortNumber_No").Text = "2121"
-            ' J29 string, J31 select, J32 date/time, J33 cover sheet editors.
+            ' String, select, date/time and cover sheet editors.
             Dim subject As Control = Choose(view, ext.Nodes(9))
             [Get](Of TextBox)(subject, "txtValue_No").Text = "Fax"
             Dim auth As Control = Choose(view, ext.Nodes(7))
@@ -178,7 +178,7 @@ Public Class Part006ApplicationTests
             [Call](auth, "btnDefault_Click", auth, EventArgs.Empty)
             [Get](Of RadioButton)(Choose(view, ext.Nodes(10)), "rdoNone_Acs").Checked = True
             [Get](Of TextBox)(Choose(view, ext.Nodes(13)), "txtValue_No").Text = "cover1"
-            ' J34 scan (file type PDF), J35 e-mail notification.
+            ' Scan (file type PDF), e-mail notification.
             Dim scan As Control = Choose(view, node.Nodes(2))
             [Get](Of ComboBox)([Get](Of Control)(scan, "contrl"), "cmbValue_No").SelectedIndex = 1
             Dim notify As Control = Choose(view, node.Nodes(3))
@@ -190,12 +190,12 @@ Public Class Part006ApplicationTests
             Choose(view, Tree(view).Nodes(0))
             Assert.EndsWith(" *", node.Text)
 
-            ' J38 Write, then the printer holds what was written (J6 again).
+            ' Write, then the printer holds what was written, read as Open Device reads it.
             view.btnWrite_AcsD_Click(view, EventArgs.Empty)
             Assert.Empty(d.Texts)
             Assert.DoesNotContain(" *", node.Text)
         End Using
-        ' J39 Close drops the admin password that was not to be saved.
+        ' Close drops the admin password that was not to be saved.
         view.Close()
         Assert.Equal("", devId.DeviceOperator.Password)
 
@@ -256,7 +256,7 @@ Public Class Part006ApplicationTests
         AddApplication(view, "First", {0})
         Dim apps As ApplicationList = [Get](Of ApplicationList)(view, "appList")
 
-        ' J36 writes the list as File > Save File does; J24 empties the slot after asking, by the
+        ' Save writes the list as File > Save File does; Clear empties the slot after asking, by the
         ' root panel's Clear button, which a used slot shows in place of Add.
         Dim file As String = Path.Combine(Path.GetTempPath(), "Part006Apps.xml")
         XmlSerializeUtility.Save(file, apps)
@@ -272,12 +272,12 @@ Public Class Part006ApplicationTests
         Assert.Equal("01 ", AppNode(view, 0).Text)
         Assert.Equal(0, AppNode(view, 0).Nodes.Count)
 
-        ' J37 reads the file back into the window.
+        ' Import reads the file back into the window.
         [Call](view, "importApplicationList", XmlSerializeUtility.Load(file, GetType(ApplicationList)))
         Assert.StartsWith("01 First", AppNode(view, 0).Text)
         Assert.Equal("First", apps(0).Name)
 
-        ' J25 moves the selected application one slot down and back up, indexes following.
+        ' Down and Up move the selected application one slot down and back up, indexes following.
         Choose(view, AppNode(view, 0))
         [Call](view, "mnuDown_Click", view, EventArgs.Empty)
         Assert.Equal("First", apps(1).Name)
@@ -289,7 +289,7 @@ Public Class Part006ApplicationTests
         Assert.Equal("First", apps(0).Name)
         Assert.Equal(5, apps.Count)
 
-        ' Every shipped template (J23) meets Define.xml's rules with its items left as they come.
+        ' Every shipped template meets Define.xml's rules with its items left as they come.
         For t As Integer = 0 To 3
             Choose(view, AppNode(view, t + 1))
             AddApplication(view, Nothing, Nothing, t)

@@ -13,7 +13,7 @@ Imports DRADEVIO.SetupTool.View.DeviceManagement
 Imports Xunit
 
 ''' <summary>
-''' 006 device list and registration (issue 7), through the forms' own handlers on the printers of
+''' 006 device list and registration, through the forms' own handlers on the printers of
 ''' Part006DeviceDevices.xml. The per-user SystemData folder (DeviceList.xml) is the test's own
 ''' (XDG_DATA_HOME). Message boxes and the dialogs a handler opens are answered by <see cref="Dialogs"/>.
 ''' </summary>
@@ -153,10 +153,10 @@ Public Class Part006DeviceTests
             view.TargetDeviceList = list
             view.Show()
             Dim lvw As ListView = [Get](Of ListView)(view, "lvwDeviceList_No")
-            ' J4: address, model name, registered name, nickname.
+            ' The list shows address, model name, registered name, nickname.
             Assert.Equal({"127.0.0.72|Test MFP|Bravo|MFP-Bravo", "127.0.0.71|Test MFP|Alpha|MFP-Alpha"},
                          lvw.Items.Cast(Of ListViewItem)().Select(Function(i) String.Join("|", i.SubItems.Cast(Of ListViewItem.ListViewSubItem)().Select(Function(s) s.Text))).ToArray())
-            ' J5: a column click sorts by it, a second click reverses.
+            ' A column click sorts by it, a second click reverses.
             [Call](view, "lvwDeviceList_No_ColumnClick", lvw, New ColumnClickEventArgs(2))
             Assert.Equal({"Alpha", "Bravo"}, Rows(lvw, 2))
             [Call](view, "lvwDeviceList_No_ColumnClick", lvw, New ColumnClickEventArgs(2))
@@ -188,7 +188,7 @@ Public Class Part006DeviceTests
             Dim view As New DeviceSelectView With {.ResourceManager = resMan, .TargetDeviceList = list, .MdiParent = host}
             view.Show()
             [Get](Of ListView)(view, "lvwDeviceList_No").Items(0).Selected = True
-            ' J6: Open Device reads the printer's slots 1 to 5 into the application window.
+            ' Open Device reads the printer's slots 1 to 5 into the application window.
             [Call](view, "navigateOpenDeivce", view, EventArgs.Empty)
             Dim appView As ApplicationView = host.MdiChildren.OfType(Of ApplicationView)().Single()
             Assert.Equal({"01", "02 Walkup", "03", "04", "05"}, appView.trvApplication_No.Nodes(0).Nodes.Cast(Of TreeNode)().Select(Function(n) n.Text.Trim()).ToArray())
@@ -230,10 +230,10 @@ Public Class Part006DeviceTests
         list.Add(NewId("127.0.0.72", "Bravo", "m2"))
         Dim view As DeviceRegistView = OpenRegistration(list)
         Dim lvw As ListView = [Get](Of ListView)(view, "lvwDeviceList_No")
-        ' J8: the registered devices are listed.
+        ' The registered devices are listed.
         Assert.Equal({"127.0.0.71", "127.0.0.72"}, Rows(lvw, 0))
 
-        ' J14: Edit opens the editor on the selected row; OK rewrites DeviceList.xml.
+        ' Edit opens the editor on the selected row; OK rewrites DeviceList.xml.
         lvw.Items(0).Selected = True
         Using d As New Dialogs(view)
             d.OnForm = Sub(f)
@@ -245,7 +245,7 @@ Public Class Part006DeviceTests
         End Using
         Assert.Equal({"Reception", "Bravo"}, LoadDeviceList().Cast(Of DeviceId)().Select(Function(i) i.RegistName).ToArray())
 
-        ' J15: Delete asks first; No keeps the device, Yes removes it from the file.
+        ' Delete asks first; No keeps the device, Yes removes it from the file.
         lvw.Items(0).Selected = False
         lvw.Items(1).Selected = True
         Using d As New Dialogs(view)
@@ -269,7 +269,7 @@ Public Class Part006DeviceTests
         Dim list As New DeviceIdList
         Dim view As DeviceRegistView = OpenRegistration(list)
         Dim found As String() = Nothing
-        ' J9: the search runs on opening; Select marks the highlighted rows, OK registers them.
+        ' The search runs on opening; Select marks the highlighted rows, OK registers them.
         Dim pick As Func(Of String, Action(Of Form)) =
             Function(address) Sub(f)
                                   If Not TypeOf f Is DeviceSearchView Then Return
@@ -313,7 +313,7 @@ Public Class Part006DeviceTests
         Dim view As DeviceRegistView = OpenRegistration(New DeviceIdList)
         Dim found As String() = Nothing
         Dim fileName As String = Nothing
-        ' J10: Search range, delete the default range and add IPv4 unicast 127.0.0.72 to .73;
+        ' Search range: delete the default range and add IPv4 unicast 127.0.0.72 to .73;
         ' closing saves; Search again (Yes) searches the new range. Steps that open a modal window
         ' are posted, so the next window is handled when it shows.
         Using d As New Dialogs(view)
@@ -369,12 +369,12 @@ Public Class Part006DeviceTests
             d.OnForm = Sub(f)
                            Type(f, "txtAddress_No", "127.0.0.71")
                            Type(f, "txtRegiName_No", "Front desk")
-                           ' J12: a wrong admin password, then the right one.
+                           ' A wrong admin password, then the right one.
                            Type(f, "txtPass_No", "wrong")
                            Click(f, "btnConnect_Acs")
                            Type(f, "txtPass_No", "7171")
                            Click(f, "btnConnect_Acs")
-                           ' J11: a confirmation that differs is refused; the save box keeps the password.
+                           ' A confirmation that differs is refused; the save box keeps the password.
                            Type(f, "txtPassCheck_No", "7170")
                            [Get](Of CheckBox)(f, "chkPassSave_Acs").Checked = True
                            Click(f, "btnOk_Acs")
@@ -385,7 +385,7 @@ Public Class Part006DeviceTests
         End Using
         Assert.Equal({Message("Error.Password"), Message("Information.ConnectSuccess"), Message("Error.Password")}, texts)
 
-        ' J7: stored encrypted in DeviceList.xml, read back decrypted.
+        ' The password is stored encrypted in DeviceList.xml, read back decrypted.
         Dim saved As DeviceId = LoadDeviceList()(0)
         Assert.Equal("Front desk", saved.RegistName)
         Assert.True(saved.IsDevicePasswordSave)
@@ -448,7 +448,7 @@ Public Class Part006DeviceTests
                 AddHandler view.Paint, Sub()
                                            If thrown Then Return
                                            thrown = True
-                                           Throw New ApplicationException("Part006 J44")
+                                           Throw New ApplicationException("Part006 error log")
                                        End Sub
                 AddHandler view.Shown, Sub()
                                            safety.Start()
@@ -458,7 +458,7 @@ Public Class Part006DeviceTests
                 safety.Dispose()
                 Assert.Equal({Message("ApplicationError")}, d.Texts)
             End Using
-            Assert.Contains("Part006 J44", File.ReadAllText(Path.Combine(logs, "Error.log")))
+            Assert.Contains("Part006 error log", File.ReadAllText(Path.Combine(logs, "Error.log")))
         Finally
             view.Dispose()
             If ownsLogs AndAlso Directory.Exists(logs) Then Directory.Delete(logs, True)

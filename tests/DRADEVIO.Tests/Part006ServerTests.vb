@@ -118,7 +118,7 @@ Public MustInherit Class Part006UiTestBase
 End Class
 
 ''' <summary>
-''' J16-J19, the RightFax server list (ServerListView, ServerSettingView) through the forms' own code,
+''' The RightFax server list (ServerListView, ServerSettingView) through the forms' own code,
 ''' and RightFaxClient against a local FTP server.
 ''' </summary>
 <Collection("SimulatedDevices")>

@@ -8,7 +8,7 @@ Imports DRADEVIO.SetupTool.View
 Imports Xunit
 
 ''' <summary>
-''' 006 start (issue 6): SetupToolApplication.Execute up to the main window, the missing Define.xml
+''' 006 start: SetupToolApplication.Execute up to the main window, the missing Define.xml
 ''' branch and the string table. The per-user SystemData folder is the test's own (XDG_DATA_HOME);
 ''' Execute copies from the SystemData folder beside the running program, which for the tests is
 ''' the test host's folder, so the test puts its own there for the time of the test.

@@ -9,7 +9,7 @@ Imports DRADEVIO.SetupTool.View.Wizard.PhoneBookWizard
 Imports Xunit
 
 ''' <summary>
-''' J40 and J41: the log management and phonebook wizards, step by step through the wizard engine,
+''' The log management and phonebook wizards, step by step through the wizard engine,
 ''' against a local FTP server and (phonebook) a simulated printer of Part006WizardDevices.xml.
 ''' </summary>
 <Collection("SimulatedDevices")>
