@@ -39,44 +39,44 @@ Partial Public Class StandardModel
     ''' them) returns without throwing.
     ''' </summary>
     Friend Sub errorHandler(ByVal errCode As Integer)
-        If errCode <> 0 Then
+        If errCode <> eComErrorCode.Success Then
             throwError(errCode, errorMessage(errCode))
         End If
     End Sub
 
     Friend Shared Sub throwError(ByVal errCode As Integer, ByVal message As String)
         Select Case errCode
-            Case 5
+            Case eComErrorCode.Connection
                 Throw New DeviceConnectException(message)
-            Case 3
+            Case eComErrorCode.Timeout
                 Throw New DeviceConnectTimeOutException(message)
-            Case 4
+            Case eComErrorCode.Parameter
                 Throw New InvalidConnectParameterException(message)
-            Case 10
+            Case eComErrorCode.OpenApi
                 Throw New OpenApi.OpenApiException(message)
-            Case 15
+            Case eComErrorCode.OpenApiInfo
                 Throw New OpenApi.OpenApiAccessFailureException(message)
-            Case 13
+            Case eComErrorCode.DeviceInfo
                 Throw New DeviceInformationAccessFailureException(message)
-            Case 14
+            Case eComErrorCode.AuthSetting
                 Throw New DeviceAuthenticationFailureException(message)
-            Case 23
+            Case eComErrorCode.PasswordError
                 Throw New PasswordErrorException(message)
-            Case 2
+            Case eComErrorCode.NotSupport
                 Throw New OpenApi.OpenApiNotSupportException(message)
-            Case 40
+            Case eComErrorCode.NotLogin
                 Throw New NotLoginException(message)
-            Case 20
+            Case eComErrorCode.AlreadyLogin
                 Throw New AlreadyLoginException(message)
-            Case 38
+            Case eComErrorCode.NotNeedUserCertification
                 Throw New NotNeedUserCertificationException(message)
-            Case 39
+            Case eComErrorCode.NotNeedAccountCertification
                 Throw New NotNeedAccountCertificationException(message)
-            Case 26
+            Case eComErrorCode.InvalidWsdl
                 Throw New SetupDialogs.InvalidWsdlException(message)
-            Case 27
+            Case eComErrorCode.InvalidXml
                 Throw New SetupDialogs.InvalidXmlException(message)
-            Case 44
+            Case eComErrorCode.InvalidIpAddress
                 Throw New InvalidIpAddressException(message)
         End Select
     End Sub
@@ -99,7 +99,7 @@ Partial Public Class StandardModel
     Friend Sub setErrInfo(ByVal ret As OpenApiPh3ResultBase, ByVal errCode As Integer)
         Dim lastErr As New OpenApiLastErrorResult
         ret.SdkErrorCode = errCode
-        If errCode <> 0 Then
+        If errCode <> eComErrorCode.Success Then
             lastErr.Description = getLastOpenApiErrorDetails()
         End If
         ret.LastOpenApiError = lastErr
