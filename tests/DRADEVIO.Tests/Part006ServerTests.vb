@@ -134,7 +134,7 @@ Public Class Part006ServerTests
 
         Dim client As New RightFaxClient(server)
         Assert.True(client.Login())
-        Assert.True(client.flag_bool)
+        Assert.True(client.IsConnected)
         client.ChangeDirectory("NIF")
         client.SetBinaryMode(True)
         ' The list ends with the empty rest after the last line break, as its callers expect.

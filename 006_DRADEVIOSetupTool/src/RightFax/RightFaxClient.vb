@@ -80,12 +80,6 @@ Public Class RightFaxClient
         End Get
     End Property
 
-    Public ReadOnly Property flag_bool() As Boolean
-        Get
-            Return IsConnected
-        End Get
-    End Property
-
     Private Function createRequest(ByVal name As String, ByVal method As String) As FtpWebRequest
         Dim parts As New List(Of String)
         parts.Add(server.DataTxAddress.Trim("/"c))

@@ -136,7 +136,7 @@ Namespace View.ApplicationSetting
                 Return False
 
             Finally
-                If client.flag_bool Then
+                If client.IsConnected Then
                     client.CloseConnection()
                 End If
             End Try

@@ -220,7 +220,7 @@ Public Class SelectDevicePanel
         Finally
 
             '後処理
-            If rightFaxClient.flag_bool Then
+            If rightFaxClient.IsConnected Then
                 rightFaxClient.CloseConnection()
 
             End If

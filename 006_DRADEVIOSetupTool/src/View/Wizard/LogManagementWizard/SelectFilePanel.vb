@@ -250,7 +250,7 @@ Public Class SelectFilePanel
         Finally
 
             '後処理
-            If rightFaxClient.flag_bool Then
+            If rightFaxClient.IsConnected Then
                 rightFaxClient.CloseConnection()
 
             End If
@@ -336,7 +336,7 @@ Public Class SelectFilePanel
         Finally
 
             '後処理
-            If rightFaxClient.flag_bool Then
+            If rightFaxClient.IsConnected Then
                 rightFaxClient.CloseConnection()
 
             End If
