@@ -1782,7 +1782,7 @@ Namespace View
             Dim info As NodeInformation = CType(node.Tag, NodeInformation)
             Dim text As String = info.NodeText
             If info.NodeType = FunctionGroupType.Application Then
-                text = (info.ParentApplicationIndex + 1).ToString("00") & " " & CType(appList(info.ParentApplicationIndex), ApplicationBasicInformation).Name
+                text = (info.ParentApplicationIndex + 1).ToString("00") & " " & appList(info.ParentApplicationIndex).Name
             End If
             Select Case state
                 Case DataStateTypes.ErrorDataExist
@@ -1821,7 +1821,7 @@ Namespace View
                 Return
             End If
             Dim info As NodeInformation = CType(node.Tag, NodeInformation)
-            CType(appList(info.ParentApplicationIndex), ApplicationBasicInformation).Name = e.ApplicationName
+            appList(info.ParentApplicationIndex).Name = e.ApplicationName
             updateNodeTextState(node, info.NodeStatus)
         End Sub
 

@@ -63,9 +63,9 @@ Public Class DeviceInformationPanel
         Dim item As DRADEVIO.SetupTool.Device.Applications.DefaultApplicationInformation
         cmbDefault_No.Items.Clear()
         For i As Integer = 0 To appList.Count - 1
-            If Not CType(appList.Item(i), ApplicationBasicInformation).IsBlank Then
+            If Not appList.Item(i).IsBlank Then
                 item = New DRADEVIO.SetupTool.Device.Applications.DefaultApplicationInformation
-                item.ItemText = (i + 1).ToString("00") & " " & CType(appList.Item(i), ApplicationBasicInformation).Name
+                item.ItemText = (i + 1).ToString("00") & " " & appList.Item(i).Name
                 item.IndexInApplicationList = i
                 cmbDefault_No.Items.Add(item)
                 If i = appList.DefaultIndex Then
