@@ -33,7 +33,10 @@ Public Class FtpServer
     End Function
 
     Protected Overrides Function equalImple(ByVal server As ServerInformationBase) As Boolean
-        ' Throws InvalidCastException if server is not an FtpServer.
+        ' Returns False if server is not an FtpServer.
+        If Not TypeOf server Is FtpServer Then
+            Return False
+        End If
         With CType(server, FtpServer)
             If Not MyBase.equalImple(server) Then
                 Return False
