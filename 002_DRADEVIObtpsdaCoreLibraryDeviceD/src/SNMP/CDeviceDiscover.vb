@@ -206,8 +206,8 @@ Namespace SNMP
 
 		Public Sub CancelSearch()
 
+			m_Canceled = True
 			If Not m_Sdk2Snmp Is Nothing AndAlso Me.m_Sdk2Snmp.IsBroadcastRunning Then
-				m_Canceled = True
 				Me.m_Sdk2Snmp.BroadcastCancel()
 			End If
 		End Sub
