@@ -132,8 +132,7 @@ namespace DRADEVIO.OpenAPISDK.BaseLayer.Discovery
                 { "1.3.6.1.4.1.18334.1.1.2.1.5.7.1.1.1.3.1", dev.IPAddress },
             };
             string value;
-            // A scalar asked for without its ".0" instance gets the instance's value.
-            if (mib.TryGetValue(oid, out value) || mib.TryGetValue(oid + ".0", out value)) return value;
+            if (mib.TryGetValue(oid, out value)) return value;
             return null;
         }
     }

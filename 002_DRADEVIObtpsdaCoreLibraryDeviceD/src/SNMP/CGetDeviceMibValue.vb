@@ -7,7 +7,7 @@ Namespace SNMP
 	''' </summary>
 	Public Class CGetDeviceMibValue
 
-		Private Const OID_SYSOID As String = "1.3.6.1.2.1.1.2"
+		Private Const OID_SYSOID As String = "1.3.6.1.2.1.1.2.0"
 		Private Const OID_SYSNAME As String = "1.3.6.1.2.1.1.5.0"
 		Private Const OID_SYSLOCATION As String = "1.3.6.1.2.1.1.6.0"
 		Private Const OID_SYSDESCR As String = "1.3.6.1.2.1.1.1.0"
@@ -67,8 +67,8 @@ Namespace SNMP
 
 			Dim community As String = m_SnmpSetting.CommunityName
 
-			' Only these five reads switch to the v3 user and context. The reads after the MAC
-			' conversion always use the community name.
+			' These five reads switch to the v3 user and context here. The reads after the MAC
+			' conversion make the same choice through readOid.
 			If m_SnmpSetting.IsSnmpV3 Then
 				Dim strUser As String = m_SnmpSetting.DiscoveryUserName
 				Dim strContext As String = m_SnmpSetting.ContextName
@@ -92,16 +92,16 @@ Namespace SNMP
 				m_SnmpDevice.MacAddress = m_SnmpDevice.MacAddress.Replace("."c, ":"c)
 			End If
 
-			m_SnmpDevice.IpV4Address = Me.m_Sdk2Snmp.PingCheckOids(m_SnmpDevice.SearchedAddress, community, OID_IPV4)
-			m_SnmpDevice.SmbHostName = Me.m_Sdk2Snmp.PingCheckOids(m_SnmpDevice.SearchedAddress, community, OID_SMBHOSTNAME)
-			m_SnmpDevice.IPv6Global = Me.m_Sdk2Snmp.PingCheckOids(m_SnmpDevice.SearchedAddress, community, OID_IPV6GLOBAL)
-			m_SnmpDevice.IPv6Local = Me.m_Sdk2Snmp.PingCheckOids(m_SnmpDevice.SearchedAddress, community, OID_IPV6LOCAL)
-			m_SnmpDevice.OpenApiUri = Me.m_Sdk2Snmp.PingCheckOids(m_SnmpDevice.SearchedAddress, community, OID_OAPURI)
-			m_SnmpDevice.OpenApiSslUri = Me.m_Sdk2Snmp.PingCheckOids(m_SnmpDevice.SearchedAddress, community, OID_OAPSSLURI)
+			m_SnmpDevice.IpV4Address = Me.readOid(OID_IPV4)
+			m_SnmpDevice.SmbHostName = Me.readOid(OID_SMBHOSTNAME)
+			m_SnmpDevice.IPv6Global = Me.readOid(OID_IPV6GLOBAL)
+			m_SnmpDevice.IPv6Local = Me.readOid(OID_IPV6LOCAL)
+			m_SnmpDevice.OpenApiUri = Me.readOid(OID_OAPURI)
+			m_SnmpDevice.OpenApiSslUri = Me.readOid(OID_OAPSSLURI)
 
 			' Host and domain are read separately and joined by setDnsHostName.
-			Dim dnsHostName As String = Me.m_Sdk2Snmp.PingCheckOids(m_SnmpDevice.SearchedAddress, community, OID_DNSHOSTNAME)
-			Dim dnsDomainName As String = Me.m_Sdk2Snmp.PingCheckOids(m_SnmpDevice.SearchedAddress, community, OID_DNSDOMAINNAME)
+			Dim dnsHostName As String = Me.readOid(OID_DNSHOSTNAME)
+			Dim dnsDomainName As String = Me.readOid(OID_DNSDOMAINNAME)
 
 			Me.setDnsHostName(m_SnmpDevice, dnsHostName, dnsDomainName)
 
@@ -111,6 +111,13 @@ Namespace SNMP
 			' Handlers receive the same device object the caller passed in, now filled.
 			RaiseEvent OnGetMibValue(Me, e)
 		End Sub
+
+		Private Function readOid(ByVal oid As String) As String
+			If m_SnmpSetting.IsSnmpV3 Then
+				Return Me.m_Sdk2Snmp.PingCheckOids(m_SnmpDevice.SearchedAddress, m_SnmpSetting.DiscoveryUserName, m_SnmpSetting.ContextName, oid)
+			End If
+			Return Me.m_Sdk2Snmp.PingCheckOids(m_SnmpDevice.SearchedAddress, m_SnmpSetting.CommunityName, oid)
+		End Function
 
 		Private Sub setDnsHostName(ByVal oSnmpDevice As CSnmpDevice, ByVal sDnsHostName As String, ByVal sDnsDomainName As String)
 			' The dot is added only when both parts are present. "prn01" and "example.local" give
