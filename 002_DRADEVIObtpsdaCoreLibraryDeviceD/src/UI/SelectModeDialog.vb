@@ -32,7 +32,7 @@ Public Class SelectModeDialog
 
 #Region "リンクラベルイベント"
     Private Sub lnkHelp_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lnkHelp.LinkClicked
-        Me.HelpProvider1.Dispose()
+        Me.OnHelpRequested(New HelpEventArgs(Control.MousePosition))
     End Sub
 #End Region
 
