@@ -55,7 +55,7 @@ Namespace UI
         ''' <summary>
         ''' Runs on every close, including the title-bar close, so the list is saved however the
         ''' dialog is dismissed. After the close button it runs a second time, since that handler
-        ''' has already saved. Any exception is swallowed, so a failed save never cancels the close.
+        ''' has already saved. A failed save is reported to the user but never cancels the close.
         ''' </summary>
         Private Sub SettingList_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
             Try
@@ -65,7 +65,8 @@ Namespace UI
                 Me.DialogResult = System.Windows.Forms.DialogResult.OK
 
             Catch ex As Exception
-
+                Me.DialogResult = System.Windows.Forms.DialogResult.Cancel
+                MessageBox.Show(ex.Message, Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         End Sub
 
@@ -384,7 +385,7 @@ Namespace UI
         End Sub
 
         Private Sub lnkHelp_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lnkHelp.LinkClicked
-            HelpProvider1.Dispose()
+            Me.OnHelpRequested(New HelpEventArgs(Control.MousePosition))
         End Sub
 
 
