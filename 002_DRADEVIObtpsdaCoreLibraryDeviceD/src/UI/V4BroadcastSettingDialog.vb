@@ -213,7 +213,7 @@ Public Class V4BroadcastSettingDialog
 #End Region
 
     Private Sub lnkHelp_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lnkHelp.LinkClicked
-        Me.HelpProvider1.Dispose()
+        Me.OnHelpRequested(New HelpEventArgs(Control.MousePosition))
     End Sub
 
 End Class
