@@ -323,7 +323,7 @@ Public Class V4UnicastSettingDialog
     End Function
 
     Private Sub lnkHelp_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lnkHelp.LinkClicked
-        Me.HelpProvider1.Dispose()
+        Me.OnHelpRequested(New HelpEventArgs(Control.MousePosition))
     End Sub
 End Class
 End Namespace
