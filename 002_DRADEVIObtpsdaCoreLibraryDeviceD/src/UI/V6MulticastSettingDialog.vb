@@ -213,7 +213,7 @@ Public Class V6MulticastSettingDialog
 #End Region
 
     Private Sub lnkHelp_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lnkHelp.LinkClicked
-        HelpProvider1.Dispose()
+        Me.OnHelpRequested(New HelpEventArgs(Control.MousePosition))
     End Sub
 End Class
 End Namespace
