@@ -44,9 +44,9 @@ Partial Public Class WeltarelBaseForm
         If Not firstAct Then
             RaiseEvent FirstActivate(Me, e)
             firstAct = True
-
-            MyBase.OnActivated(e)
         End If
+
+        MyBase.OnActivated(e)
     End Sub
 
     Protected Overrides Sub OnKeyDown(ByVal e As System.Windows.Forms.KeyEventArgs)
@@ -202,7 +202,7 @@ Partial Public Class WeltarelBaseForm
     Private Function showMessage(ByVal id As String, ByVal msg As String, ByVal buttons As MessageBoxButtons, ByVal icon As MessageBoxIcon) As DialogResult
 
         Dim key As String = ROOT_NAME_SPACE & ".Message." & id
-        Return MessageBox.Show(myResMan.GetString(key), "Setup Utility for RightFax", buttons, icon)
+        Return MessageBox.Show(myResMan.GetString(key, msg), "Setup Utility for RightFax", buttons, icon)
 
     End Function
 
