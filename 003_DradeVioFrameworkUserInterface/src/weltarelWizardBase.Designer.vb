@@ -109,8 +109,8 @@ Partial Public Class WeltarelWizardBase
         '
         'HelpProvider1
         '
-        Me.HelpProvider1.HelpNamespace = "C:\Documents and Settings\user1\My Documents\DradeVio\SetupToolProt(B)\bin\Ad" & _
-        "minToolHelp.chm"
+        Me.HelpProvider1.HelpNamespace = System.IO.Path.Combine(System.Windows.Forms.Application.StartupPath, _
+        "AdminToolHelp.chm")
         '
         'WeltarelWizardBase
         '
