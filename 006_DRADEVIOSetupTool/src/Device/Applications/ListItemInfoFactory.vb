@@ -28,8 +28,8 @@ Namespace Device.Applications
         Public Function GetNotifyEventString(ByVal notifyInfo As RightFaxNotification.NotificationInformationList) As Hashtable
 
             Dim itemList As New NotifyItemInforList
-            ' getNotifyValueString throws if two notifications share a timing, so this call fails
-            ' the same way.
+            ' getNotifyValueString keeps one entry per timing; a later notification with the same
+            ' timing replaces the earlier one.
             Dim valueList As Hashtable = Me.getNotifyValueString(notifyInfo)
 
             Dim itemInfo As NotifyItemInformation
@@ -118,39 +118,39 @@ Namespace Device.Applications
             Dim sucessful As String = resLoader.GetString(Me.GetType.Namespace & ".NotifyItem.Success")
             Dim always As String = resLoader.GetString(Me.GetType.Namespace & ".NotifyItem.Always")
 
-            ' Hashtable.Add throws ArgumentException on a repeated key, so each timing may appear
-            ' only once across the whole list, whatever its type. A Nothing entry fails the type
+            ' Each timing is kept once; a later notification with the same timing, whatever its
+            ' type, replaces the earlier entry. A Nothing entry fails the type
             ' checks and then throws NullReferenceException on Timing.
             For i As Integer = 0 To notifyInfo.Count - 1
                 If TypeOf notifyInfo.Item(i) Is RightFaxNotification.PrintNotification Then
                     Select Case notifyInfo.Item(i).Timing
                         Case RightFaxNotification.NotificationTimings.ErrorOnly
-                            returnList.Add(timing, 0)
+                            returnList(timing) = 0
                         Case RightFaxNotification.NotificationTimings.Successful
-                            returnList.Add(sucessful, 0)
+                            returnList(sucessful) = 0
                         Case RightFaxNotification.NotificationTimings.Always
-                            returnList.Add(always, 0)
+                            returnList(always) = 0
                         Case Else
                     End Select
 
                 ElseIf TypeOf notifyInfo.Item(i) Is RightFaxNotification.EmailNotification Then
                     Select Case notifyInfo.Item(i).Timing
                         Case RightFaxNotification.NotificationTimings.ErrorOnly
-                            returnList.Add(timing, 1)
+                            returnList(timing) = 1
                         Case RightFaxNotification.NotificationTimings.Successful
-                            returnList.Add(sucessful, 1)
+                            returnList(sucessful) = 1
                         Case RightFaxNotification.NotificationTimings.Always
-                            returnList.Add(always, 1)
+                            returnList(always) = 1
                         Case Else
                     End Select
                 Else
                     Select Case notifyInfo.Item(i).Timing
                         Case RightFaxNotification.NotificationTimings.ErrorOnly
-                            returnList.Add(timing, 2)
+                            returnList(timing) = 2
                         Case RightFaxNotification.NotificationTimings.Successful
-                            returnList.Add(sucessful, 2)
+                            returnList(sucessful) = 2
                         Case RightFaxNotification.NotificationTimings.Always
-                            returnList.Add(always, 2)
+                            returnList(always) = 2
                         Case Else
                     End Select
                 End If
