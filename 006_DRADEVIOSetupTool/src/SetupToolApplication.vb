@@ -65,6 +65,7 @@ Public Class SetupToolApplication
       ' Without the key the thread keeps its default culture.
       If (regCulture IsNot Nothing) Then
          Dim lcid As Integer = Convert.ToInt32(regCulture.GetValue("Culture"))
+         regCulture.Close()
          Dim culture As System.Globalization.CultureInfo
          culture = New System.Globalization.CultureInfo(lcid)
          ' Set before the resource manager and forms are created so that resources and formatting
