@@ -164,10 +164,10 @@ Namespace Test
         Private Sub EnumNetworkAdapters()
             ' Win32_NetworkAdapterConfiguration also lists entries that have no hardware address.
             ' The MACAddress filter drops them before the IPEnabled test.
-            Dim nics As New System.Management.ManagementObjectSearcher("SELECT * FROM Win32_NetworkAdapterConfiguration WHERE MACAddress is not null")
+            Using nics As New System.Management.ManagementObjectSearcher("SELECT * FROM Win32_NetworkAdapterConfiguration WHERE MACAddress is not null")
             ' Without an explicit scope, the searcher queries the local root\cimv2 namespace. The
             ' work is done when the collection is enumerated below.
-            Dim moc As System.Management.ManagementObjectCollection = nics.Get()
+            Using moc As System.Management.ManagementObjectCollection = nics.Get()
             Dim mo As System.Management.ManagementObject
 
             For Each mo In moc
@@ -186,6 +186,8 @@ Namespace Test
                     Next
                 End If
             Next
+            End Using
+            End Using
 
         End Sub
 
