@@ -67,13 +67,13 @@ Public Class PrintNotificationPanel
         ' Port and Queue share one container, so this one handler also covers Queue being picked:
         ' Port unchecked means Queue is checked.
         If Me.rdoPort_Acs.Checked Then
-            txtPort_No.Enabled = True
-            lblPort.Enabled = True
+            txtPort_No.Enabled = Me.chkPrint_Acs.Checked
+            lblPort.Enabled = Me.chkPrint_Acs.Checked
             txtQue_No.Enabled = False
         Else
             txtPort_No.Enabled = False
             lblPort.Enabled = False
-            txtQue_No.Enabled = True
+            txtQue_No.Enabled = Me.chkPrint_Acs.Checked
         End If
     End Sub
 
