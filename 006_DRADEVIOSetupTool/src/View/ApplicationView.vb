@@ -1201,9 +1201,9 @@ Namespace View
                         For j = 0 To .RightFaxNotifications.Count - 1
                             With .RightFaxNotifications.Item(j)
                                 If Not .DataStatus = DataStatusTypes.invalid Then
-                                    ' When the initial application had no notifications, every
-                                    ' notification that is not invalid is marked update.
-                                    If initApplist.Item(i).RightFaxNotifications.Count > 0 AndAlso _
+                                    ' A notification that the initial application lacks, and that is
+                                    ' not invalid, is marked update.
+                                    If initApplist.Item(i).RightFaxNotifications.Count > j AndAlso _
                                             .Equals(initApplist.Item(i).RightFaxNotifications.Item(j)) Then
                                         .DataStatus = DataStatusTypes.crean
                                     Else
