@@ -120,8 +120,11 @@ Public Class DeviceRegistView
                 ' in-memory list keeps decoded passwords. Without the decode step, encoded values
                 ' would stay in use.
                 encodingDevicePassword(devList)
-                Utilities.XmlSerializeUtility.Save(Me.DeviceListFileName, devList)
-                decodingDevicePassowrd(devList)
+                Try
+                    Utilities.XmlSerializeUtility.Save(Me.DeviceListFileName, devList)
+                Finally
+                    decodingDevicePassowrd(devList)
+                End Try
 
                 Me.SetDeviceListView(devList)
                 isUpDate = True
@@ -168,8 +171,11 @@ Public Class DeviceRegistView
     Private Sub saveDeviceListToFile()
 
         encodingDevicePassword(devList)
-        Utilities.XmlSerializeUtility.Save(Me.DeviceListFileName, devList)
-        decodingDevicePassowrd(devList)
+        Try
+            Utilities.XmlSerializeUtility.Save(Me.DeviceListFileName, devList)
+        Finally
+            decodingDevicePassowrd(devList)
+        End Try
 
     End Sub
 
