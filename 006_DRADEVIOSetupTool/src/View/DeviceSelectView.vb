@@ -549,7 +549,9 @@ Public Class DeviceSelectView
             End With
             sw.WriteLine(sb.ToString())
         Finally
-            sw.Close()
+            If sw IsNot Nothing Then
+                sw.Close()
+            End If
         End Try
 
         ' The application exits only when the user answers OK. Otherwise it keeps running after
