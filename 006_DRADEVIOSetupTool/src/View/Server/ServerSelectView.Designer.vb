@@ -5,8 +5,10 @@ Partial Class ServerSelectView
 
     'Form は Dispose をオーバーライドして、コンポーネント一覧をクリーンアップします。
     Protected Overrides Sub Dispose(ByVal disposing As Boolean)
-        If disposing AndAlso components IsNot Nothing Then
+        If disposing Then
             RemoveHandler Application.Idle, AddressOf myIdle
+        End If
+        If disposing AndAlso components IsNot Nothing Then
             components.Dispose()
         End If
         MyBase.Dispose(disposing)
