@@ -164,9 +164,9 @@ Public Class SelectDestination
                 .Append(",")
                 .Append("""" & m.Id & """")
                 .Append(",")
-                .Append("""" & m.Name & """")
+                .Append("""" & Microsoft.VisualBasic.Strings.Replace(m.Name, """", """""") & """")
                 .Append(",")
-                .Append("""" & m.Address & """")
+                .Append("""" & Microsoft.VisualBasic.Strings.Replace(m.Address, """", """""") & """")
                 .Append(Constants.vbCrLf)
             End With
         Next
