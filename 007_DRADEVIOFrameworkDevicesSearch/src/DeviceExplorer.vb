@@ -103,8 +103,8 @@ Public Class DeviceExplorer
     ''' </summary>
     Private isImmediatery As Boolean = False
     ''' <summary>
-    ''' The flag is True from the start of Search until a callback reports SearchEnd, and while
-    ''' it is True further Search calls return at once.
+    ''' The flag is True from the start of Search until a callback reports SearchEnd or Search
+    ''' throws, and while it is True further Search calls return at once.
     ''' </summary>
     Private isSearching As Boolean = False
 
@@ -206,8 +206,8 @@ Public Class DeviceExplorer
         '　SearchMethodが実行されてもException.EX_DEV_SEARCHが返却されないよう、処理を行っています
 
         If arg.SearchEnd Then
-            ' The flag is cleared only here, so if no SearchEnd notice arrives every later
-            ' Search call returns without searching.
+            ' Apart from a Search that throws, the flag is cleared only here, so if no SearchEnd
+            ' notice arrives every later Search call returns without searching.
             isSearching = False
         End If
 
@@ -225,135 +225,141 @@ Public Class DeviceExplorer
             Exit Sub
         Else
             ' The flag is set before the conditions are checked, and an exception thrown later
-            ' in this method leaves it True, since only a SearchEnd callback clears it.
+            ' in this method clears it again before leaving.
             Me.isSearching = True
         End If
 
-        'エラーコード ※ if DISCOVER_CALLBACK is 1, Not use return code
-        Dim ret_errCode As Integer = 0
+        Try
 
-        'コンフィグレーション用アクセス情報(ポート番号を含む)
-        Dim sdkInfo As cDiscoveryDeviceInfIPData
+            'エラーコード ※ if DISCOVER_CALLBACK is 1, Not use return code
+            Dim ret_errCode As Integer = 0
 
-        'フィルタの条件、オブジェクトがnothingか否かで使用の有無を判断
-        Dim filter_condition As FilteringCondition = Nothing
+            'コンフィグレーション用アクセス情報(ポート番号を含む)
+            Dim sdkInfo As cDiscoveryDeviceInfIPData
 
-        ' This counter is shared by both loops below.
-        Dim count As Integer = 0
+            'フィルタの条件、オブジェクトがnothingか否かで使用の有無を判断
+            Dim filter_condition As FilteringCondition = Nothing
 
-        ' Any ReportTiming other than Immediatery makes the callbacks raise
-        ' AllDeviceDiscovered.
-        isImmediatery = (condition.ReportTiming = DiscoverEventTypes.Immediatery)
+            ' This counter is shared by both loops below.
+            Dim count As Integer = 0
 
-        ' 検索処理に入る前に初期化処理を行っていないと、検索処理に失敗する。
-        ' OpenApiSDKv3.ocx v2.0 Rev.4035 以降とDeviceExploring.dll v1.0 Rev.550 b0038 以降を組み合わせて使用していると、
-        ' デバイスがネットワーク中に存在するにも関わらず検索結果0で終了する現象が起こる場合がある。
-        sdk = New OpenApiSDKv3.Outer.OpenApiSDKv3
-        ' Assigning a new object to the WithEvents field moves the DiscoveryCallback handler
-        ' to it, so callbacks from the previous instance are no longer handled.
-        sdk.Initialize()
+            ' Any ReportTiming other than Immediatery makes the callbacks raise
+            ' AllDeviceDiscovered.
+            isImmediatery = (condition.ReportTiming = DiscoverEventTypes.Immediatery)
 
-        ' v1Ping::：デバイスPingによるSnmp v.1通信
-        ' v1Br  ::：Broadcast によるSnmp v.1通信
-        ' v3Ping::：デバイスPingによるSnmp v.3通信
-        ' v3Br  ::：Broadcast によるSnmp v.3通信
-        Dim upnpCondition As Upnp = Nothing
-        Dim v1Broad As SnmpV1Broadcast = Nothing
-        Dim v1Ping As SnmpV1Ping = Nothing
-        Dim v3Broad As SnmpV3Broadcast = Nothing
-        Dim v3Ping As SnmpV3Ping = Nothing
+            ' 検索処理に入る前に初期化処理を行っていないと、検索処理に失敗する。
+            ' OpenApiSDKv3.ocx v2.0 Rev.4035 以降とDeviceExploring.dll v1.0 Rev.550 b0038 以降を組み合わせて使用していると、
+            ' デバイスがネットワーク中に存在するにも関わらず検索結果0で終了する現象が起こる場合がある。
+            sdk = New OpenApiSDKv3.Outer.OpenApiSDKv3
+            ' Assigning a new object to the WithEvents field moves the DiscoveryCallback handler
+            ' to it, so callbacks from the previous instance are no longer handled.
+            sdk.Initialize()
 
-        '各検索条件の設定を行う
-        For count = 0 To condition.SearchConditions.Count - 1
-            ' Each condition kind may appear only once. A second one throws
-            ' SameSearchConditionExistException before Discovery_Device_Inf is called.
-            Select Case condition.SearchConditions(count).ConditionType
-                Case SearchConditionTypes.SnmpV1Broadcast
-                    If Not IsNothing(v1Broad) Then
-                        Throw New Framework.Devices.SameSearchConditionExistException
-                    End If
-                    v1Broad = DirectCast(condition.SearchConditions(count), SnmpV1Broadcast)
-                    Me.setSnmpV1BroadcastToSdk(sdkInfo, v1Broad)
+            ' v1Ping::：デバイスPingによるSnmp v.1通信
+            ' v1Br  ::：Broadcast によるSnmp v.1通信
+            ' v3Ping::：デバイスPingによるSnmp v.3通信
+            ' v3Br  ::：Broadcast によるSnmp v.3通信
+            Dim upnpCondition As Upnp = Nothing
+            Dim v1Broad As SnmpV1Broadcast = Nothing
+            Dim v1Ping As SnmpV1Ping = Nothing
+            Dim v3Broad As SnmpV3Broadcast = Nothing
+            Dim v3Ping As SnmpV3Ping = Nothing
 
-                Case SearchConditionTypes.SnmpV1Ping
-                    If Not IsNothing(v1Ping) Then
-                        Throw New Framework.Devices.SameSearchConditionExistException
-                    End If
-                    v1Ping = DirectCast(condition.SearchConditions(count), SnmpV1Ping)
-                    Me.setSnmpV1PingToSdk(sdkInfo, v1Ping)
-
-                Case SearchConditionTypes.SnmpV3Broadcast
-                    If Not IsNothing(v3Broad) Then
-                        Throw New Framework.Devices.SameSearchConditionExistException
-                    End If
-                    v3Broad = DirectCast(condition.SearchConditions(count), SnmpV3Broadcast)
-                    Me.setSnmpV3BroadcastToSdk(sdkInfo, v3Broad)
-
-                Case SearchConditionTypes.SnmpV3Ping
-                    If Not IsNothing(v3Ping) Then
-                        Throw New Framework.Devices.SameSearchConditionExistException
-                    End If
-                    v3Ping = DirectCast(condition.SearchConditions(count), SnmpV3Ping)
-                    Me.setSnmpV3PingToSdk(sdkInfo, v3Ping)
-
-                Case SearchConditionTypes.Upnp
-                    If Not IsNothing(upnpCondition) Then
-                        Throw New Framework.Devices.SameSearchConditionExistException
-                    End If
-                    upnpCondition = DirectCast(condition.SearchConditions(count), Upnp)
-                    Me.setUpnpDataToSdk(sdkInfo, upnpCondition)
-
-                Case SearchConditionTypes.Filtering
-                    If Not IsNothing(filter_condition) Then
-                        Throw New Framework.Devices.SameSearchConditionExistException
-                    End If
-                    ' The filtering condition is only recorded here and is applied after the
-                    ' loop.
-                    filter_condition = DirectCast(condition.SearchConditions(count), FilteringCondition)
-
-            End Select
-        Next
-
-        Dim changeType As Integer = 0
-
-        If Not IsNothing(filter_condition) Then
-            ' The Integer step turns DeviceCategoryTypes into EnumFiltering by numeric value.
-            changeType = filter_condition.FilteringType
-            sdkInfo.DiscoveryTarget.Filtering = CType(changeType, EnumFiltering)
-            sdkInfo.DiscoveryTarget.FilteringFlag = filter_condition.UseFilteringString
-            sdkInfo.DiscoveryTarget.FilteringString = filter_condition.FilteringString
-        End If
-
-        'コンフィグレーション情報を取得するよう指定されていない場合は、デバイス情報を取得する。
-        If condition.IsConfiguration = False Then
-            ' -1 has every bit set, so no per-condition bits are combined in this case.
-            sdkInfo.DiscoveryTarget.DiscoveryType = -1
-        Else
+            '各検索条件の設定を行う
             For count = 0 To condition.SearchConditions.Count - 1
-                ' Bits from GetDiscoveryType are ORed together, for example SnmpV1Ping with
-                ' SnmpV3Broadcast gives 1 Or 16 = 17.
-                sdkInfo.DiscoveryTarget.DiscoveryType = sdkInfo.DiscoveryTarget.DiscoveryType Or condition.SearchConditions.GetDiscoveryType(count)
+                ' Each condition kind may appear only once. A second one throws
+                ' SameSearchConditionExistException before Discovery_Device_Inf is called.
+                Select Case condition.SearchConditions(count).ConditionType
+                    Case SearchConditionTypes.SnmpV1Broadcast
+                        If Not IsNothing(v1Broad) Then
+                            Throw New Framework.Devices.SameSearchConditionExistException
+                        End If
+                        v1Broad = DirectCast(condition.SearchConditions(count), SnmpV1Broadcast)
+                        Me.setSnmpV1BroadcastToSdk(sdkInfo, v1Broad)
+
+                    Case SearchConditionTypes.SnmpV1Ping
+                        If Not IsNothing(v1Ping) Then
+                            Throw New Framework.Devices.SameSearchConditionExistException
+                        End If
+                        v1Ping = DirectCast(condition.SearchConditions(count), SnmpV1Ping)
+                        Me.setSnmpV1PingToSdk(sdkInfo, v1Ping)
+
+                    Case SearchConditionTypes.SnmpV3Broadcast
+                        If Not IsNothing(v3Broad) Then
+                            Throw New Framework.Devices.SameSearchConditionExistException
+                        End If
+                        v3Broad = DirectCast(condition.SearchConditions(count), SnmpV3Broadcast)
+                        Me.setSnmpV3BroadcastToSdk(sdkInfo, v3Broad)
+
+                    Case SearchConditionTypes.SnmpV3Ping
+                        If Not IsNothing(v3Ping) Then
+                            Throw New Framework.Devices.SameSearchConditionExistException
+                        End If
+                        v3Ping = DirectCast(condition.SearchConditions(count), SnmpV3Ping)
+                        Me.setSnmpV3PingToSdk(sdkInfo, v3Ping)
+
+                    Case SearchConditionTypes.Upnp
+                        If Not IsNothing(upnpCondition) Then
+                            Throw New Framework.Devices.SameSearchConditionExistException
+                        End If
+                        upnpCondition = DirectCast(condition.SearchConditions(count), Upnp)
+                        Me.setUpnpDataToSdk(sdkInfo, upnpCondition)
+
+                    Case SearchConditionTypes.Filtering
+                        If Not IsNothing(filter_condition) Then
+                            Throw New Framework.Devices.SameSearchConditionExistException
+                        End If
+                        ' The filtering condition is only recorded here and is applied after the
+                        ' loop.
+                        filter_condition = DirectCast(condition.SearchConditions(count), FilteringCondition)
+
+                End Select
             Next
-        End If
-        'デバイスにどのコマンドを送るかを表している
-        sdkInfo.DiscoveryTarget.DiscoveryType = sdkInfo.DiscoveryTarget.DiscoveryType + &H80000000
 
-        ' 列挙体の下位4からのビットから下位３の機種を表している
-        ' 一番上は制限される
-        Dim report As Integer = condition.ReportTiming
-        ' The conversion goes through Integer, so DiscoverEventTypes and EnumReportTiming must
-        ' share their numbering.
-        sdkInfo.ReportTiming = CType(report, EnumReportTiming)
+            Dim changeType As Integer = 0
 
-        sdkInfo.Timeout = condition.Timeout
+            If Not IsNothing(filter_condition) Then
+                ' The Integer step turns DeviceCategoryTypes into EnumFiltering by numeric value.
+                changeType = filter_condition.FilteringType
+                sdkInfo.DiscoveryTarget.Filtering = CType(changeType, EnumFiltering)
+                sdkInfo.DiscoveryTarget.FilteringFlag = filter_condition.UseFilteringString
+                sdkInfo.DiscoveryTarget.FilteringString = filter_condition.FilteringString
+            End If
 
-        'デバイスコンフィグレーション情報用の検索を実行
-        If (sdk.Discovery_Device_Inf(sdkInfo, ret_errCode) = False) Then
-            ' The exception raised by errorHandler leaves Search with isSearching still True.
-            errorHandler(ret_errCode)
-        End If
+            'コンフィグレーション情報を取得するよう指定されていない場合は、デバイス情報を取得する。
+            If condition.IsConfiguration = False Then
+                ' -1 has every bit set, so no per-condition bits are combined in this case.
+                sdkInfo.DiscoveryTarget.DiscoveryType = -1
+            Else
+                For count = 0 To condition.SearchConditions.Count - 1
+                    ' Bits from GetDiscoveryType are ORed together, for example SnmpV1Ping with
+                    ' SnmpV3Broadcast gives 1 Or 16 = 17.
+                    sdkInfo.DiscoveryTarget.DiscoveryType = sdkInfo.DiscoveryTarget.DiscoveryType Or condition.SearchConditions.GetDiscoveryType(count)
+                Next
+            End If
+            'デバイスにどのコマンドを送るかを表している
+            sdkInfo.DiscoveryTarget.DiscoveryType = sdkInfo.DiscoveryTarget.DiscoveryType Or &H80000000
 
-        'デフォルトではIpAddressは空文字("")が返却される
+            ' 列挙体の下位4からのビットから下位３の機種を表している
+            ' 一番上は制限される
+            Dim report As Integer = condition.ReportTiming
+            ' The conversion goes through Integer, so DiscoverEventTypes and EnumReportTiming must
+            ' share their numbering.
+            sdkInfo.ReportTiming = CType(report, EnumReportTiming)
+
+            sdkInfo.Timeout = condition.Timeout
+
+            'デバイスコンフィグレーション情報用の検索を実行
+            If (sdk.Discovery_Device_Inf(sdkInfo, ret_errCode) = False) Then
+                ' The exception raised by errorHandler clears isSearching as it leaves Search.
+                errorHandler(ret_errCode)
+            End If
+
+            'デフォルトではIpAddressは空文字("")が返却される
+        Catch
+            Me.isSearching = False
+            Throw
+        End Try
     End Sub
 
     ''' <summary>
@@ -380,6 +386,7 @@ Public Class DeviceExplorer
 
                 device.ProductId = .DiscoveryInfo.SearchInf(idx).Configuration.DeviceConfiguration.ProductID
                 device.ProductName = .DiscoveryInfo.SearchInf(idx).Configuration.DeviceConfiguration.ProductName
+                device.CompanyName = .DiscoveryInfo.SearchInf(idx).Configuration.DeviceConfiguration.CompanyName
                 device.SysName = .DiscoveryInfo.SearchInf(idx).Configuration.DeviceConfiguration.SysName
             End With
             fixedList.Add(device)

@@ -75,10 +75,20 @@ Public Class Part007Tests
 
     <Fact>
     Public Sub TheSameConditionTwiceIsRefused()
+        Dim explorer As New DeviceExplorer
         Dim condition As New SearchConditionParameter
         condition.SearchConditions.Add(PingRange("127.0.0.20", "127.0.0.29"))
         condition.SearchConditions.Add(PingRange("127.0.0.30", "127.0.0.39"))
-        Assert.Throws(Of SameSearchConditionExistException)(Sub() Call New DeviceExplorer().Search(condition))
+        Assert.Throws(Of SameSearchConditionExistException)(Sub() explorer.Search(condition))
+
+        ' The refused search must not leave the explorer busy.
+        Dim ended As New ManualResetEvent(False)
+        AddHandler explorer.DeviceDiscovered, Sub(sender, e) If e.IsEndDevice Then ended.Set()
+        Dim again As New SearchConditionParameter
+        again.Timeout = 1
+        again.SearchConditions.Add(PingRange("127.0.0.20", "127.0.0.29"))
+        explorer.Search(again)
+        Assert.True(ended.WaitOne(10000))
     End Sub
 
     <Fact>
