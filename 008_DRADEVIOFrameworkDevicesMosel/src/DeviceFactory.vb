@@ -35,7 +35,7 @@ Public Class DeviceFactory
         id.ProductId = data.ComInf.ProductID
 
         ' The session is closed as soon as the product ID has been read.
-        sdk.DisConnect(errInfo)
+        res = sdk.DisConnect(errInfo)
 
         If res = 0 Then errorHandle(errInfo)
 
