@@ -893,7 +893,6 @@ Friend Class ApplicationEditor
 
     Protected Overrides Function saveApp(ByVal app As ApplicationBasicInformation, ByVal condition As ISaveCondition) As Integer
         Me.dev.ConnectDevice()
-        Me.dev.loginDevice(Operation)
 
         ' app must be an ApplicationInformation and condition an AutoSaveCondition. Otherwise
         ' CType throws InvalidCastException.
@@ -907,38 +906,40 @@ Friend Class ApplicationEditor
         Dim lockParam As New DeviceLockParameterBase
 
         Try
-            ' The SDK data is built before the device lock is requested.
-            ipData = setApplicationInfoToSdk(setApp, saveCondi)
+            Me.dev.loginDevice(Operation)
+            Try
+                ' The SDK data is built before the device lock is requested.
+                ipData = setApplicationInfoToSdk(setApp, saveCondi)
 
-            lockParam.LockTimeOut = 5
+                lockParam.LockTimeOut = 5
 
-            With CType(Me.dev.EnterDeviceLock(lockParam), OpenApiPh3ResultBase)
-                ' A refused lock returns 0 without calling DevPanel_SetAppScreen. The Finally
-                ' below still calls ExitDeviceLock.
-                If .Result = False Then
-                    Return 0
-                End If
+                With CType(Me.dev.EnterDeviceLock(lockParam), OpenApiPh3ResultBase)
+                    ' A refused lock returns 0 without calling DevPanel_SetAppScreen. The Finally
+                    ' below still calls ExitDeviceLock.
+                    If .Result = False Then
+                        Return 0
+                    End If
 
-                i = Me.dev.DevPanel_SetAppScreen(ipData, opData, euNo)
+                    i = Me.dev.DevPanel_SetAppScreen(ipData, opData, euNo)
 
-                Select Case i
-                    Case Me.dev.TYPE_FAIL
-                        Me.dev.errorHandler(euNo)
-                    Case Me.dev.TYPE_SUCCESS
-                    Case Me.dev.TYPE_MACHINE_BUSY
-                End Select
+                    Select Case i
+                        Case Me.dev.TYPE_FAIL
+                            Me.dev.errorHandler(euNo)
+                        Case Me.dev.TYPE_SUCCESS
+                        Case Me.dev.TYPE_MACHINE_BUSY
+                    End Select
 
-            End With
+                End With
 
+            Finally
+                ' Logout runs whether or not ExitDeviceLock reports success.
+                Me.dev.ExitDeviceLock(New ExitLockParameterBase)
+                Me.dev.logoutDevice(euNo)
+            End Try
         Finally
-            With CType(Me.dev.ExitDeviceLock(New ExitLockParameterBase), OpenApiPh3ResultBase)
-                ' Logout and disconnect run only when ExitDeviceLock reports success.
-                If .Result Then
-                    Me.dev.logoutDevice(euNo)
-                    Me.dev.disconnectDevice(euNo)
-                End If
-            End With
+            Me.dev.disconnectDevice(euNo)
         End Try
+        Return i
     End Function
 
     Private Function setApplicationInfoToSdk(ByVal appli As ApplicationInformation, ByVal condi As AutoSaveCondition) As cDevPanelSetAppScreenIPData
@@ -1005,7 +1006,6 @@ Friend Class ApplicationEditor
     ''' </summary>
     Protected Overrides Function getAllApp(ByVal appType As ApplicationTypes) As System.Collections.CollectionBase
         Me.dev.ConnectDevice()
-        Me.dev.loginDevice(Me.ope)
         Dim App As ApplicationInformation
         Dim appList As New ApplicationList
         Dim err As Integer = 0
@@ -1014,22 +1014,26 @@ Friend Class ApplicationEditor
         Dim opData As cDevPanelGetAppScreenListOPData
 
         Try
-            getDevicePanelSetting(appList)
-            ipData.FuncGroup = eComDevPanelFuncGroup.Scan
-            Select Case Me.dev.DevPanel_GetAppScreenList(ipData, opData, err)
-                Case Me.dev.TYPE_FAIL
-                    Me.dev.errorHandler(err)
-                Case Me.dev.TYPE_SUCCESS
-                    For i = 0 To opData.List.ArraySize - 1
-                        App = CType(Me.getSpecifyApp(opData.List.AppInfoMini(i).Index, True), ApplicationInformation)
-                        If appType = ApplicationTypes.AllApplication OrElse _
-                                App.IsApplicationDynamic = (appType = ApplicationTypes.DynamicApplication) Then
-                            appList.Add(App)
-                        End If
-                    Next
-            End Select
+            Me.dev.loginDevice(Me.ope)
+            Try
+                getDevicePanelSetting(appList)
+                ipData.FuncGroup = eComDevPanelFuncGroup.Scan
+                Select Case Me.dev.DevPanel_GetAppScreenList(ipData, opData, err)
+                    Case Me.dev.TYPE_FAIL
+                        Me.dev.errorHandler(err)
+                    Case Me.dev.TYPE_SUCCESS
+                        For i = 0 To opData.List.ArraySize - 1
+                            App = CType(Me.getSpecifyApp(opData.List.AppInfoMini(i).Index, True), ApplicationInformation)
+                            If appType = ApplicationTypes.AllApplication OrElse _
+                                    App.IsApplicationDynamic = (appType = ApplicationTypes.DynamicApplication) Then
+                                appList.Add(App)
+                            End If
+                        Next
+                End Select
+            Finally
+                Me.dev.logoutDevice(err)
+            End Try
         Finally
-            Me.dev.logoutDevice(err)
             Me.dev.disconnectDevice(err)
         End Try
         Return appList
@@ -1037,23 +1041,25 @@ Friend Class ApplicationEditor
 
     Protected Overrides Function getApp(ByVal Index As Integer) As ApplicationBasicInformation
         Me.dev.ConnectDevice()
-        Me.dev.loginDevice(Me.ope)
         Dim euNo As Integer = 0
 
         Try
-            ' allApp = False, so asking for an index the device does not hold returns a blank
-            ' ApplicationInformation instead of an error.
-            Return CType(Me.getSpecifyApp(Index, False), ApplicationInformation)
+            Me.dev.loginDevice(Me.ope)
+            Try
+                ' allApp = False, so asking for an index the device does not hold returns a blank
+                ' ApplicationInformation instead of an error.
+                Return CType(Me.getSpecifyApp(Index, False), ApplicationInformation)
 
+            Finally
+                Me.dev.logoutDevice(euNo)
+            End Try
         Finally
-            Me.dev.logoutDevice(euNo)
             Me.dev.disconnectDevice(euNo)
         End Try
     End Function
 
     Public Overrides Function GetApplicationList(ByVal startIndex As Integer, ByVal endIndex As Integer) As System.Collections.CollectionBase
         Me.dev.ConnectDevice()
-        Me.dev.loginDevice(Me.ope)
         Dim App As ApplicationInformation
         Dim appList As New ApplicationList
         Dim err As Integer = 0
@@ -1063,53 +1069,57 @@ Friend Class ApplicationEditor
         Dim resType As Integer = -1
 
         Try
-            ' The fax button name and default index are read into appList before the app list is
-            ' fetched.
-            getDevicePanelSetting(appList)
+            Me.dev.loginDevice(Me.ope)
+            Try
+                ' The fax button name and default index are read into appList before the app list is
+                ' fetched.
+                getDevicePanelSetting(appList)
 
-            ' Only apps in the Scan function group are listed.
-            ipData.FuncGroup = eComDevPanelFuncGroup.Scan
-            resType = Me.dev.DevPanel_GetAppScreenList(ipData, opData, err)
+                ' Only apps in the Scan function group are listed.
+                ipData.FuncGroup = eComDevPanelFuncGroup.Scan
+                resType = Me.dev.DevPanel_GetAppScreenList(ipData, opData, err)
 
-            Select Case resType
-                ' After errorHandler the list is returned without any app entries, unless
-                ' errorHandler throws.
-                Case Me.dev.TYPE_FAIL
-                    Me.dev.errorHandler(err)
+                Select Case resType
+                    ' After errorHandler the list is returned without any app entries, unless
+                    ' errorHandler throws.
+                    Case Me.dev.TYPE_FAIL
+                        Me.dev.errorHandler(err)
 
-                Case Me.dev.TYPE_SUCCESS
-                    Dim entryIndexes As New Hashtable
-                    For i = 0 To opData.List.ArraySize - 1
-                        ' Keys are the device-side app indexes. A duplicate Index in the returned
-                        ' list makes Hashtable.Add throw ArgumentException.
-                        entryIndexes.Add(opData.List.AppInfoMini(i).Index, i)
-                    Next
-                    ' Both ends are inclusive, so the list always holds endIndex - startIndex + 1
-                    ' entries. For example, 0 to 9 gives 10. Slots the device did not report are
-                    ' filled with blank apps.
-                    For i = startIndex To endIndex
-                        If entryIndexes.Contains(i) Then
-                            ' allApp = True, so a not-found error here goes through errorHandler
-                            ' instead of producing a blank app.
-                            App = CType(Me.getSpecifyApp(i, True), ApplicationInformation)
-                        Else
+                    Case Me.dev.TYPE_SUCCESS
+                        Dim entryIndexes As New Hashtable
+                        For i = 0 To opData.List.ArraySize - 1
+                            ' Keys are the device-side app indexes. A duplicate Index in the returned
+                            ' list makes Hashtable.Add throw ArgumentException.
+                            entryIndexes.Add(opData.List.AppInfoMini(i).Index, i)
+                        Next
+                        ' Both ends are inclusive, so the list always holds endIndex - startIndex + 1
+                        ' entries. For example, 0 to 9 gives 10. Slots the device did not report are
+                        ' filled with blank apps.
+                        For i = startIndex To endIndex
+                            If entryIndexes.Contains(i) Then
+                                ' allApp = True, so a not-found error here goes through errorHandler
+                                ' instead of producing a blank app.
+                                App = CType(Me.getSpecifyApp(i, True), ApplicationInformation)
+                            Else
+                                App = New ApplicationInformation
+                                App.IsBlank = True
+                            End If
+                            appList.Add(App)
+                        Next
+
+                    ' A busy device yields a full range of blank entries rather than an error.
+                    Case Me.dev.TYPE_MACHINE_BUSY
+                        For i = startIndex To endIndex
                             App = New ApplicationInformation
                             App.IsBlank = True
-                        End If
-                        appList.Add(App)
-                    Next
+                            appList.Add(App)
+                        Next
+                End Select
 
-                ' A busy device yields a full range of blank entries rather than an error.
-                Case Me.dev.TYPE_MACHINE_BUSY
-                    For i = startIndex To endIndex
-                        App = New ApplicationInformation
-                        App.IsBlank = True
-                        appList.Add(App)
-                    Next
-            End Select
-
+            Finally
+                Me.dev.logoutDevice(err)
+            End Try
         Finally
-            Me.dev.logoutDevice(err)
             Me.dev.disconnectDevice(err)
         End Try
 
