@@ -293,8 +293,12 @@ Namespace PanelApplications
             Dim temp As ApplicationInformation = CType(Me.MemberwiseClone, ApplicationInformation)
             With temp
                 .ApplicationAccess = Me.ApplicationAccess.Clone
-                .ServerSetting = Me.ServerSetting.Clone
-                .PanelFirstScreen = Me.PanelFirstScreen.Clone
+                If IsNothing(Me.ServerSetting) = False Then
+                    .ServerSetting = Me.ServerSetting.Clone
+                End If
+                If IsNothing(Me.PanelFirstScreen) = False Then
+                    .PanelFirstScreen = Me.PanelFirstScreen.Clone
+                End If
                 .RightFaxNotifications = Me.RightFaxNotifications.Clone
                 .FaxSetting = CType(Me.FaxSetting.Clone, Framework.Devices.Mosel.PanelShared.FaxSetupInformation)
                 .ScanSetting = Me.ScanSetting
