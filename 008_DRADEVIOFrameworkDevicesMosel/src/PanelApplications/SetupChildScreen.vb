@@ -73,9 +73,11 @@ Public Class SetupChildScreen : Inherits DRADEVIO.Framework.Devices.Mosel.PanelS
 
     Protected Overrides Function getCloneInstance() As PanelShared.PanelScreenBase
 
-        ' MemberwiseClone leaves the clone sharing schemaTable with the original.
+        ' The clone gets its own schemaTable, filled from its own list.
         Dim ret As SetupChildScreen = DirectCast(MyBase.MemberwiseClone, SetupChildScreen)
         ret.Items = Items.Clone
+        ret.schemaTable = New Hashtable
+        ret.initSchemaTable()
         Return ret
 
     End Function
