@@ -185,9 +185,11 @@ Public Class SetupItemList : Inherits CollectionBase : Implements ICloneable
     End Function
 
     ''' <summary>
-    ''' Compares by position up to itemList.Count. This list must have at least that many items.
+    ''' Lists of different length are unequal; otherwise items are compared by position.
     ''' </summary>
     Public Function Equals(ByVal itemList As SetupItemList) As Boolean
+
+        If itemList.Count <> Count Then Return False
 
         For index As Integer = 0 To itemList.Count - 1
             If Not itemList(index).Equals(Item(index)) Then Return False
