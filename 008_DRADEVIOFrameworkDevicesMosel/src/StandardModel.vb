@@ -323,11 +323,11 @@ Partial Public Class StandardModel
 
         For cnt = 0 To e.AddrLst.AddressNum - 1
             With e.AddrLst.AddressCell(cnt)
-                .Identify = args.RequestList(0).Id
-                .Name = args.RequestList(0).Name
-                .Setup = args.RequestList(0).HasOwnScanSetting
-                .FaxSetup = setFaxInfoToSdk(args.RequestList(0).FaxSetting)
-                .ScanSetup = setScanInfoToSdk(args.RequestList(0).ScanSetting)
+                .Identify = args.RequestList(cnt).Id
+                .Name = args.RequestList(cnt).Name
+                .Setup = args.RequestList(cnt).HasOwnScanSetting
+                .FaxSetup = setFaxInfoToSdk(args.RequestList(cnt).FaxSetting)
+                .ScanSetup = setScanInfoToSdk(args.RequestList(cnt).ScanSetting)
             End With
         Next
         Return ret
@@ -358,9 +358,9 @@ Partial Public Class StandardModel
         RemoveHandler sdk.PanelAddrCallback, AddressOf devPanelAddrRequest
         RemoveHandler sdk.PanelAddSetUpScnCallback, AddressOf devPanelAddSetUpRootRequest
 
-        Dim ret As OpenApiSDKv3.Outer.Struct.eComErrorCode
-        sdk.DevPanel_End(CInt(ret))
-        errorHandler(ret)
+        Dim errCode As Integer = 0
+        sdk.DevPanel_End(errCode)
+        errorHandler(errCode)
     End Sub
 
     ''' <summary>
