@@ -48,10 +48,10 @@ Public Class CDebugLogger
         Dim line As String = ""
         ' Column order is time, level, class name, method name, message.
         line = line & """" & Now.ToString() & """"
-        line = line & ",""" & logLevel & """"
-        line = line & ",""" & sClassName & """"
-        line = line & ",""" & sMethodName & """"
-        line = line & ",""" & sLog & """"
+        line = line & ",""" & Replace(logLevel, """", """""") & """"
+        line = line & ",""" & Replace(sClassName, """", """""") & """"
+        line = line & ",""" & Replace(sMethodName, """", """""") & """"
+        line = line & ",""" & Replace(sLog, """", """""") & """"
         out.WriteLine(line)
         ' Flushed after every line so entries reach the file before Close is called.
         out.Flush()
