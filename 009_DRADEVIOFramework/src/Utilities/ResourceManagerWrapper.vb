@@ -76,18 +76,18 @@ Namespace Utilities
       ''' <remarks>見出し情報を取得してから使用するとよい</remarks>
       Public Function [GetString](ByVal id As String, ByVal defStr As String) As String
 
-         If defStr.Length = 0 Then
-            Try
-               Dim resName As String = ""
-               If Not id Is Nothing Then
-                  resName = id.Replace("."c, "_"c)
-               End If
-               Return resMan.GetString(resName, currCulture)
-            Catch ex As Exception
-            End Try
-         Else
-            Return defStr
-         End If
+         Try
+            Dim resName As String = ""
+            If Not id Is Nothing Then
+               resName = id.Replace("."c, "_"c)
+            End If
+            Dim res As String = resMan.GetString(resName, currCulture)
+            If Not res Is Nothing Then
+               Return res
+            End If
+         Catch ex As Exception
+         End Try
+         Return defStr
       End Function
    End Class
 End Namespace
