@@ -206,12 +206,15 @@ Public Class ServerListView
         '----------------------------------------------
         Me.encodingServerPassword(Me.myServerList)
 
-        ''リストを書き込む
-        DRADEVIO.Framework.Utilities.XmlSerializeUtility.Save(Me.ServerFilePath, Me.myServerList)
-        '----------------------------------------------
-        'デコーディング用一時リストを転送
-        '----------------------------------------------
-        Me.decodingServerPassword(Me.myServerList)
+        Try
+            ''リストを書き込む
+            DRADEVIO.Framework.Utilities.XmlSerializeUtility.Save(Me.ServerFilePath, Me.myServerList)
+        Finally
+            '----------------------------------------------
+            'デコーディング用一時リストを転送
+            '----------------------------------------------
+            Me.decodingServerPassword(Me.myServerList)
+        End Try
     End Sub
 
     ''' <summary>
