@@ -578,13 +578,13 @@ ByVal txt As TextBox, ByVal vali As StringTypeValidation, ByVal blnMsg As Boolea
 
     Protected Overrides Sub OnActivated(ByVal e As System.EventArgs)
 
-        ' The first activation raises FirstActivate and then the base handler. Later activations
-        ' skip both, so this form's Activated handlers run only once.
+        ' Only the first activation raises FirstActivate. The base handler runs every time.
         If Not Me.firstAct Then
             RaiseEvent FirstActivate(Me, e)
             Me.firstAct = True
-            MyBase.OnActivated(e)
         End If
+
+        MyBase.OnActivated(e)
 
     End Sub
 
@@ -976,7 +976,7 @@ ByVal txt As TextBox, ByVal vali As StringTypeValidation, ByVal blnMsg As Boolea
     Private Function showMessage(ByVal id As String, ByVal msg As String, ByVal buttons As MessageBoxButtons, ByVal icon As MessageBoxIcon) As DialogResult
 
         Dim resKey As String = "DRADEVIO.SetupTool.Message." & id
-        Return MessageBox.Show(Me, Me.myResMan.GetString(resKey), "Setup Utility for RightFax", buttons, icon)
+        Return MessageBox.Show(Me, Me.myResMan.GetString(resKey, msg), "Setup Utility for RightFax", buttons, icon)
 
     End Function
 
