@@ -165,28 +165,28 @@ Namespace Test
             ' Win32_NetworkAdapterConfiguration also lists entries that have no hardware address.
             ' The MACAddress filter drops them before the IPEnabled test.
             Using nics As New System.Management.ManagementObjectSearcher("SELECT * FROM Win32_NetworkAdapterConfiguration WHERE MACAddress is not null")
-            ' Without an explicit scope, the searcher queries the local root\cimv2 namespace. The
-            ' work is done when the collection is enumerated below.
-            Using moc As System.Management.ManagementObjectCollection = nics.Get()
-            Dim mo As System.Management.ManagementObject
+                ' Without an explicit scope, the searcher queries the local root\cimv2 namespace. The
+                ' work is done when the collection is enumerated below.
+                Using moc As System.Management.ManagementObjectCollection = nics.Get()
+                    Dim mo As System.Management.ManagementObject
 
-            For Each mo In moc
-                Dim line As String
-                ' Only IP-enabled adapters have the IPAddress and IPSubnet arrays filled.
-                ' CType(Nothing, Boolean) yields False, so an adapter without the property is
-                ' skipped too.
-                If CType(mo("IPEnabled"), Boolean) Then
-                    Dim ipAddresses As String() = CType(mo("IPAddress"), String())
-                    Dim subnets As String() = CType(mo("IPSubnet"), String())
+                    For Each mo In moc
+                        Dim line As String
+                        ' Only IP-enabled adapters have the IPAddress and IPSubnet arrays filled.
+                        ' CType(Nothing, Boolean) yields False, so an adapter without the property is
+                        ' skipped too.
+                        If CType(mo("IPEnabled"), Boolean) Then
+                            Dim ipAddresses As String() = CType(mo("IPAddress"), String())
+                            Dim subnets As String() = CType(mo("IPSubnet"), String())
 
-                    For Each line In ipAddresses
+                            For Each line In ipAddresses
+                            Next
+
+                            For Each line In subnets
+                            Next
+                        End If
                     Next
-
-                    For Each line In subnets
-                    Next
-                End If
-            Next
-            End Using
+                End Using
             End Using
 
         End Sub
