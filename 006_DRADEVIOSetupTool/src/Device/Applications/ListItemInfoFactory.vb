@@ -119,8 +119,8 @@ Namespace Device.Applications
             Dim always As String = resLoader.GetString(Me.GetType.Namespace & ".NotifyItem.Always")
 
             ' Each timing is kept once; a later notification with the same timing, whatever its
-            ' type, replaces the earlier entry. A Nothing entry fails the type
-            ' checks and then throws NullReferenceException on Timing.
+            ' type, replaces the earlier entry. A Nothing entry fails the type checks and then
+            ' throws NullReferenceException on Timing.
             For i As Integer = 0 To notifyInfo.Count - 1
                 If TypeOf notifyInfo.Item(i) Is RightFaxNotification.PrintNotification Then
                     Select Case notifyInfo.Item(i).Timing

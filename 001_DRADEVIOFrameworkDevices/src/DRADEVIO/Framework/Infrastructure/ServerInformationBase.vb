@@ -43,8 +43,8 @@ Public MustInherit Class ServerInformationBase
             Return False
         End Try
 
-        ' Port 0, negative values and values above 65535 give False. The property is Long, so larger values can be
-        ' stored before this check runs.
+        ' Port 0, negative values and values above 65535 give False. The property is Long, so
+        ' larger values can be stored before this check runs.
         If Port <= 0 OrElse Port > 65535 Then
             Return False
         End If
