@@ -65,26 +65,11 @@ Namespace SNMP
 
 			m_SnmpDevice.IsSearchedSnmpV3 = m_SnmpSetting.IsSnmpV3
 
-			Dim community As String = m_SnmpSetting.CommunityName
-
-			' These five reads switch to the v3 user and context here. The reads after the MAC
-			' conversion make the same choice through readOid.
-			If m_SnmpSetting.IsSnmpV3 Then
-				Dim strUser As String = m_SnmpSetting.DiscoveryUserName
-				Dim strContext As String = m_SnmpSetting.ContextName
-				m_SnmpDevice.SysDescription = Me.m_Sdk2Snmp.PingCheckOids(m_SnmpDevice.SearchedAddress, strUser, strContext, OID_SYSDESCR)
-				m_SnmpDevice.SysOID = Me.m_Sdk2Snmp.PingCheckOids(m_SnmpDevice.SearchedAddress, strUser, strContext, OID_SYSOID)
-				m_SnmpDevice.SysName = Me.m_Sdk2Snmp.PingCheckOids(m_SnmpDevice.SearchedAddress, strUser, strContext, OID_SYSNAME)
-				m_SnmpDevice.SysLocation = Me.m_Sdk2Snmp.PingCheckOids(m_SnmpDevice.SearchedAddress, strUser, strContext, OID_SYSLOCATION)
-				m_SnmpDevice.MacAddress = Me.m_Sdk2Snmp.PingCheckOids(m_SnmpDevice.SearchedAddress, strUser, strContext, OID_PHYSADDRESS)
-			Else
-
-				m_SnmpDevice.SysDescription = Me.m_Sdk2Snmp.PingCheckOids(m_SnmpDevice.SearchedAddress, community, OID_SYSDESCR)
-				m_SnmpDevice.SysOID = Me.m_Sdk2Snmp.PingCheckOids(m_SnmpDevice.SearchedAddress, community, OID_SYSOID)
-				m_SnmpDevice.SysName = Me.m_Sdk2Snmp.PingCheckOids(m_SnmpDevice.SearchedAddress, community, OID_SYSNAME)
-				m_SnmpDevice.SysLocation = Me.m_Sdk2Snmp.PingCheckOids(m_SnmpDevice.SearchedAddress, community, OID_SYSLOCATION)
-				m_SnmpDevice.MacAddress = Me.m_Sdk2Snmp.PingCheckOids(m_SnmpDevice.SearchedAddress, community, OID_PHYSADDRESS)
-			End If
+			m_SnmpDevice.SysDescription = Me.readOid(OID_SYSDESCR)
+			m_SnmpDevice.SysOID = Me.readOid(OID_SYSOID)
+			m_SnmpDevice.SysName = Me.readOid(OID_SYSNAME)
+			m_SnmpDevice.SysLocation = Me.readOid(OID_SYSLOCATION)
+			m_SnmpDevice.MacAddress = Me.readOid(OID_PHYSADDRESS)
 
 			If m_SnmpDevice.MacAddress IsNot Nothing Then
 				' Converts dotted MAC text to colon form, so 00.11.22.33.44.55 becomes
