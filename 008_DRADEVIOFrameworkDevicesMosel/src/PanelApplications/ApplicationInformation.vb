@@ -301,7 +301,7 @@ Namespace PanelApplications
                 End If
                 .RightFaxNotifications = Me.RightFaxNotifications.Clone
                 .FaxSetting = CType(Me.FaxSetting.Clone, Framework.Devices.Mosel.PanelShared.FaxSetupInformation)
-                .ScanSetting = Me.ScanSetting
+                .ScanSetting = CType(Me.ScanSetting.Clone, Framework.Devices.Mosel.PanelShared.ScanSetupInformation)
                 ' The root screen may be Nothing. In that case the memberwise copy keeps Nothing.
                 If IsNothing(Me.PanelRootScreen) = False Then
                     .PanelRootScreen = Me.PanelRootScreen.Clone
