@@ -169,6 +169,7 @@ Public Class SetupChildScreen : Inherits DRADEVIO.Framework.Devices.Mosel.PanelS
     Private Sub setSetupItem( _
         ByVal sender As Object, _
         ByVal e As SetupItemListChangedEventArgs)
+        Me.schemaTable.Remove(e.OldItem.TagName)
         If Me.schemaTable.Contains(e.ChangedItem.TagName) Then
             Me.schemaTable.Item(e.ChangedItem.TagName) = e.ChangedItem
         Else
