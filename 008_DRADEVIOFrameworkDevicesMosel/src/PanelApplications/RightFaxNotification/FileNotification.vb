@@ -116,11 +116,11 @@ Public Class NotificationInformationList : Inherits CollectionBase : Implements 
     End Function
 
     ''' <summary>
-    ''' Compares by position up to notifyList.Count. This list must have at least that many entries,
-    ''' and any extra entries here are ignored.
+    ''' Compares by position. Lists of different lengths are not equal.
     ''' </summary>
     Public Function Equals(ByVal notifyList As NotificationInformationList) As Boolean
 
+        If notifyList.Count <> Count Then Return False
         For index As Integer = 0 To notifyList.Count - 1
             If Not notifyList(index).Equals(Item(index)) Then Return False
         Next
