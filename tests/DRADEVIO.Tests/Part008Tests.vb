@@ -132,6 +132,12 @@ Public Class Part008Tests
         Assert.Equal(5, apps.Count)
         Assert.Equal({True, True, False, True, True}, {apps(0).IsBlank, apps(1).IsBlank, apps(2).IsBlank, apps(3).IsBlank, apps(4).IsBlank})
         Assert.Equal("Walkup", apps(2).Name)
+
+        ' An item replaced by another tag leaves the screen's lookup by tag.
+        Dim screen As SetupChildScreen = DirectCast(app.PanelFirstScreen, SetupChildScreen)
+        screen.Items(0) = New SetupItem With {.TagName = "Pw"}
+        Assert.False(screen.ContainSchema("Sub"))
+        Assert.Same(screen.Items(0), screen("Pw"))
     End Sub
 
     <Fact>
@@ -153,6 +159,13 @@ Public Class Part008Tests
         Dim second As ApplicationList = first.Clone()
         second(0).Name = "Renamed"
         second(2) = BlankApp(3)
+        ' A copy differs from its source once its scan setting changes or it has a notification less.
+        Dim copy As ApplicationInformation = first(0).Clone()
+        copy.ScanSetting.ResolutionEnabled = Not first(0).ScanSetting.ResolutionEnabled
+        Assert.False(copy.Equals(first(0)))
+        copy = first(0).Clone()
+        copy.RightFaxNotifications.RemoveAt(2)
+        Assert.False(copy.Equals(first(0)))
         second.DefaultIndex = 1
         dev.GetApplicationEditor(dev.Id.DeviceOperator).SaveAll(second, cond, first)
 
