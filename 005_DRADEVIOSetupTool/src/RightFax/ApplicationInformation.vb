@@ -66,9 +66,9 @@ Namespace RightFax
         ''' <remarks></remarks>
         Public Function CloneSetting() As Object Implements System.ICloneable.Clone
             Dim copyInstance As ApplicationInformation
-            ' This is a shallow copy, so the copy and the original share the same
-            ' ServerInformation instance.
+            ' The copy gets its own ServerInformation, so its server can change alone.
             copyInstance = CType(Me.MemberwiseClone(), ApplicationInformation)
+            copyInstance.server = CType(Me.server.Clone(), ServerInformation)
             Return copyInstance
         End Function
 
