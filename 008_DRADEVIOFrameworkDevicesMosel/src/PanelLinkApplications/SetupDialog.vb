@@ -104,9 +104,11 @@ Public Class SetupDialog : Inherits SettingDialogBase
 
 
         ' On failure, the SDK error code goes to the device's own error handler instead of being
-        ' thrown here.
+        ' thrown here. A failure it does not throw for is returned as Cancel.
+        res = DialogResult.ResultOk
         If Not dev.DevPanel_EditManuSetup_Scan(edit, dataOP, err) Then
             dev.errorHandler(err)
+            res = DialogResult.ResultCancel
         End If
 
         Return res
