@@ -246,6 +246,8 @@ Public Class Part006ApplicationTests
             Assert.Equal({resMan.GetString("DRADEVIO.SetupTool.Message.Warning.NumberRangeOver")}, d.Texts)
         End Using
         Assert.EndsWith(" !", server.Text)
+        ' An optional number box left empty passes.
+        Assert.False(view.HasNumberTypeError(New TextBox, New Validation.NumberTypeValidation With {.IsNecessary = False, .MaxValue = 9}, False))
         view.Close()
     End Sub
 

@@ -368,6 +368,11 @@ ByVal txt As TextBox, ByVal vali As NumberTypeValidation, ByVal blnMsg As Boolea
             Return True
         End If
 
+        ' An optional box left empty has no number to check.
+        If txt.Text.Length = 0 Then
+            Return False
+        End If
+
         Dim val As Integer = 0
 
         '数値チェック
