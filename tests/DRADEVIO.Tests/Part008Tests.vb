@@ -159,13 +159,6 @@ Public Class Part008Tests
         Dim second As ApplicationList = first.Clone()
         second(0).Name = "Renamed"
         second(2) = BlankApp(3)
-        ' A copy differs from its source once its scan setting changes or it has a notification less.
-        Dim copy As ApplicationInformation = first(0).Clone()
-        copy.ScanSetting.ResolutionEnabled = Not first(0).ScanSetting.ResolutionEnabled
-        Assert.False(copy.Equals(first(0)))
-        copy = first(0).Clone()
-        copy.RightFaxNotifications.RemoveAt(2)
-        Assert.False(copy.Equals(first(0)))
         second.DefaultIndex = 1
         dev.GetApplicationEditor(dev.Id.DeviceOperator).SaveAll(second, cond, first)
 
@@ -174,6 +167,14 @@ Public Class Part008Tests
         Assert.Equal({False, True, True, True, True}, {apps(0).IsBlank, apps(1).IsBlank, apps(2).IsBlank, apps(3).IsBlank, apps(4).IsBlank})
         Assert.Equal("RightFax", apps.ButtonName)
         Assert.Equal(1, apps.DefaultIndex)
+
+        ' A copy differs from its source once its scan setting changes or it has a notification less.
+        Dim copy As ApplicationInformation = first(0).Clone()
+        copy.ScanSetting.ResolutionEnabled = Not first(0).ScanSetting.ResolutionEnabled
+        Assert.False(copy.Equals(first(0)))
+        copy = first(0).Clone()
+        copy.RightFaxNotifications.RemoveAt(2)
+        Assert.False(copy.Equals(first(0)))
     End Sub
 
     <Fact>
